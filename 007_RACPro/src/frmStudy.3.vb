@@ -1,0 +1,533 @@
+Imports System.IO
+
+Partial Public Class frmStudy
+    Inherits System.Windows.Forms.Form
+
+
+#Region "Edit: Load from newRAC; display; research comments"
+
+
+
+#End Region
+    ' Merge NewRac Files
+    Public Sub openForAppend(ByVal filepath() As String, ByVal mergestyle As Byte)
+        ' Reads every file, then builds one study in the spare array slot. mergestyle 0 keeps file
+        ' order; any other value starts from the last file and works backwards.
+        Dim i As Short, j As Short
+        Dim numberOfFiles As Integer = filepath.Length
+        Dim arraysize As Integer = numberOfFiles
+        Dim fileloopmax As Integer = numberOfFiles - 1
+
+        ' VB upper bounds are inclusive, so this gives numberOfFiles + 1 slots: one per input file
+        ' plus the merged result.
+        Dim tempSurveyData(arraysize) As SurveyEventData
+        Dim numberEvents(arraysize) As Short
+        isMerged = True
+
+        Dim loop1Start As Byte
+        Dim loop1End As Byte
+        Dim loop1Step As Short
+        Dim maxEventCounter As Short
+        Dim totalEvents As Long
+
+        'read in the files
+        For i = 0 To fileloopmax
+            Dim newRacbinaryreader As New BinaryReader(File.Open(filepath(i), FileMode.Open, FileAccess.Read))
+            ' Cleared per file so the warning below refers only to this file's reads.
+            openErrors = 0 'clear this counter
+
+            newFormatAppInfo = getNewRacFormatAppInfo(newRacbinaryreader)
+            newformatLocalPrefs = getNewRacFormatLocalPrefs(newRacbinaryreader)
+            newFormatHeader = getNewRacformatSurveyDataHeader(newRacbinaryreader)
+
+            getSurveyDataStart(newRacbinaryreader)
+
+            If openErrors > 0 Then
+                MsgBox("This file appears to have been created with a newer version of RACPro." & vbCr & vbCr &
+"Visit www.vendor-updates.example to make sure your software is up to date.")
+            End If
+
+
+            numberEvents(i) = newFormatHeader.NumEvents 'put the number of events in an array
+            'redimension data array and save surveyData
+            ReDim tempSurveyData(i).EventCode(numberEvents(i))
+            ReDim tempSurveyData(i).EventNum(numberEvents(i))
+            ReDim tempSurveyData(i).Comment(numberEvents(i))
+            ReDim tempSurveyData(i).IntervalDist(numberEvents(i))
+            ReDim tempSurveyData(i).TotalDist(numberEvents(i))
+            ReDim tempSurveyData(i).RealTime(numberEvents(i))
+            ReDim tempSurveyData(i).ElapsedTime(numberEvents(i))
+            ReDim tempSurveyData(i).Speed(numberEvents(i))
+            ReDim tempSurveyData(i).Latitude(numberEvents(i))
+            ReDim tempSurveyData(i).LatDir(numberEvents(i))
+            ReDim tempSurveyData(i).Longitude(numberEvents(i))
+            ReDim tempSurveyData(i).LongDir(numberEvents(i))
+            ReDim tempSurveyData(i).HDOP(numberEvents(i))
+            ReDim tempSurveyData(i).FixChar(numberEvents(i))
+            ReDim tempSurveyData(i).NumSats(numberEvents(i))
+
+            ' Fields must be read in exactly the order and types the survey file was written in,
+            ' or every following value shifts.
+            For j = 0 To newFormatHeader.NumEvents - 1
+
+                'read in the data
+                tempSurveyData(i).EventCode(j) = newRacbinaryreader.ReadInt32
+                tempSurveyData(i).Comment(j) = Trim(newRacbinaryreader.ReadString)
+                tempSurveyData(i).IntervalDist(j) = newRacbinaryreader.ReadSingle
+                tempSurveyData(i).TotalDist(j) = newRacbinaryreader.ReadSingle
+                ' CDate parses with the current culture and throws on a string it cannot read,
+                ' which stops the merge.
+                tempSurveyData(i).RealTime(j) = CDate(newRacbinaryreader.ReadString)
+                tempSurveyData(i).ElapsedTime(j) = newRacbinaryreader.ReadInt32
+                tempSurveyData(i).Speed(j) = newRacbinaryreader.ReadInt16
+                tempSurveyData(i).Latitude(j) = newRacbinaryreader.ReadDouble
+                tempSurveyData(i).LatDir(j) = newRacbinaryreader.ReadChar
+                tempSurveyData(i).Longitude(j) = newRacbinaryreader.ReadDouble
+                tempSurveyData(i).LongDir(j) = newRacbinaryreader.ReadChar
+                tempSurveyData(i).HDOP(j) = newRacbinaryreader.ReadSingle
+                tempSurveyData(i).FixChar(j) = newRacbinaryreader.ReadString
+                tempSurveyData(i).NumSats(j) = newRacbinaryreader.ReadInt16
+            Next
+
+            newRacbinaryreader.Close()
+
+        Next i
+
+        loop1Start = 0
+        loop1End = 0
+        loop1Step = 0
+
+        'sum the events
+        If mergestyle = 0 Then
+            'study's starting point is first scanned file
+            loop1Start = 1
+            loop1End = numberOfFiles - 1
+            loop1Step = 1
+            ' The extra slot at index numberOfFiles holds the merged study. It starts as a copy of
+            ' the first file, and numberEvents(numberOfFiles) serves as its write position.
+            tempSurveyData(numberOfFiles) = tempSurveyData(0)
+            numberEvents(numberOfFiles) = numberEvents(0)
+        Else
+            'study's starting point is last scanned file
+            loop1Start = numberOfFiles - 2
+            loop1End = 0
+            loop1Step = -1
+            ' Reverse merge: the last file seeds the study and the others are appended from
+            ' numberOfFiles - 2 down to 0.
+            tempSurveyData(numberOfFiles) = tempSurveyData(numberOfFiles - 1)
+            numberEvents(numberOfFiles) = numberEvents(numberOfFiles - 1)
+        End If
+
+        'count the total number of event codes
+        i = 0
+        ' Only the input files are counted, not the merged slot, so totalEvents is the capacity
+        ' the merged arrays need.
+        For j = 0 To filepath.Length - 1
+            totalEvents += numberEvents(j)
+        Next
+
+
+        'resize study arrays
+        ReDim Preserve tempSurveyData(numberOfFiles).EventCode(totalEvents)
+        ReDim Preserve tempSurveyData(numberOfFiles).EventNum(totalEvents)
+        ReDim Preserve tempSurveyData(numberOfFiles).Comment(totalEvents)
+        ReDim Preserve tempSurveyData(numberOfFiles).IntervalDist(totalEvents)
+        ReDim Preserve tempSurveyData(numberOfFiles).TotalDist(totalEvents)
+        ReDim Preserve tempSurveyData(numberOfFiles).RealTime(totalEvents)
+        ReDim Preserve tempSurveyData(numberOfFiles).ElapsedTime(totalEvents)
+        ReDim Preserve tempSurveyData(numberOfFiles).Speed(totalEvents)
+        ReDim Preserve tempSurveyData(numberOfFiles).Latitude(totalEvents)
+        ReDim Preserve tempSurveyData(numberOfFiles).LatDir(totalEvents)
+        ReDim Preserve tempSurveyData(numberOfFiles).Longitude(totalEvents)
+        ReDim Preserve tempSurveyData(numberOfFiles).LongDir(totalEvents)
+        ReDim Preserve tempSurveyData(numberOfFiles).HDOP(totalEvents)
+        ReDim Preserve tempSurveyData(numberOfFiles).FixChar(totalEvents)
+        ReDim Preserve tempSurveyData(numberOfFiles).NumSats(totalEvents)
+
+        'tempsurvey data has the data
+        For j = loop1Start To loop1End Step loop1Step
+            maxEventCounter = numberEvents(j)
+            For i = 0 To maxEventCounter
+
+                tempSurveyData(numberOfFiles).EventCode(numberEvents(numberOfFiles) + i) = tempSurveyData(j).EventCode(i)
+                tempSurveyData(numberOfFiles).EventNum(numberEvents(numberOfFiles) + i) = tempSurveyData(j).EventNum(i)
+                tempSurveyData(numberOfFiles).Comment(numberEvents(numberOfFiles) + i) = tempSurveyData(j).Comment(i)
+                tempSurveyData(numberOfFiles).IntervalDist(numberEvents(numberOfFiles) + i) = tempSurveyData(j).IntervalDist(i)
+                ' Running totals: each appended row adds the last merged TotalDist written before
+                ' this file. If the study so far ends at 2.5 and this file holds 0.0, 0.4 and 1.1,
+                ' the merged rows become 2.5, 2.9 and 3.6.
+                tempSurveyData(numberOfFiles).TotalDist(numberEvents(numberOfFiles) + i) = tempSurveyData(numberOfFiles).TotalDist(numberEvents(numberOfFiles) - 1) + tempSurveyData(j).TotalDist(i)
+                tempSurveyData(numberOfFiles).RealTime(numberEvents(numberOfFiles) + i) = tempSurveyData(j).RealTime(i)
+                ' ElapsedTime is offset the same way as TotalDist, using the last merged row
+                ' before this file, so the merged clock runs on from the earlier part.
+                tempSurveyData(numberOfFiles).ElapsedTime(numberEvents(numberOfFiles) + i) = tempSurveyData(numberOfFiles).ElapsedTime(numberEvents(numberOfFiles) - 1) + tempSurveyData(j).ElapsedTime(i)
+                tempSurveyData(numberOfFiles).Speed(numberEvents(numberOfFiles) + i) = tempSurveyData(j).Speed(i)
+                tempSurveyData(numberOfFiles).Latitude(numberEvents(numberOfFiles) + i) = tempSurveyData(j).Latitude(i)
+                tempSurveyData(numberOfFiles).LatDir(numberEvents(numberOfFiles) + i) = tempSurveyData(j).LatDir(i)
+                tempSurveyData(numberOfFiles).Longitude(numberEvents(numberOfFiles) + i) = tempSurveyData(j).Longitude(i)
+                tempSurveyData(numberOfFiles).LongDir(numberEvents(numberOfFiles) + i) = tempSurveyData(j).LongDir(i)
+                tempSurveyData(numberOfFiles).HDOP(numberEvents(numberOfFiles) + i) = tempSurveyData(j).HDOP(i)
+                tempSurveyData(numberOfFiles).FixChar(numberEvents(numberOfFiles) + i) = tempSurveyData(j).FixChar(i)
+                tempSurveyData(numberOfFiles).NumSats(numberEvents(numberOfFiles) + i) = tempSurveyData(j).NumSats(i)
+
+            Next i
+            ' The write position only moves here, after a whole file is appended, which keeps the
+            ' offset above fixed for every row of one file.
+            numberEvents(numberOfFiles) += numberEvents(j)
+        Next j
+
+        'save newFormat data 
+        newFormatHeader.SurveyName = "MERGED"
+        newFormatHeader.NumEvents = numberEvents(numberOfFiles)
+        newFormatSurveyData = tempSurveyData(numberOfFiles)
+
+        displayData(True)
+
+        Me.Show()
+    End Sub
+
+    ''' <summary>
+    ''' For id 6001 the position is recorded after the two Int16 tags, i.e. where that field's value
+    ''' starts in the stream.
+    ''' </summary>
+    Private Sub writeHeader(ByVal binWriter As BinaryWriter, ByVal idByte As Int16, ByVal dataType As Int16, ByVal data As Object)
+        binWriter.Write(idByte)
+        binWriter.Write(dataType)
+        If idByte = 6001 Then
+            numberOfEventsLocation = binWriter.BaseStream.Position
+        End If
+        binWriter.Write(data)
+    End Sub
+
+#Region "dgvStudy"
+
+
+    ''' <summary>
+    ''' Kept so an invalid edit can be reverted and unchanged values are not flagged as edits.
+    ''' </summary>
+    Private Sub DataGridviewStudy_CellBeginEdit(ByVal sender As Object, ByVal e As System.Windows.Forms.DataGridViewCellCancelEventArgs)
+        originalCellValue = dgvStudy.Item(e.ColumnIndex, e.RowIndex).Value
+    End Sub
+
+    Private Sub DataGridView_CellEndEdit(ByVal sender As Object, ByVal e As System.Windows.Forms.DataGridViewCellEventArgs)
+        Dim errorMessage As String = ""
+
+        ' The ID column is used as the DataTable row index, so IDs must match table row positions
+        ' even if the grid is sorted.
+        Dim eventNum As Integer = dgvStudy.Item("ID", e.RowIndex).Value
+
+        'make sure distances are rounded correctly
+        If e.ColumnIndex = dgvStudy.Columns("IntDist").Index Or e.ColumnIndex = dgvStudy.Columns("TotalDist").Index Then
+            Try
+                ' Only values with a decimal point are rounded, to three places; 12.34567 becomes
+                ' 12.346. A value CSng cannot convert is reported as NUMBER.
+                If InStr(dgvStudy.Item(e.ColumnIndex, e.RowIndex).Value, ".") > 0 Then
+                    dgvStudy.Item(e.ColumnIndex, e.RowIndex).Value = Math.Round(CSng(dgvStudy.Item(e.ColumnIndex, e.RowIndex).Value), 3)
+                End If
+            Catch
+                errorMessage = "NUMBER"
+                GoTo validationErrorCheck
+            End Try
+
+        End If
+
+
+        ' Comment is the only column allowed to be blank; it is stored as an empty string instead
+        ' of DBNull.
+        If IsDBNull(dgvStudy.Item(e.ColumnIndex, e.RowIndex).Value) Then
+            If dgvStudy.Columns(e.ColumnIndex).Name = "Comment" Then
+                dgvStudy.Item(e.ColumnIndex, e.RowIndex).Value = ""
+            Else
+                errorMessage = "BLANK"
+                GoTo validationErrorCheck
+            End If
+        End If
+
+
+        Select Case dgvStudy.Columns(e.ColumnIndex).Name
+            Case "EventCode", "IntDist", "TotalDist", "Speed"
+                If Not IsNumeric(dgvStudy.Item(e.ColumnIndex, e.RowIndex).Value) Then
+                    errorMessage = "NUMBER"
+                    GoTo validationErrorCheck
+                End If
+
+                If dgvStudy.Item(e.ColumnIndex, e.RowIndex).Value < 0 Then
+                    errorMessage = "NUMBER"
+                    GoTo validationErrorCheck
+                End If
+                ' The accepted range is 0 to 99999999 inclusive.
+                If dgvStudy.Item(e.ColumnIndex, e.RowIndex).Value > 99999999 Then
+                    errorMessage = "NUMBER"
+                    GoTo validationErrorCheck
+                End If
+        End Select
+
+        Select Case dgvStudy.Columns(e.ColumnIndex).Name
+            Case "EventCode" 'update the event description
+                ' Event code 0 takes its description from the cmbDefine0Event choice, not the
+                ' scheme lookup. With nothing selected, the description is left unchanged.
+                If dgvStudy.Item("EventCode", e.RowIndex).Value <> "0" Then
+                    dgvStudy.Item("EventDesc", e.RowIndex).Value = getEventDesc(dgvStudy(e.ColumnIndex, e.RowIndex).Value)
+                Else
+                    If cmbDefine0Event.SelectedIndex <> -1 Then
+                        ' The combo's selected index is used directly as an index into
+                        ' scmEvents.eventDesc, so the combo items must be in scheme order.
+                        dgvStudy.Item("EventDesc", e.RowIndex).Value = scmEvents.eventDesc(cmbDefine0Event.SelectedIndex)
+                    End If
+                End If
+                studyDataTable.Rows(eventNum)("EventDesc") = dgvStudy.Item("EventDesc", e.RowIndex).Value
+
+            Case "IntDist", "TotalDist" 'when edited totalDist and eventdistDist are updated.
+                errorMessage = editedDistance(e.ColumnIndex, dgvStudy.CurrentRow.Index, originalCellValue)
+
+            Case "DMIClock"
+                If Not validateTime(dgvStudy.Item(e.ColumnIndex, e.RowIndex).Value, e.RowIndex) Then
+                    errorMessage = "TIME"
+                Else
+                    editedDMIClockSINGLE(e.RowIndex, originalCellValue)
+                End If
+            Case "ElapsedTime"
+                ' The first row's elapsed time cannot be edited; the old value is restored without
+                ' a message.
+                If e.RowIndex = 0 Then
+                    dgvStudy.Item(e.ColumnIndex, e.RowIndex).Value = originalCellValue
+                ElseIf Not validateTime(dgvStudy.Item(e.ColumnIndex, e.RowIndex).Value, e.RowIndex) Then
+                    errorMessage = "TIME"
+                Else
+                    editedElapsedTimeSINGLE(dgvStudy.CurrentRow.Index, originalCellValue)
+                End If
+        End Select
+
+
+' Every failed check jumps here. The cell gets its original value back and is reselected so the
+' user sees which field was rejected.
+validationErrorCheck:
+        If UCase(errorMessage) <> "" Then
+            Select Case UCase(errorMessage)
+                Case "BLANK"
+                    MsgBox("Invalid value in field: " & dgvStudy.Columns(e.ColumnIndex).HeaderText & vbCr & vbCr & _
+                          "This field cannot be left blank.")
+                Case "DISTANCE"
+                    MsgBox("Invalid value in field: " & dgvStudy.Columns(e.ColumnIndex).HeaderText & vbCr & vbCr & _
+                          "Total Distance must be: " & vbCr & _
+                          "- Less than the Total Distance of the next event" & vbCr & _
+                          "- Greater than the Total Distance of the previous event")
+                Case "NUMBER"
+                    MsgBox("Invalid value in field: " & dgvStudy.Columns(e.ColumnIndex).HeaderText & vbCr & vbCr & _
+                          "Value must be greater than or equal to 0 and less than 99999999.")
+                Case Else
+                    MsgBox("Invalid value in field: " & dgvStudy.Columns(e.ColumnIndex).HeaderText)
+            End Select
+
+            dgvStudy.Item(e.ColumnIndex, e.RowIndex).Value = originalCellValue
+            dgvStudy.Item(e.ColumnIndex, e.RowIndex).Selected = True
+        Else
+
+            ' Only a real change marks the study as unsaved.
+            If dgvStudy.Item(e.ColumnIndex, e.RowIndex).Value <> originalCellValue Then
+                needsToBeSaved = True
+            End If
+
+            studyDataTable.Rows(eventNum).Item(e.ColumnIndex) = dgvStudy.Item(e.ColumnIndex, e.RowIndex).Value
+            ' AcceptChanges clears the row state, so the table does not track edits;
+            ' needsToBeSaved is the only dirty flag.
+            studyDataTable.AcceptChanges()
+
+        End If
+    End Sub
+
+    ''' <summary>
+    ''' True only for three numeric parts split by exactly two colons, e.g. "12:05:30". Ranges are
+    ''' not checked, so "25:99:99" passes.
+    ''' </summary>
+    Private Function validateTime(ByVal time As String, ByVal rowNumber As Integer) As Boolean
+        'NOT CHECKING TO SEE IF NEW TIME IS GREATER THAN PREVIOUS EVENT TIME OR LESS THAN NEXT EVENT TIME.
+        Dim i As Short
+        Dim numColons As Short
+        Dim colonLoc(1) As Short
+        Dim hours As String, minutes As String, seconds As String
+        numColons = 0
+
+
+        For i = 1 To Len(time)
+            ' The scan stops once two colons are found, so in "1:2:3:4" the seconds part is "3:4",
+            ' which fails IsNumeric.
+            If numColons > 1 Then Exit For
+            If Mid(time, i, 1) = ":" Then colonLoc(numColons) = i : numColons = numColons + 1
+        Next
+
+        If Not numColons <> 2 Then
+            hours = Microsoft.VisualBasic.Left(time, colonLoc(0) - 1)
+            minutes = Mid(time, colonLoc(0) + 1, colonLoc(1) - 1 - colonLoc(0))
+            seconds = Mid(time, colonLoc(1) + 1, Len(time) - colonLoc(1))
+
+            If IsNumeric(hours) Then
+                validateTime = True
+                If IsNumeric(minutes) Then
+                    validateTime = True
+                    If IsNumeric(seconds) Then
+                        validateTime = True
+                    Else
+                        validateTime = False
+                    End If
+                Else
+                    validateTime = False
+                End If
+            Else
+                validateTime = False
+            End If
+
+        Else
+            validateTime = False
+        End If
+    End Function
+
+    Private Sub DataGridView_CellEnter(ByVal sender As Object, ByVal e As System.Windows.Forms.DataGridViewCellEventArgs)
+    End Sub
+
+    Private Sub DataGridView_CellMouseDown(ByVal sender As Object, ByVal e As System.Windows.Forms.DataGridViewCellMouseEventArgs)
+    End Sub
+
+    Private Sub DataGridView_Resize(ByVal sender As Object, ByVal e As System.EventArgs)
+    End Sub
+
+#End Region
+
+
+#Region "Utility subs and functions"
+
+    ''' <summary>
+    ''' Returns an empty string when nothing needs saving. Otherwise it returns the user's answer,
+    ''' or the save dialog's result if one was shown, so callers can detect Cancel.
+    ''' </summary>
+    Private Function checkIfNeedsToBeSaved() As String
+        Dim answer As String = ""
+        Dim retval As String = ""
+        If needsToBeSaved Then
+
+            answer = MsgBox("Save changes?", MsgBoxStyle.YesNoCancel)
+
+            Select Case answer
+                Case vbYes
+                    ' With no source path, e.g. a merged study, the user is asked where to save.
+                    If fileOpenedFrom = "" Then
+                        SaveFileDialog.Filter = "RACPro Files (*.rac)|*.rac|All files (*.*)|*.*"
+                        SaveFileDialog.FileName = Path.GetFileNameWithoutExtension(fileOpenedFrom)
+                        ' The dialog result replaces the Yes answer, so a cancelled dialog is
+                        ' returned as Cancel.
+                        answer = SaveFileDialog.ShowDialog()
+                        If answer <> vbCancel Then
+                            Dim studyFilePath As String = SaveFileDialog.FileName
+
+                            saveNewRacFormat(studyFilePath, False, -1)
+                        End If
+                    Else
+                        saveNewRacFormat(fileOpenedFrom, False, -1)
+
+                    End If
+
+                Case vbNo
+                    ' Do nothing
+                Case Else
+            End Select
+            retval = answer
+        End If
+        Return retval
+    End Function
+
+    ''' <summary>
+    ''' A name starting with "*" loads a scheme embedded in the entry assembly; any other name is
+    ''' matched against external scheme files.
+    ''' </summary>
+    Private Sub getSchemeDescriptionsV2(ByVal schemeName As String)
+
+        Dim i As Short
+        Dim schActive As String = ""
+        Dim newRacSchemePath As modNewRacDeclares.schemePathAndName
+
+        If Microsoft.VisualBasic.Left(schemeName, 1) = "*" Then
+            Select Case UCase(schemeName)
+                Case Is = "*DEFAULT"
+                    schActive = ".Presets.scm2"
+                Case Is = "*DEFAULT WITH ICONS"
+                    schActive = ".Presets with Google Icons.scm2"
+                Case Else
+                    ' The leading "*" is dropped: "*Highway" loads the resource AppName &
+                    ' ".Highway.scm2".
+                    schActive = "." & Mid(schemeName, 2, Len(schemeName)) & ".scm2"
+            End Select
+            Dim assem As System.Reflection.Assembly = System.Reflection.Assembly.GetEntryAssembly()
+            Dim AppName As String = assem.GetName().Name.ToString()
+            Dim myStream As Stream = assem.GetManifestResourceStream(AppName & schActive)
+            Dim binaryReader As New BinaryReader(myStream)
+
+            scmHeader.appVersion = binaryReader.ReadString
+            scmHeader.SchemeName = binaryReader.ReadString
+            scmHeader.schemeDescription = binaryReader.ReadString
+            scmHeader.NumberOfEvents = binaryReader.ReadInt16
+
+            ReDim scmEvents.eventNumber(scmHeader.NumberOfEvents)
+            ReDim scmEvents.eventDesc(scmHeader.NumberOfEvents)
+            ReDim scmEvents.eventIcon(scmHeader.NumberOfEvents)
+
+            ' Reads NumberOfEvents + 1 records (indices 0 through NumberOfEvents); the scheme
+            ' layout must agree.
+            For i = 0 To scmHeader.NumberOfEvents
+                scmEvents.eventNumber(i) = binaryReader.ReadInt16
+                scmEvents.eventDesc(i) = binaryReader.ReadString
+                scmEvents.eventIcon(i) = binaryReader.ReadString
+            Next
+
+            binaryReader.Close()
+        Else
+
+            ' The scheme list is fetched once and cached for the life of the form.
+            If schemesTest Is Nothing Then
+                schemesTest = getSchemes()
+            End If
+
+            For Each newRacSchemePath In schemesTest
+                ' Only external entries are matched, by exact case-sensitive name. If none match,
+                ' schActive has no .scm2 extension and the invalid-type message is shown.
+                If Not newRacSchemePath.isEmbedded Then
+                    If schemeName = newRacSchemePath.name Then
+                        schActive = newRacSchemePath.path
+                        Exit For
+                    End If
+                End If
+            Next
+
+            Select Case Path.GetExtension(schActive)
+                Case Is = ".scm2"
+
+                    Dim binaryReader As New BinaryReader(File.Open(schActive, FileMode.Open, FileAccess.Read)) 'read scheme file.  
+
+                    scmHeader.appVersion = binaryReader.ReadString
+                    scmHeader.SchemeName = binaryReader.ReadString
+                    scmHeader.schemeDescription = binaryReader.ReadString
+                    scmHeader.NumberOfEvents = binaryReader.ReadInt16
+
+                    ReDim scmEvents.eventNumber(scmHeader.NumberOfEvents)
+                    ReDim scmEvents.eventDesc(scmHeader.NumberOfEvents)
+                    ReDim scmEvents.eventIcon(scmHeader.NumberOfEvents)
+
+                    For i = 0 To scmHeader.NumberOfEvents
+                        scmEvents.eventNumber(i) = binaryReader.ReadInt16
+                        scmEvents.eventDesc(i) = binaryReader.ReadString
+                        scmEvents.eventIcon(i) = binaryReader.ReadString
+                    Next
+
+                    binaryReader.Close()
+
+                Case Else
+                    MsgBox("Invalid file type.")
+            End Select
+
+        End If
+
+    End Sub
+
+
+#End Region
+
+End Class
