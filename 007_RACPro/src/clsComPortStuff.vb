@@ -40,7 +40,7 @@ Public Class clsComPortStuff
 
     ''' <summary>
     ''' Keeps the text before the first space, e.g. "COM12 - USB" gives "COM12". With justNumber it
-    ''' drops the first three characters, giving "12".
+    ''' keeps the digits the name ends with, giving "12" (and "0" for Mono's /dev/ttyS0).
     ''' </summary>
     Friend Function parsePortName(ByVal detailedName As String, Optional ByVal justNumber As Boolean = False) As String
         Dim x As Byte
@@ -53,8 +53,7 @@ Public Class clsComPortStuff
         If justNumber = False Then
             parsePortName = detailedName
         Else
-            detailedName = Right(detailedName, Len(detailedName) - 3)
-            parsePortName = detailedName
+            parsePortName = System.Text.RegularExpressions.Regex.Match(detailedName, "\d*$").Value
         End If
     End Function
 

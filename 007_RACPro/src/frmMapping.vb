@@ -37,10 +37,10 @@ Public Class frmMapping
         Try
             ' If the North America map can't be created, Europe is tried next. If both fail, setup
             ' stops here, leaving objMap unset and the style list empty.
-            AxMappointControl1.NewMap(GeoMapRegion.geoMapRegionNorthAmerica)
+            AxMappointControl1.NewMap(GeoMapRegion.geoMapNorthAmerica)
         Catch ex As Exception
             Try
-                AxMappointControl1.NewMap(GeoMapRegion.geoMapRegionEurope)
+                AxMappointControl1.NewMap(GeoMapRegion.geoMapEurope)
             Catch exx As Exception
                 Exit Sub
             End Try
@@ -217,7 +217,7 @@ Public Class frmMapping
         If dgrtn = 1 Then
             Me.Cursor = Cursors.WaitCursor
             ' Lets the wait cursor appear before the print call blocks the form.
-            Application.DoEvents()
+            System.Windows.Forms.Application.DoEvents()
             AxMappointControl1.ActivePrinter = PrintDialog1.PrinterSettings.PrinterName
             ' Prints one landscape copy of the visible map area.
             AxMappointControl1.ActiveMap.PrintOut("", "", 1, GeoPrintArea.geoPrintMap, GeoPrintQuality.geoPrintQualityNormal, GeoPrintOrientation.geoPrintLandscape, False, False, False, False)

@@ -20,7 +20,7 @@ Partial Public Class frmStudy
 
         ' VB upper bounds are inclusive, so this gives numberOfFiles + 1 slots: one per input file
         ' plus the merged result.
-        Dim tempSurveyData(arraysize) As SurveyEventData
+        Dim tempSurveyData(arraysize) As modNewRacDeclares.SurveyEventData
         Dim numberEvents(arraysize) As Short
         isMerged = True
 
@@ -187,6 +187,62 @@ Partial Public Class frmStudy
     End Sub
 
     ''' <summary>
+    ''' Blends two .rac studies into one: their events interleaved by total distance, the first
+    ''' file's event first where two totals are equal.
+    ''' </summary>
+    Public Sub openForMergeCOMPACT(ByVal filepath() As String)
+        Dim studies(1) As modNewRacDeclares.SurveyEventData
+        Dim counts(1) As Integer
+        Dim next0, next1 As Integer
+        isMerged = True
+
+        For i As Integer = 0 To 1
+            Using newRacbinaryreader As New BinaryReader(File.Open(filepath(i), FileMode.Open, FileAccess.Read))
+                readNewRacHeader(newRacbinaryreader)
+                counts(i) = newFormatHeader.NumEvents
+                readNewRacEvents(newRacbinaryreader, studies(i), counts(i))
+            End Using
+        Next
+
+        Dim merged As modNewRacDeclares.SurveyEventData
+        resizeEvents(merged, counts(0) + counts(1))
+        With merged
+            For k As Integer = 0 To counts(0) + counts(1) - 1
+                Dim source As Integer
+                Dim n As Integer
+                If next1 >= counts(1) OrElse (next0 < counts(0) AndAlso studies(0).TotalDist(next0) <= studies(1).TotalDist(next1)) Then
+                    source = 0 : n = next0 : next0 += 1
+                Else
+                    source = 1 : n = next1 : next1 += 1
+                End If
+                .EventCode(k) = studies(source).EventCode(n)
+                .EventNum(k) = studies(source).EventNum(n)
+                .Comment(k) = studies(source).Comment(n)
+                .IntervalDist(k) = studies(source).IntervalDist(n)
+                .TotalDist(k) = studies(source).TotalDist(n)
+                .RealTime(k) = studies(source).RealTime(n)
+                .ElapsedTime(k) = studies(source).ElapsedTime(n)
+                .Speed(k) = studies(source).Speed(n)
+                .Latitude(k) = studies(source).Latitude(n)
+                .LatDir(k) = studies(source).LatDir(n)
+                .Longitude(k) = studies(source).Longitude(n)
+                .LongDir(k) = studies(source).LongDir(n)
+                .HDOP(k) = studies(source).HDOP(n)
+                .FixChar(k) = studies(source).FixChar(n)
+                .NumSats(k) = studies(source).NumSats(n)
+            Next
+        End With
+
+        newFormatHeader.SurveyName = "MERGED"
+        newFormatHeader.NumEvents = counts(0) + counts(1)
+        newFormatSurveyData = merged
+
+        displayData(True)
+
+        Me.Show()
+    End Sub
+
+    ''' <summary>
     ''' For id 6001 the position is recorded after the two Int16 tags, i.e. where that field's value
     ''' starts in the stream.
     ''' </summary>
@@ -205,11 +261,11 @@ Partial Public Class frmStudy
     ''' <summary>
     ''' Kept so an invalid edit can be reverted and unchanged values are not flagged as edits.
     ''' </summary>
-    Private Sub DataGridviewStudy_CellBeginEdit(ByVal sender As Object, ByVal e As System.Windows.Forms.DataGridViewCellCancelEventArgs)
+    Private Sub DataGridviewStudy_CellBeginEdit(ByVal sender As Object, ByVal e As System.Windows.Forms.DataGridViewCellCancelEventArgs) Handles dgvStudy.CellBeginEdit
         originalCellValue = dgvStudy.Item(e.ColumnIndex, e.RowIndex).Value
     End Sub
 
-    Private Sub DataGridView_CellEndEdit(ByVal sender As Object, ByVal e As System.Windows.Forms.DataGridViewCellEventArgs)
+    Private Sub DataGridView_CellEndEdit(ByVal sender As Object, ByVal e As System.Windows.Forms.DataGridViewCellEventArgs) Handles dgvStudy.CellEndEdit
         Dim errorMessage As String = ""
 
         ' The ID column is used as the DataTable row index, so IDs must match table row positions
@@ -382,6 +438,97 @@ validationErrorCheck:
         End If
     End Function
 
+    ''' <summary>
+    ''' Recomputes the distances after an Interval or Total Distance edit (in the study's units).
+    ''' A new interval moves this and every following total by the change; a new total must lie
+    ''' between the previous and next totals, and changes this interval and the next. Returns
+    ''' "DISTANCE" for a total out of order, else "".
+    ''' </summary>
+    Private Function editedDistance(ByVal columnIndex As Integer, ByVal rowIndex As Integer, ByVal oldValue As String) As String
+        Dim tableRow As Integer = dgvStudy.Item("ID", rowIndex).Value
+        Dim newFeet As Single = toFeet(dgvStudy.Item(columnIndex, rowIndex).Value)
+        Dim previousTotal As Single = 0
+        If tableRow > 0 Then previousTotal = studyDataTable.Rows(tableRow - 1)("TotalDistRAW")
+
+        If dgvStudy.Columns(columnIndex).Name = "IntDist" Then
+            Dim change As Single = newFeet - studyDataTable.Rows(tableRow)("IntDistRAW")
+            studyDataTable.Rows(tableRow)("IntDistRAW") = newFeet
+            For i As Integer = tableRow To studyDataTable.Rows.Count - 1
+                studyDataTable.Rows(i)("TotalDistRAW") += change
+            Next
+        Else
+            If newFeet < previousTotal OrElse (tableRow < studyDataTable.Rows.Count - 1 AndAlso newFeet > studyDataTable.Rows(tableRow + 1)("TotalDistRAW")) Then
+                Return "DISTANCE"
+            End If
+            studyDataTable.Rows(tableRow)("TotalDistRAW") = newFeet
+            studyDataTable.Rows(tableRow)("IntDistRAW") = newFeet - previousTotal
+            If tableRow < studyDataTable.Rows.Count - 1 Then
+                studyDataTable.Rows(tableRow + 1)("IntDistRAW") = studyDataTable.Rows(tableRow + 1)("TotalDistRAW") - newFeet
+            End If
+        End If
+
+        For i As Integer = tableRow To studyDataTable.Rows.Count - 1
+            studyDataTable.Rows(i)("IntDist") = formatDistance(studyDataTable.Rows(i)("IntDistRAW"), "", "")
+            studyDataTable.Rows(i)("TotalDist") = formatDistance(studyDataTable.Rows(i)("TotalDistRAW"), "", "")
+        Next
+        dgvStudy.Item(columnIndex, rowIndex).Value = studyDataTable.Rows(tableRow)(dgvStudy.Columns(columnIndex).Name)
+        needsToBeSaved = True
+        Return ""
+    End Function
+
+    ''' <summary>
+    ''' A distance typed in the study's units, in feet.
+    ''' </summary>
+    Private Function toFeet(ByVal shownDistance As Double) As Single
+        Select Case newformatLocalPrefs.measurementUnits
+            Case MILES_MPH
+                Return shownDistance / feetToMiles
+            Case KILOMETERS_KPH
+                Return shownDistance / feetToKilometers
+            Case Else
+                Return shownDistance
+        End Select
+    End Function
+
+    ''' <summary>
+    ''' A new DMI clock on one row: its elapsed time becomes the time since the first row's clock
+    ''' (a new first clock moves every row's elapsed time).
+    ''' </summary>
+    Private Sub editedDMIClockSINGLE(ByVal rowIndex As Integer, ByVal oldValue As String)
+        Dim tableRow As Integer = dgvStudy.Item("ID", rowIndex).Value
+        studyDataTable.Rows(tableRow)("DMIClock") = secondsToTime(timeToSeconds(dgvStudy.Item("DMIClock", rowIndex).Value) Mod 86400)
+        Dim firstClock As Integer = timeToSeconds(studyDataTable.Rows(0)("DMIClock"))
+        Dim lastRow As Integer = If(tableRow = 0, studyDataTable.Rows.Count - 1, tableRow)
+        For i As Integer = tableRow To lastRow
+            Dim elapsed As Integer = timeToSeconds(studyDataTable.Rows(i)("DMIClock")) - firstClock
+            studyDataTable.Rows(i)("ElapsedTimeRAW") = elapsed
+            studyDataTable.Rows(i)("ElapsedTime") = secondsToTime(elapsed)
+        Next
+        needsToBeSaved = True
+    End Sub
+
+    ''' <summary>
+    ''' A new elapsed time on one row: its DMI clock becomes the first row's clock plus that time.
+    ''' </summary>
+    Private Sub editedElapsedTimeSINGLE(ByVal rowIndex As Integer, ByVal oldValue As String)
+        Dim tableRow As Integer = dgvStudy.Item("ID", rowIndex).Value
+        Dim elapsed As Integer = timeToSeconds(dgvStudy.Item("ElapsedTime", rowIndex).Value)
+        Dim clock As Integer = (timeToSeconds(studyDataTable.Rows(0)("DMIClock")) + elapsed) Mod 86400
+        studyDataTable.Rows(tableRow)("ElapsedTimeRAW") = elapsed
+        studyDataTable.Rows(tableRow)("ElapsedTime") = secondsToTime(elapsed)
+        studyDataTable.Rows(tableRow)("DMIClock") = secondsToTime(clock)
+        dgvStudy.Item("ElapsedTime", rowIndex).Value = secondsToTime(elapsed)
+        needsToBeSaved = True
+    End Sub
+
+    ''' <summary>
+    ''' "HH:MM:SS" as seconds, hours going past 24: "01:02:05" gives 3725.
+    ''' </summary>
+    Private Function timeToSeconds(ByVal time As String) As Integer
+        Dim parts() As String = Split(time, ":")
+        Return CInt(parts(0)) * 3600 + CInt(parts(1)) * 60 + CInt(parts(2))
+    End Function
+
     Private Sub DataGridView_CellEnter(ByVal sender As Object, ByVal e As System.Windows.Forms.DataGridViewCellEventArgs)
     End Sub
 
@@ -456,7 +603,7 @@ validationErrorCheck:
                     ' ".Highway.scm2".
                     schActive = "." & Mid(schemeName, 2, Len(schemeName)) & ".scm2"
             End Select
-            Dim assem As System.Reflection.Assembly = System.Reflection.Assembly.GetEntryAssembly()
+            Dim assem As System.Reflection.Assembly = System.Reflection.Assembly.GetExecutingAssembly()
             Dim AppName As String = assem.GetName().Name.ToString()
             Dim myStream As Stream = assem.GetManifestResourceStream(AppName & schActive)
             Dim binaryReader As New BinaryReader(myStream)

@@ -11,7 +11,7 @@ Partial Public Class frmStudy
     ''' Writes a self-contained HTML page with one marker per event that has a position, then opens
     ''' it in the default browser.
     ''' </summary>
-    Private Sub drpDwnGoogleMaps_Click(sender As Object, e As EventArgs)
+    Private Sub drpDwnGoogleMaps_Click(sender As Object, e As EventArgs) Handles drpDwnGoogleMaps.Click
         If dgvStudy.RowCount < 0 Then
             MsgBox("No events to map.")
             Exit Sub
@@ -142,7 +142,45 @@ Partial Public Class frmStudy
 
     End Sub
 
-    Private Sub btnMapIt_Click(sender As Object, e As EventArgs)
+    ''' <summary>
+    ''' The KML counterpart of drpDwnGoogleMaps_Click: one placemark per event with a position,
+    ''' with its description, comment and icon, opened with Google Earth where the start found it,
+    ''' else through the file's association.
+    ''' </summary>
+    Private Sub drpDwnGoogleEarth_Click(sender As Object, e As EventArgs) Handles drpDwnGoogleEarth.Click
+        Dim kmlFilePath As String = System.IO.Path.ChangeExtension(System.IO.Path.GetTempFileName(), ".kml")
+        Dim latString As String
+        Dim longString As String
+        Using outputStream As New StreamWriter(kmlFilePath)
+            outputStream.WriteLine("<?xml version=""1.0"" encoding=""UTF-8""?>")
+            outputStream.WriteLine("<kml xmlns=""http://www.opengis.net/kml/2.2"">")
+            outputStream.WriteLine("  <Document>")
+            outputStream.WriteLine("    <name>" & Security.SecurityElement.Escape(newFormatHeader.SurveyName) & "</name>")
+            For counter As Integer = 0 To dgvStudy.Rows.Count - 1
+                latString = formatLat(dgvStudy.Item("LatRAW", counter).Value, "Decimal Degrees", dgvStudy.Item("LatDirRAW", counter).Value)
+                longString = formatLong(dgvStudy.Item("LongRAW", counter).Value, "Decimal Degrees", dgvStudy.Item("LongDirRAW", counter).Value)
+                If latString <> "0" AndAlso longString <> "0" Then
+                    Dim iconPath As String = getEventIconPath(dgvStudy.Item("EventCode", counter).Value)
+                    If iconPath = "" Then iconPath = BLUE_SPHERE
+                    outputStream.WriteLine("    <Placemark>")
+                    outputStream.WriteLine("      <name>" & Security.SecurityElement.Escape(CStr(dgvStudy.Item("EventDesc", counter).Value)) & "</name>")
+                    outputStream.WriteLine("      <description>" & Security.SecurityElement.Escape(CStr(dgvStudy.Item("Comment", counter).Value)) & "</description>")
+                    outputStream.WriteLine("      <Style><IconStyle><Icon><href>" & New Uri(iconPath).AbsoluteUri & "</href></Icon></IconStyle></Style>")
+                    outputStream.WriteLine("      <Point><coordinates>" & Strings.Left(longString, Len(longString) - 1) & "," & Strings.Left(latString, Len(latString) - 1) & ",0</coordinates></Point>")
+                    outputStream.WriteLine("    </Placemark>")
+                End If
+            Next
+            outputStream.WriteLine("  </Document>")
+            outputStream.WriteLine("</kml>")
+        End Using
+        If GOOGLE_EARTH_INSTALLED Then
+            Process.Start(GOOGLE_EARTH_PATH, """" & kmlFilePath & """")
+        Else
+            Process.Start(kmlFilePath)
+        End If
+    End Sub
+
+    Private Sub btnMapIt_Click(sender As Object, e As EventArgs) Handles btnMapIt.Click
         mapIt()
     End Sub
 
@@ -166,7 +204,7 @@ Partial Public Class frmStudy
     ''' Once a second's worth of ticks passes with real-time mode on, this reopens a closed port and
     ''' pauses the study if data stops arriving.
     ''' </summary>
-    Private Sub tmrSerialTimeoutCheck_Tick(sender As Object, e As EventArgs)
+    Private Sub tmrSerialTimeoutCheck_Tick(sender As Object, e As EventArgs) Handles tmrSerialTimeoutCheck.Tick
         If isRealTime Then
             If Not Serial1.IsOpen Then
                 debugLogWrite("Closed port detected")
@@ -222,7 +260,7 @@ Partial Public Class frmStudy
     ''' <summary>
     ''' An empty port selection keeps Start disabled.
     ''' </summary>
-    Private Sub cmbPorts_SelectionChangeCommitted(sender As Object, e As EventArgs)
+    Private Sub cmbPorts_SelectionChangeCommitted(sender As Object, e As EventArgs) Handles cmbPorts.SelectionChangeCommitted
         If cmbPorts.SelectedItem = "" Then
             btnStartPause.Enabled = False
         Else
@@ -234,7 +272,7 @@ Partial Public Class frmStudy
     ''' SerialPort raises this event on a worker thread. Bytes are only appended here and are parsed
     ''' by parseIncomingData. RTDataLastReceived is the time the timeout tick watches.
     ''' </summary>
-    Private Sub Serial1_DataReceived1(sender As Object, e As SerialDataReceivedEventArgs)
+    Private Sub Serial1_DataReceived1(sender As Object, e As SerialDataReceivedEventArgs) Handles Serial1.DataReceived
         Dim inCount As Integer = Serial1.BytesToRead
         Dim inBuffer(inCount - 1) As Byte
         RTDataLastReceived = DateAndTime.Now
@@ -243,7 +281,7 @@ Partial Public Class frmStudy
         debugLogWrite("In: " & bytesToHexString(inBuffer))
     End Sub
 
-    Private Sub PrintToolStripMenuItem1_Click(sender As Object, e As EventArgs)
+    Private Sub PrintToolStripMenuItem1_Click(sender As Object, e As EventArgs) Handles PrintToolStripMenuItem1.Click, PrintToolStripButton.Click
         dgvStudy.EndEdit()
         Dim frmTempPrintSettings As New frmPrintSettings
         frmTempPrintSettings.dgvStudyData = dgvStudy
@@ -268,6 +306,139 @@ Partial Public Class frmStudy
         newformatLocalPrefs.marginLeft = frmTempPrintSettings.txtMarginLeft.Text
         newformatLocalPrefs.marginRight = frmTempPrintSettings.txtMarginRight.Text
         newformatLocalPrefs.columnsToPrint = frmTempPrintSettings.columnsToPrint
+    End Sub
+
+    Private parseThread As Thread
+
+    ''' <summary>
+    ''' Opens Serial1 on the chosen port. Returns "" on success, else why it failed.
+    ''' </summary>
+    Private Function connectToRAC() As String
+        Try
+            If Not Serial1.IsOpen Then
+                Serial1.PortName = portStuff.parsePortName(cmbPorts.Text, False)
+                Serial1.Open()
+            End If
+            Return ""
+        Catch ex As Exception
+            debugLogWrite("Could not open port: " & ex.Message)
+            Return ex.Message
+        End Try
+    End Function
+
+    Private Sub btnRefreshPorts_Click(sender As Object, e As EventArgs) Handles btnRefreshPorts.Click
+        cmbPorts.Items.Clear()
+        cmbPorts.Items.AddRange(portStuff.getDetailedPorts(Nothing))
+        If cmbPorts.Items.Count > 0 Then cmbPorts.SelectedIndex = 0
+        btnStartPause.Enabled = cmbPorts.Items.Count > 0
+    End Sub
+
+    ''' <summary>
+    ''' Start sends START_REAL_TIME (START_REAL_TIME_GPS with GPS), starts parseIncomingData on its
+    ''' thread and the timers; Pause sends STOP_REAL_TIME and keeps the distance so far, so the
+    ''' totals go on from it when the study starts again.
+    ''' </summary>
+    Private Sub btnStartStop_Click(sender As Object, e As EventArgs) Handles btnStartPause.Click
+        If btnStartPause.Text = "Start" Then
+            Dim reason As String = connectToRAC()
+            If reason <> "" Then
+                MsgBox("Could not open " & cmbPorts.Text & "." & vbCr & vbCr & reason)
+                Exit Sub
+            End If
+            RTDataLastReceived = DateAndTime.Now
+            serialWrite(New Byte() {If(rdoWithGPS.Checked, START_REAL_TIME_GPS, START_REAL_TIME)}, 0, 1)
+            If parseThread Is Nothing Then
+                parseThread = New Thread(AddressOf parseIncomingData) With {.IsBackground = True}
+                parseThread.Start()
+            End If
+            grpSensorType.Enabled = False
+            grpCommPort.Enabled = False
+            btnStop.Enabled = True
+            btnRtClearDistance.Enabled = True
+            tmrSerialTimeoutCheck.Start()
+            tmrAutoSave.Start()
+            btnStartPause.Text = "Pause"
+        Else
+            tmrSerialTimeoutCheck.Stop()
+            serialWrite(New Byte() {STOP_REAL_TIME}, 0, 1)
+            If studyDataTable.Rows.Count > 0 Then RTpausedDistance = studyDataTable.Rows(studyDataTable.Rows.Count - 1)("TotalDistRAW")
+            RTpreviousDistance = 0
+            btnStartPause.Text = "Start"
+        End If
+    End Sub
+
+    Private Sub btnStop_Click(sender As Object, e As EventArgs) Handles btnStop.Click
+        tmrSerialTimeoutCheck.Stop()
+        tmrAutoSave.Stop()
+        If Serial1.IsOpen Then
+            serialWrite(New Byte() {STOP_REAL_TIME}, 0, 1)
+            closeSerialPort()
+        End If
+        btnStartPause.Text = "Start"
+        btnRtMarkEvent.Enabled = False
+        btnRtClearDistance.Enabled = False
+        grpSensorType.Enabled = True
+        grpCommPort.Enabled = True
+    End Sub
+
+    ''' <summary>
+    ''' The device answers EVENT_MARK with an event packet, which takes the code and comment typed;
+    ''' the button comes back when that packet is in the grid.
+    ''' </summary>
+    Private Sub btnRtMarkEvent_Click(sender As Object, e As EventArgs) Handles btnRtMarkEvent.Click
+        btnRtMarkEvent.Enabled = False
+        serialWrite(New Byte() {EVENT_MARK}, 0, 1)
+    End Sub
+
+    Private Sub btnRtClearDistance_Click(sender As Object, e As EventArgs) Handles btnRtClearDistance.Click
+        serialWrite(New Byte() {CLEAR_DISTANCE}, 0, 1)
+        RTpreviousDistance = 0
+        RTpausedDistance = 0
+    End Sub
+
+    Private Sub btnClear_Click(sender As Object, e As EventArgs) Handles btnClear.Click
+        clearEventText()
+    End Sub
+
+    Private Sub clearEventText()
+        txtEventCode.Text = ""
+        txtEventComments.Text = ""
+    End Sub
+
+    ''' <summary>
+    ''' Shows the values of one study row in the real-time text boxes.
+    ''' </summary>
+    Private Sub updateRTTextBoxes(newItem As Integer)
+        Dim rtRow As DataRow = studyDataTable.Rows(newItem)
+        txtCurrentDistance.Text = rtRow("TotalDist")
+        txtSpeed.Text = rtRow("Speed")
+        txtTime.Text = rtRow("DMIClock")
+        txtLatitude.Text = rtRow("Latitude")
+        txtLongitude.Text = rtRow("Longitude")
+        txtHDOP.Text = rtRow("HDOP")
+        txtFix.Text = rtRow("Fix")
+    End Sub
+
+    Private Sub refreshDataTable()
+        dgvStudy.Refresh()
+        showTrackingRows()
+        For rowIndex As Integer = dgvStudy.Rows.Count - 1 To 0 Step -1
+            If dgvStudy.Rows(rowIndex).Visible Then
+                dgvStudy.FirstDisplayedScrollingRowIndex = rowIndex
+                Exit For
+            End If
+        Next
+    End Sub
+
+    Private Sub enableMarkEventButtonSub()
+        btnRtMarkEvent.Enabled = True
+    End Sub
+
+    ''' <summary>
+    ''' A real-time study saves itself every realTimeAutosaveInterval once it has a file.
+    ''' </summary>
+    Private Sub tmrAutoSave_Tick(sender As Object, e As EventArgs) Handles tmrAutoSave.Tick
+        If fileOpenedFrom <> "" AndAlso needsToBeSaved Then saveNewRacFormat(fileOpenedFrom, True)
     End Sub
 
     Private Sub serialWrite(dataToWrite() As Byte, dataOffset As Short, dataLength As Short)
@@ -320,7 +491,7 @@ Partial Public Class frmStudy
         Serial1.Close()
     End Sub
 
-    Private Sub MapItToolStripMenuItem1_Click(sender As Object, e As EventArgs)
+    Private Sub MapItToolStripMenuItem1_Click(sender As Object, e As EventArgs) Handles MapItToolStripMenuItem1.Click
         mapIt()
     End Sub
 

@@ -10,6 +10,7 @@ Imports ADODB
 Imports System.Runtime.InteropServices 'For sending compression to WinRAC
 
 Imports System.Math
+Imports System.IO
 Imports System.Xml 'Converted to .NET (for serializing/deserializing objects)
 
 
@@ -241,7 +242,7 @@ Partial Public Class frmStudy
     Private tmpGPS As tmpGPSinfo
 
     Private winRacAppInfo As modWinRacDeclares.appInfo
-    Private winRacPrefs As Preferences
+    Private winRacPrefs As modWinRacDeclares.Preferences
     Private winRacHeader As modWinRacDeclares.SurveyDataHeader
     Private winRacSurveyData As modWinRacDeclares.SurveyEventData
 
@@ -315,5 +316,602 @@ Partial Public Class frmStudy
     ''' so raising it needs no listener check.
     ''' </summary>
     Public Event RowChanged As DataRowChangeEventHandler
+
+#Region "Open and display"
+
+    ''' <summary>
+    ''' Sets up the window: the receive buffer and port helper for real time, the debug log, the
+    ''' autosave interval and the real-time panel, which shows only in a real-time study.
+    ''' </summary>
+    Private Sub frmStudy_Load(ByVal sender As Object, ByVal e As System.EventArgs) Handles MyBase.Load
+        fromCounter = New List(Of Byte)
+        portStuff = New clsComPortStuff
+        debugFilePath = EVROREX_TEMP_PATH & "\RealTimeDebug.txt"
+        GPSLocked = False
+        MenuStrip1.Visible = False
+
+        Select Case progPrefs.realTimeAutosaveInterval
+            Case _30_SEC
+                tmrAutoSave.Interval = 30000
+            Case _5_MIN
+                tmrAutoSave.Interval = 300000
+            Case _10_MIN
+                tmrAutoSave.Interval = 600000
+            Case Else
+                tmrAutoSave.Interval = 60000
+        End Select
+
+        pnlRealTimeControls.Visible = isRealTime
+        grpRealTime.Visible = isRealTime
+        If isRealTime AndAlso studyDataTable Is Nothing Then
+            newformatLocalPrefs.gpsFormat = progPrefs.defaultGpsFormat
+            newformatLocalPrefs.measurementUnits = progPrefs.defaultUnits
+            newformatLocalPrefs.reportHeading = progPrefs.defaultHeading
+            newformatLocalPrefs.marginTop = progPrefs.marginTop
+            newformatLocalPrefs.marginBottom = progPrefs.marginBottom
+            newformatLocalPrefs.marginLeft = progPrefs.marginLeft
+            newformatLocalPrefs.marginRight = progPrefs.marginRight
+            newFormatHeader.StartDate = Now.Date
+            newFormatHeader.startTime = Now
+            fileOpenedFrom = ""
+            displayData(True)
+        End If
+        isFormLoaded = True
+    End Sub
+
+    Private Sub frmStudy_FormClosed(ByVal sender As Object, ByVal e As System.Windows.Forms.FormClosedEventArgs) Handles Me.FormClosed
+        If Me.Text <> "" Then frmMainMDI.m_ChildFormNumber -= 1
+    End Sub
+
+    ''' <summary>
+    ''' Reads a .rac study as openForAppend reads each file, then shows it. With showLoading set, a
+    ''' long study shows frmLoadingData, whose Cancel sets cancelOpen and stops the read.
+    ''' </summary>
+    Public Sub openNewFormatTESTINGcompact(ByVal filepath As String, ByVal showLoading As Boolean)
+        Dim loadingForm As frmLoadingData = Nothing
+
+        fileOpenedFrom = filepath
+        cancelOpen = False
+
+        Using newRacbinaryreader As New BinaryReader(File.Open(filepath, FileMode.Open, FileAccess.Read))
+            Try
+                readNewRacHeader(newRacbinaryreader)
+            Catch ex As InvalidDataException
+                MsgBox(ex.Message)
+                cancelOpen = True
+                Exit Sub
+            End Try
+
+            If showLoading AndAlso newFormatHeader.NumEvents > 15000 Then
+                loadingForm = New frmLoadingData With {.sendingForm = Me}
+                frmMainMDI.Enabled = False
+                loadingForm.Show()
+            End If
+
+            If Not readNewRacEvents(newRacbinaryreader, newFormatSurveyData, newFormatHeader.NumEvents, loadingForm) Then Exit Sub
+        End Using
+
+        If loadingForm IsNot Nothing Then loadingForm.Close()
+        displayData(True)
+    End Sub
+
+    ''' <summary>
+    ''' Reads a .rac file's header up to its first event. Throws InvalidDataException for a
+    ''' file cut short or an event count the file cannot hold; warns of tags this version does
+    ''' not know.
+    ''' </summary>
+    Private Sub readNewRacHeader(ByVal newRacbinaryreader As BinaryReader)
+        openErrors = 0
+        Try
+            newFormatAppInfo = getNewRacFormatAppInfo(newRacbinaryreader)
+            newformatLocalPrefs = getNewRacFormatLocalPrefs(newRacbinaryreader)
+            newFormatHeader = getNewRacformatSurveyDataHeader(newRacbinaryreader)
+            getSurveyDataStart(newRacbinaryreader)
+        Catch ex As EndOfStreamException
+            Throw New InvalidDataException("Invalid RACPro file.")
+        End Try
+
+        If newFormatHeader.NumEvents < 0 OrElse newFormatHeader.NumEvents > newRacbinaryreader.BaseStream.Length - newRacbinaryreader.BaseStream.Position Then
+            Throw New InvalidDataException("The survey file contains an invalid event count.")
+        End If
+
+        If openErrors > 0 Then
+            MsgBox("This file appears to have been created with a newer version of RACPro." & vbCr & vbCr &
+"Visit www.vendor-updates.example to make sure your software is up to date.")
+        End If
+    End Sub
+
+    ''' <summary>
+    ''' Reads count event records in the order saveNewRacFormat writes them. With a loading form
+    ''' shown, returns False once its Cancel is clicked.
+    ''' </summary>
+    Private Function readNewRacEvents(ByVal newRacbinaryreader As BinaryReader, ByRef events As modNewRacDeclares.SurveyEventData, ByVal count As Integer, Optional ByVal loadingForm As frmLoadingData = Nothing) As Boolean
+        resizeEvents(events, count)
+        With events
+            For j As Integer = 0 To count - 1
+                .EventCode(j) = newRacbinaryreader.ReadInt32
+                .Comment(j) = Trim(newRacbinaryreader.ReadString)
+                .IntervalDist(j) = newRacbinaryreader.ReadSingle
+                .TotalDist(j) = newRacbinaryreader.ReadSingle
+                .RealTime(j) = CDate(newRacbinaryreader.ReadString)
+                .ElapsedTime(j) = newRacbinaryreader.ReadInt32
+                .Speed(j) = newRacbinaryreader.ReadInt16
+                .Latitude(j) = newRacbinaryreader.ReadDouble
+                .LatDir(j) = newRacbinaryreader.ReadChar
+                .Longitude(j) = newRacbinaryreader.ReadDouble
+                .LongDir(j) = newRacbinaryreader.ReadChar
+                .HDOP(j) = newRacbinaryreader.ReadSingle
+                .FixChar(j) = newRacbinaryreader.ReadString
+                .NumSats(j) = newRacbinaryreader.ReadInt16
+
+                If loadingForm IsNot Nothing AndAlso j Mod 1000 = 0 Then
+                    System.Windows.Forms.Application.DoEvents()
+                    If cancelOpen Then Return False
+                End If
+            Next
+        End With
+        Return True
+    End Function
+
+    Private Shared Sub resizeEvents(ByRef events As modNewRacDeclares.SurveyEventData, ByVal count As Integer)
+        With events
+            ReDim .EventCode(count - 1)
+            ReDim .EventNum(count - 1)
+            ReDim .Comment(count - 1)
+            ReDim .IntervalDist(count - 1)
+            ReDim .TotalDist(count - 1)
+            ReDim .RealTime(count - 1)
+            ReDim .ElapsedTime(count - 1)
+            ReDim .Speed(count - 1)
+            ReDim .Latitude(count - 1)
+            ReDim .LatDir(count - 1)
+            ReDim .Longitude(count - 1)
+            ReDim .LongDir(count - 1)
+            ReDim .HDOP(count - 1)
+            ReDim .FixChar(count - 1)
+            ReDim .NumSats(count - 1)
+        End With
+    End Sub
+
+    ''' <summary>
+    ''' Loads one count of a device memory dump: an 18-byte header from startOffset, then 36-byte
+    ''' records until FF FF FF FF or stopOffset.
+    ''' </summary>
+    Public Sub openTMPCompact(ByVal filePath As String, ByVal startOffset As Integer, ByVal stopOffset As Integer)
+        Dim record() As Byte
+        Dim firstClock As Integer = -1
+        Dim previousDistance As Integer = 0
+        Dim events As New List(Of Byte())
+
+        fileOpenedFrom = filePath
+
+        Using tBinReader As New BinaryReader(File.Open(filePath, FileMode.Open, FileAccess.Read))
+            tBinReader.BaseStream.Position = startOffset
+            record = tBinReader.ReadBytes(18)
+            With tmpFileHeader
+                .surveyNumber = record(2)
+                .dmiRevision = record(3)
+                .dataEntryLength = record(4)
+                .gpsDefinition = record(5)
+                .dateRecorded = Chr(record(6)) & Chr(record(7)) & "/" & Chr(record(8)) & Chr(record(9)) & "/" & Chr(record(10)) & Chr(record(11))
+                .other = Trim(Chr(record(12)) & Chr(record(13)) & Chr(record(14)) & Chr(record(15)) & Chr(record(16)) & Chr(record(17)))
+            End With
+
+            Do While tBinReader.BaseStream.Position + 36 <= stopOffset
+                record = tBinReader.ReadBytes(36)
+                If record(0) = 255 AndAlso record(1) = 255 AndAlso record(2) = 255 AndAlso record(3) = 255 Then Exit Do
+                events.Add(record)
+            Loop
+        End Using
+
+        resizeEvents(newFormatSurveyData, events.Count)
+        With newFormatSurveyData
+            For i As Integer = 0 To events.Count - 1
+                record = events(i)
+                ' Codes are BCD; BB BB marks a tracking entry.
+                If record(0) = &HBB AndAlso record(1) = &HBB Then
+                    .EventCode(i) = -9
+                Else
+                    .EventCode(i) = CInt(Val(record(0).ToString("X2") & record(1).ToString("X2")))
+                End If
+                .Comment(i) = ""
+                .Speed(i) = record(2)
+                .TotalDist(i) = record(3) * 65536 + record(4) * 256 + record(5)
+                .IntervalDist(i) = .TotalDist(i) - previousDistance
+                previousDistance = .TotalDist(i)
+
+                .RealTime(i) = CDate(record(6).ToString("X2") & ":" & record(7).ToString("X2") & ":" & record(8).ToString("X2"))
+                Dim clockSeconds As Integer = CInt(.RealTime(i).TimeOfDay.TotalSeconds)
+                If firstClock < 0 Then firstClock = clockSeconds
+                .ElapsedTime(i) = clockSeconds - firstClock
+
+                .Latitude(i) = bcdCoordinate(record, 20)
+                .LatDir(i) = Chr(record(25))
+                .Longitude(i) = bcdCoordinate(record, 26)
+                .LongDir(i) = Chr(record(31))
+                .HDOP(i) = 0
+                .FixChar(i) = "0"
+                .NumSats(i) = 0
+            Next
+        End With
+
+        newformatLocalPrefs.reportHeading = progPrefs.defaultHeading
+        newformatLocalPrefs.marginBottom = progPrefs.marginBottom
+        newformatLocalPrefs.marginLeft = progPrefs.marginLeft
+        newformatLocalPrefs.marginRight = progPrefs.marginRight
+        newformatLocalPrefs.marginTop = progPrefs.marginTop
+        newformatLocalPrefs.gpsFormat = progPrefs.defaultGpsFormat
+        newformatLocalPrefs.measurementUnits = progPrefs.defaultUnits
+
+        newFormatAppInfo.appVersion = Application.ProductVersion
+        newFormatHeader.SurveyName = Path.GetFileNameWithoutExtension(filePath) & " - Count " & tmpFileHeader.surveyNumber
+        newFormatHeader.NumEvents = events.Count
+        Date.TryParseExact(tmpFileHeader.dateRecorded, "MM/dd/yy", Globalization.CultureInfo.InvariantCulture, Globalization.DateTimeStyles.None, newFormatHeader.StartDate)
+        newFormatHeader.other = tmpFileHeader.other
+        newFormatHeader.DateModified = Now.Date
+        newFormatHeader.FWVer2 = True
+        If events.Count > 0 Then
+            With newFormatSurveyData
+                newFormatHeader.startTime = .RealTime(0)
+                newFormatHeader.isThereGPS = .Latitude(0) <> 0
+                newFormatHeader.startLatitude.gisDirection = .LatDir(0)
+                newFormatHeader.startLatitude.gisRawGPS = .Latitude(0)
+                newFormatHeader.startLongitude.gisDirection = .LongDir(0)
+                newFormatHeader.startLongitude.gisRawGPS = .Longitude(0)
+                newFormatHeader.endLatitude.gisDirection = .LatDir(events.Count - 1)
+                newFormatHeader.endLatitude.gisRawGPS = .Latitude(events.Count - 1)
+                newFormatHeader.endLongitude.gisDirection = .LongDir(events.Count - 1)
+                newFormatHeader.endLongitude.gisRawGPS = .Longitude(events.Count - 1)
+            End With
+        End If
+
+        displayData(True)
+    End Sub
+
+    ''' <summary>
+    ''' Five BCD bytes read as hex digits with a point after the third: 00 41 23 45 67 gives
+    ''' 4123.4567 (ddmm.mmmm), as the real-time packets are read.
+    ''' </summary>
+    Private Function bcdCoordinate(ByVal record() As Byte, ByVal first As Integer) As Double
+        Dim coordinate As Double
+        Double.TryParse(record(first).ToString("X2") & record(first + 1).ToString("X2") & record(first + 2).ToString("X2") & "." &
+                        record(first + 3).ToString("X2") & record(first + 4).ToString("X2"), Globalization.NumberStyles.Float, Globalization.CultureInfo.InvariantCulture, coordinate)
+        Return coordinate
+    End Function
+
+    ''' <summary>
+    ''' Shows the study. A new study first fills the combos, the header fields and the title and
+    ''' builds studyDataTable from newFormatSurveyData; every call then formats the shown
+    ''' columns from the raw ones and binds the grid.
+    ''' </summary>
+    Private Sub displayData(ByVal newStudy As Boolean)
+        If newStudy Then
+            If cmbUnits.Items.Count = 0 Then
+                cmbUnits.Items.AddRange(New Object() {FEET_MPH, MILES_MPH, KILOMETERS_KPH, FEET_FEET_PER_SECOND})
+                cmbGPS.Items.AddRange(New Object() {DECIMAL_DEGREES, DEGREES_DECIMAL_MINUTES, DEGREES_MINUTES_SECONDS})
+            End If
+            updateOldRacProPreferences(newformatLocalPrefs)
+            If Not cmbUnits.Items.Contains(newformatLocalPrefs.measurementUnits) Then newformatLocalPrefs.measurementUnits = progPrefs.defaultUnits
+            If Not cmbGPS.Items.Contains(newformatLocalPrefs.gpsFormat) Then newformatLocalPrefs.gpsFormat = progPrefs.defaultGpsFormat
+            cmbUnits.SelectedItem = newformatLocalPrefs.measurementUnits
+            cmbGPS.SelectedItem = newformatLocalPrefs.gpsFormat
+
+            cmbSchemes.Items.Clear()
+            If schemesTest Is Nothing Then schemesTest = getSchemes()
+            If schemesTest IsNot Nothing Then
+                For Each scheme As schemePathAndName In schemesTest
+                    cmbSchemes.Items.Add(scheme.name)
+                Next
+            End If
+            If cmbSchemes.Items.Contains(progPrefs.defaultScheme) Then
+                cmbSchemes.SelectedItem = progPrefs.defaultScheme
+            ElseIf cmbSchemes.Items.Count > 0 Then
+                cmbSchemes.SelectedIndex = 0
+            End If
+            getSchemeDescriptionsV2(cmbSchemes.Text)
+            cmbDefine0Event.Items.Clear()
+            If scmEvents.eventDesc IsNot Nothing Then cmbDefine0Event.Items.AddRange(scmEvents.eventDesc)
+
+            txtSurveyName.Text = newFormatHeader.SurveyName
+            txtOther.Text = newFormatHeader.other
+            If newFormatHeader.StartDate > DateTimePicker.MinimumDateTime Then dtDate.Value = newFormatHeader.StartDate
+            If newFormatHeader.startTime > DateTimePicker.MinimumDateTime Then dtTime.Value = newFormatHeader.startTime
+            txtStartLocation.Text = newFormatHeader.startLocation
+            txtEndLocation.Text = newFormatHeader.endLocation
+            txtNotes.Text = newFormatHeader.Notes
+
+            If Me.Text = "" Then frmMainMDI.m_ChildFormNumber += 1
+            Me.Text = frmMainMDI.m_ChildFormNumber & " - " & fileOpenedFrom
+
+            studyDataTable = New DataTable("Study")
+            With studyDataTable.Columns
+                .Add("ID", GetType(Integer))
+                .Add("EventNum", GetType(Integer))
+                .Add("EventCode", GetType(String))
+                .Add("EventDesc", GetType(String))
+                .Add("EventIcon", GetType(Image))
+                .Add("Comment", GetType(String))
+                .Add("IntDistRAW", GetType(Single))
+                .Add("IntDist", GetType(String))
+                .Add("TotalDistRAW", GetType(Single))
+                .Add("TotalDist", GetType(String))
+                .Add("DMIClock", GetType(String))
+                .Add("ElapsedTimeRAW", GetType(Integer))
+                .Add("ElapsedTime", GetType(String))
+                .Add("SpeedRAW", GetType(Short))
+                .Add("Speed", GetType(String))
+                .Add("LatRAW", GetType(Double))
+                .Add("Latitude", GetType(String))
+                .Add("LatDirRAW", GetType(String))
+                .Add("LongRAW", GetType(Double))
+                .Add("Longitude", GetType(String))
+                .Add("LongDirRAW", GetType(String))
+                .Add("HDOP", GetType(Single))
+                .Add("Fix", GetType(String))
+                .Add("Sats", GetType(Short))
+            End With
+
+            With newFormatSurveyData
+                For i As Integer = 0 To newFormatHeader.NumEvents - 1
+                    Dim row As DataRow = studyDataTable.NewRow
+                    row("ID") = i
+                    row("EventNum") = i + 1
+                    row("EventCode") = .EventCode(i)
+                    row("Comment") = .Comment(i)
+                    row("IntDistRAW") = .IntervalDist(i)
+                    row("TotalDistRAW") = .TotalDist(i)
+                    row("DMIClock") = Format(.RealTime(i), "HH:mm:ss")
+                    row("ElapsedTimeRAW") = .ElapsedTime(i)
+                    row("ElapsedTime") = secondsToTime(.ElapsedTime(i))
+                    row("SpeedRAW") = .Speed(i)
+                    row("LatRAW") = .Latitude(i)
+                    row("LatDirRAW") = .LatDir(i)
+                    row("LongRAW") = .Longitude(i)
+                    row("LongDirRAW") = .LongDir(i)
+                    row("HDOP") = .HDOP(i)
+                    row("Fix") = .FixChar(i)
+                    row("Sats") = .NumSats(i)
+                    studyDataTable.Rows.Add(row)
+                Next
+            End With
+        End If
+
+        ' The shown columns follow the raw ones in the study's scheme, units and GPS format.
+        For Each row As DataRow In studyDataTable.Rows
+            If CStr(row("EventCode")) = "0" AndAlso cmbDefine0Event.SelectedIndex <> -1 Then
+                row("EventDesc") = scmEvents.eventDesc(cmbDefine0Event.SelectedIndex)
+            Else
+                row("EventDesc") = getEventDesc(row("EventCode"))
+            End If
+            row("EventIcon") = eventIconImage(row("EventCode"))
+            row("IntDist") = formatDistance(row("IntDistRAW"), "", "")
+            row("TotalDist") = formatDistance(row("TotalDistRAW"), "", "")
+            row("Speed") = formatSpeed(row("SpeedRAW"))
+            row("Latitude") = formatLat(row("LatRAW"), newformatLocalPrefs.gpsFormat, row("LatDirRAW"))
+            row("Longitude") = formatLong(row("LongRAW"), newformatLocalPrefs.gpsFormat, row("LongDirRAW"))
+        Next
+        studyDataTable.AcceptChanges()
+
+        dgvStudy.DataSource = studyDataTable
+        updateStatusBar()
+    End Sub
+
+    ''' <summary>
+    ''' The grid's column titles: those the study window names, else the column's own name.
+    ''' </summary>
+    Private Function getColumnHeader(ByVal columnName As String) As String
+        Select Case columnName
+            Case "EventNum"
+                Return "Event #"
+            Case "EventCode"
+                Return "Event Code"
+            Case "EventDesc"
+                Return "Event Description"
+            Case "EventIcon"
+                Return "Icon"
+            Case "IntDist"
+                Return "Interval Distance"
+            Case "TotalDist"
+                Return "Total Distance"
+            Case "DMIClock"
+                Return "DMI Clock"
+            Case "ElapsedTime"
+                Return "Elapsed Time"
+        End Select
+        Return columnName
+    End Function
+
+    ''' <summary>
+    ''' Tracking entries (code -9) show only while Show Tracking Events is checked.
+    ''' </summary>
+    Private Sub showTrackingRows()
+        Dim manager As CurrencyManager = CType(BindingContext(dgvStudy.DataSource), CurrencyManager)
+        manager.SuspendBinding()
+        For Each gridRow As DataGridViewRow In dgvStudy.Rows
+            gridRow.Visible = chkShowGPSEvents.Checked OrElse CStr(gridRow.Cells("EventCode").Value) <> "-9"
+        Next
+        manager.ResumeBinding()
+    End Sub
+
+    ''' <summary>
+    ''' The grid makes its columns and rows anew whenever its binding resets (first shown, a new
+    ''' table): RAW columns show only with SHOW_RAW_COLUMNS, in the order the preferences give.
+    ''' </summary>
+    Private Sub dgvStudy_DataBindingComplete(ByVal sender As Object, ByVal e As System.Windows.Forms.DataGridViewBindingCompleteEventArgs) Handles dgvStudy.DataBindingComplete
+        For Each column As DataGridViewColumn In dgvStudy.Columns
+            column.Visible = SHOW_RAW_COLUMNS OrElse Not column.Name.EndsWith("RAW")
+            column.HeaderText = getColumnHeader(column.Name)
+        Next
+        dgvStudy.Columns("ID").Visible = False
+        dgvStudy.Columns("EventNum").DisplayIndex = progPrefs.eventNumberPosition
+        dgvStudy.Columns("EventCode").DisplayIndex = progPrefs.eventCodePosition
+        dgvStudy.Columns("EventDesc").DisplayIndex = progPrefs.eventDescPosition
+        dgvStudy.Columns("Comment").DisplayIndex = progPrefs.commentPosition
+        dgvStudy.Columns("IntDist").DisplayIndex = progPrefs.intDistPosition
+        dgvStudy.Columns("TotalDist").DisplayIndex = progPrefs.totalDistPosition
+        dgvStudy.Columns("DMIClock").DisplayIndex = progPrefs.DMIClockPosition
+        dgvStudy.Columns("ElapsedTime").DisplayIndex = progPrefs.elapsedTimePosition
+        dgvStudy.Columns("Speed").DisplayIndex = progPrefs.speedPosition
+        dgvStudy.Columns("Latitude").DisplayIndex = progPrefs.latitudePosition
+        dgvStudy.Columns("Longitude").DisplayIndex = progPrefs.longitudePosition
+        dgvStudy.Columns("HDOP").DisplayIndex = progPrefs.HDOPPosition
+        dgvStudy.Columns("Fix").DisplayIndex = progPrefs.fixPosition
+        dgvStudy.Columns("Sats").DisplayIndex = progPrefs.satsPosition
+        dgvStudy.Columns("EventNum").ReadOnly = True
+        dgvStudy.Columns("EventDesc").ReadOnly = True
+        dgvStudy.Columns("EventIcon").ReadOnly = True
+
+        showTrackingRows()
+    End Sub
+
+    Private Sub chkShowGPSEvents_CheckedChanged(ByVal sender As Object, ByVal e As System.EventArgs) Handles chkShowGPSEvents.CheckedChanged
+        If studyDataTable IsNot Nothing Then showTrackingRows()
+    End Sub
+
+    ''' <summary>
+    ''' The description the current scheme gives an event code; "" for a code it does not hold.
+    ''' </summary>
+    Private Function getEventDesc(ByVal eventCode As String) As String
+        If scmEvents.eventNumber IsNot Nothing AndAlso IsNumeric(eventCode) Then
+            For i As Integer = 0 To scmEvents.eventNumber.Length - 1
+                If scmEvents.eventNumber(i) = CInt(eventCode) Then Return scmEvents.eventDesc(i)
+            Next
+        End If
+        Return ""
+    End Function
+
+    ''' <summary>
+    ''' The icon file the temp folder holds for an event code, or "" where it holds none.
+    ''' </summary>
+    Private Function getEventIconPath(ByVal eventCode As String) As String
+        Dim iconPath As String = EVROREX_TEMP_PATH & "\" & eventCode & ".ico"
+        If File.Exists(iconPath) Then Return iconPath
+        Return ""
+    End Function
+
+    Private Function eventIconImage(ByVal eventCode As String) As Image
+        Dim iconPath As String = getEventIconPath(eventCode)
+        If iconPath = "" Then Return Nothing
+        Using eventIcon As New Icon(iconPath)
+            Return eventIcon.ToBitmap()
+        End Using
+    End Function
+
+    ''' <summary>
+    ''' A distance in feet in the study's units (or the units given): whole feet, or miles and
+    ''' kilometres to three places, unless a number format is given.
+    ''' </summary>
+    Private Function formatDistance(ByVal feet As Double, ByVal units As String, ByVal numberFormat As String) As String
+        If units = "" Then units = newformatLocalPrefs.measurementUnits
+        Select Case units
+            Case MILES_MPH
+                Return Format(feet * feetToMiles, If(numberFormat = "", "0.000", numberFormat))
+            Case KILOMETERS_KPH
+                Return Format(feet * feetToKilometers, If(numberFormat = "", "0.000", numberFormat))
+            Case Else
+                Return Format(feet, If(numberFormat = "", "0", numberFormat))
+        End Select
+    End Function
+
+    ''' <summary>
+    ''' The device's speed (feet per second) in the study's units.
+    ''' </summary>
+    Private Function formatSpeed(ByVal rawSpeed As Double) As String
+        Select Case newformatLocalPrefs.measurementUnits
+            Case FEET_FEET_PER_SECOND, OLD_FEET_FEET_PER_SECOND
+                Return Format(rawSpeed, "0")
+            Case KILOMETERS_KPH
+                Return Format(rawSpeed * toKPH, "0")
+            Case Else
+                Return Format(rawSpeed * toMPH, "0")
+        End Select
+    End Function
+
+    ''' <summary>
+    ''' Seconds as "HH:MM:SS", hours going past 24: 3725 gives "01:02:05".
+    ''' </summary>
+    Private Function secondsToTime(ByVal seconds As Integer) As String
+        Return (seconds \ 3600).ToString("00") & ":" & ((seconds Mod 3600) \ 60).ToString("00") & ":" & (seconds Mod 60).ToString("00")
+    End Function
+
+#End Region
+
+#Region "Menus"
+
+    ''' <summary>
+    ''' File › Export › Access and Excel hand this study to frmExport.
+    ''' </summary>
+    Private Sub AccessToolStripMenuItem1_Click(ByVal sender As Object, ByVal e As System.EventArgs) Handles AccessToolStripMenuItem1.Click
+        exportStudy(FILE_FORMAT.ACCESS_MDB)
+    End Sub
+
+    Private Sub ExcelToolStripMenuItem1_Click(ByVal sender As Object, ByVal e As System.EventArgs) Handles ExcelToolStripMenuItem1.Click
+        exportStudy(FILE_FORMAT.EXCEL_XLS)
+    End Sub
+
+    Private Sub exportStudy(ByVal exportType As Byte)
+        dgvStudy.EndEdit()
+        frmExport.studyForm = {Me}
+        frmExport.exportType = exportType
+        frmExport.ShowDialog()
+    End Sub
+
+    ''' <summary>
+    ''' Save writes the .rac the study came from; a study from any other file (or none) is saved
+    ''' as a new .rac.
+    ''' </summary>
+    Private Sub SaveToolStripMenuItem1_Click(ByVal sender As Object, ByVal e As System.EventArgs) Handles SaveToolStripMenuItem1.Click, SaveToolStripButton.Click
+        dgvStudy.EndEdit()
+        If LCase(Path.GetExtension(fileOpenedFrom)) = PROGRAM_EXTENSION Then
+            saveNewRacFormat(fileOpenedFrom)
+        Else
+            saveAsNewRacFormat()
+        End If
+    End Sub
+
+    Private Sub SaveAsToolStripMenuItem1_Click(ByVal sender As Object, ByVal e As System.EventArgs) Handles SaveAsToolStripMenuItem1.Click
+        saveAsNewRacFormat()
+    End Sub
+
+    Private Sub CloseToolStripMenuItem_Click(ByVal sender As Object, ByVal e As System.EventArgs) Handles CloseToolStripMenuItem.Click
+        Me.Close()
+    End Sub
+
+    ''' <summary>
+    ''' A changed study asks to be saved first; Cancel keeps it open.
+    ''' </summary>
+    Private Sub frmStudy_FormClosing(ByVal sender As Object, ByVal e As System.Windows.Forms.FormClosingEventArgs) Handles Me.FormClosing
+        If checkIfNeedsToBeSaved() = CStr(vbCancel) Then e.Cancel = True
+    End Sub
+
+    ''' <summary>
+    ''' Format › Units and GPS Format pick the same choices as the two combos.
+    ''' </summary>
+    Private Sub UnitsMenuItem_Click(ByVal sender As Object, ByVal e As System.EventArgs) Handles FeetMPHToolStripMenuItem1.Click, MilesMPHToolStripMenuItem1.Click, KilometersKPHToolStripMenuItem1.Click, FeetFeetPerSecondToolStripMenuItem1.Click
+        Dim units() As String = {FEET_MPH, MILES_MPH, KILOMETERS_KPH, FEET_FEET_PER_SECOND}
+        cmbUnits.SelectedItem = units(UnitsToolStripMenuItem1.DropDownItems.IndexOf(sender))
+        cmbUnits_SelectionChangeCommitted(cmbUnits, e)
+    End Sub
+
+    Private Sub GPSFormatMenuItem_Click(ByVal sender As Object, ByVal e As System.EventArgs) Handles DecimalDegreesToolStripMenuItem1.Click, DegreesDecimalMinutesToolStripMenuItem1.Click, DegreesMinutesSecondsToolStripMenuItem1.Click
+        cmbGPS.SelectedIndex = GPSFormatToolStripMenuItem1.DropDownItems.IndexOf(sender)
+        cmbGPS_SelectionChangeCommitted(cmbGPS, e)
+    End Sub
+
+    Private Sub cmbUnits_SelectionChangeCommitted(ByVal sender As Object, ByVal e As System.EventArgs) Handles cmbUnits.SelectionChangeCommitted
+        If newformatLocalPrefs.measurementUnits = cmbUnits.Text Then Exit Sub
+        newformatLocalPrefs.measurementUnits = cmbUnits.Text
+        needsToBeSaved = True
+        displayData(False)
+    End Sub
+
+    Private Sub cmbGPS_SelectionChangeCommitted(ByVal sender As Object, ByVal e As System.EventArgs) Handles cmbGPS.SelectionChangeCommitted
+        If newformatLocalPrefs.gpsFormat = cmbGPS.Text Then Exit Sub
+        newformatLocalPrefs.gpsFormat = cmbGPS.Text
+        needsToBeSaved = True
+        displayData(False)
+    End Sub
+
+#End Region
 
 End Class

@@ -207,4 +207,9 @@ Module modGlobals
     Friend Const EXCEL_EXPORT As Integer = 1
     Friend Const CSV_EXPORT As Integer = 2
 
+    Friend Enum FILE_FORMAT As Byte
+        ACCESS_MDB = ACCESS_EXPORT
+        EXCEL_XLS = EXCEL_EXPORT
+    End Enum
+
 End Module

@@ -170,13 +170,14 @@ Module modModule1
     '= latitude and longitude can be grouped in one place.  Right now
     '= It contains code for all of the options we are using.
     '===================================================================
-    Private Function formatLat(ByVal lat As Double) As String
+    Friend Function formatLat(ByVal lat As Double, Optional ByVal gpsFormat As String = "", Optional ByVal direction As String = "") As String
         Dim decpos As Short        ' storage           position of decimal in a string
         Dim degrees As String
         Dim decMinutes As String
         Dim secMinutes As String
-        Dim numFormat As Short = 2
+        Dim numFormat As Short = gpsFormatNumber(gpsFormat, 2)
         Dim retStr As String = ""
+        If lat = 0 Then Return "0"
 
         Select Case numFormat
             Case 0
@@ -243,20 +244,49 @@ Module modModule1
                     retStr = degrees & Chr(176S) & " " & decMinutes & "' " & secMinutes
                 End If
         End Select
-        formatLat = retStr
+        formatLat = withDirection(retStr, numFormat, direction, "S")
     End Function
 
     ''' <summary>
-    ''' Same scheme as formatLat: 12345.6789 yields "123° 45.6789'". numFormat is fixed at 1, so
-    ''' only the degrees and decimal minutes branch runs.
+    ''' The format number of a GPS format name, old or new: 0 decimal degrees, 1 degrees and
+    ''' decimal minutes, 2 degrees, minutes and seconds.
     ''' </summary>
-    Private Function formatLong(ByVal longitude As Double) As String
+    Private Function gpsFormatNumber(ByVal gpsFormat As String, ByVal defaultFormat As Short) As Short
+        Select Case gpsFormat
+            Case DECIMAL_DEGREES
+                Return 0
+            Case DEGREES_DECIMAL_MINUTES, OLD_DEGREES_DECIMAL_MINUTES
+                Return 1
+            Case DEGREES_MINUTES_SECONDS, OLD_DEGREES_MINUTES_SECONDS
+                Return 2
+        End Select
+        Return defaultFormat
+    End Function
+
+    ''' <summary>
+    ''' Decimal degrees are signed (negative to the south or west); the other formats end with the
+    ''' direction letter.
+    ''' </summary>
+    Private Function withDirection(ByVal formatted As String, ByVal numFormat As Short, ByVal direction As String, ByVal negativeDirection As String) As String
+        If numFormat = 0 Then
+            If UCase(direction) = negativeDirection Then Return "-" & formatted
+            Return formatted
+        End If
+        Return Trim(formatted & " " & direction)
+    End Function
+
+    ''' <summary>
+    ''' Same scheme as formatLat: 12345.6789 yields "123° 45.6789'". Without a format name
+    ''' numFormat is 1, the degrees and decimal minutes branch.
+    ''' </summary>
+    Friend Function formatLong(ByVal longitude As Double, Optional ByVal gpsFormat As String = "", Optional ByVal direction As String = "") As String
         Dim decpos As Short        ' storage       position of decimal of string
         Dim degrees As String
         Dim decMinutes As String
         Dim secMinutes As String
-        Dim numFormat As Short = 1
+        Dim numFormat As Short = gpsFormatNumber(gpsFormat, 1)
         Dim retStr As String = ""
+        If longitude = 0 Then Return "0"
 
         Select Case numFormat
             Case 0
@@ -318,7 +348,7 @@ Module modModule1
                 End If
 
         End Select
-        formatLong = retStr
+        formatLong = withDirection(retStr, numFormat, direction, "W")
     End Function
 
     '=========================================
@@ -1569,7 +1599,7 @@ Module modModule1
         xPref.WriteStartElement("RACProSerialNumber", "")
 
         xPref.WriteStartElement("SerialNumber", "")
-        xPref.WriteString(serialNumberInfo.serialNumber)
+        xPref.WriteString(serialNumberInfo.bc)
         xPref.WriteEndElement()                                         'SerialNumber
 
         xPref.WriteEndDocument()
@@ -1666,14 +1696,14 @@ Module modModule1
 
         If tintCheckSum = tintSerialChecksum Then
             'we have good information!
-            serialNumberInfo.serialNumber = serialNumber
+            serialNumberInfo.bc = serialNumber
 
             ' Characters 13 to 16 of the stripped serial are a hex day count for Date.FromOADate:
             ' "9C40" is day 40000.
             serialNumberInfo.expirationDate = Date.FromOADate(CLng("&h" + Microsoft.VisualBasic.Mid(passedSerialNumber, 13, 4)))
             ' Position 21 is counted in the serial as stored, with its dashes, not in the stripped
             ' form. "8" means rental, "9" evaluation, and other digits full licence.
-            Select Case Mid$(serialNumberInfo.serialNumber, 21, 1)
+            Select Case Mid$(serialNumberInfo.bc, 21, 1)
                 Case 8
                     serialNumberInfo.licenseType = "Rental"
                 Case 9
@@ -1702,7 +1732,7 @@ Module modModule1
 
         ' this method does not work under an IDE so because the default schems ar eno longer being passed as resources
         ' into the setup file verify the schemesdirectory has something in it before trying this process
-        Dim exeAsm As Assembly = System.Reflection.Assembly.GetEntryAssembly
+        Dim exeAsm As Assembly = System.Reflection.Assembly.GetExecutingAssembly
         Dim appName As String = exeAsm.GetName.Name.ToString
         Dim dict As DictionaryEntry
         Dim resourceName As String

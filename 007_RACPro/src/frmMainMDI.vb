@@ -1,0 +1,85 @@
+''' <summary>
+''' The MDI parent: every study window opens inside it, and its menus open what nothing else opens.
+''' A study window's MenuStrip1 merges into its menu.
+''' </summary>
+Public Class frmMainMDI
+
+    ''' <summary>
+    ''' The number of study windows open; each study puts it in its title.
+    ''' </summary>
+    Public m_ChildFormNumber As Integer
+
+    Private Sub OpenToolStripMenuItem_Click(ByVal sender As Object, ByVal e As EventArgs) Handles OpenToolStripMenuItem.Click
+        Dim openForm As New frmOpen()
+        openForm.ShowDialog(Me)
+    End Sub
+
+    Private Sub MergeToolStripMenuItem_Click(ByVal sender As Object, ByVal e As EventArgs) Handles MergeToolStripMenuItem.Click
+        Dim mergeForm As New frmOpen(True)
+        mergeForm.ShowDialog(Me)
+    End Sub
+
+    Private Sub DownloadToolStripMenuItem_Click(ByVal sender As Object, ByVal e As EventArgs) Handles DownloadToolStripMenuItem.Click
+        frmDownload.ShowDialog(Me)
+    End Sub
+
+    Private Sub RealTimeStudyToolStripMenuItem_Click(ByVal sender As Object, ByVal e As EventArgs) Handles RealTimeStudyToolStripMenuItem.Click
+        Dim realTimeStudy As New frmStudy With {.isRealTime = True, .MdiParent = Me}
+        realTimeStudy.Show()
+    End Sub
+
+    Private Sub FirmwareUpdateToolStripMenuItem_Click(ByVal sender As Object, ByVal e As EventArgs) Handles FirmwareUpdateToolStripMenuItem.Click
+        frmFirmwareUpdate.ShowDialog(Me)
+    End Sub
+
+    Private Sub CheckForUpdatesToolStripMenuItem_Click(ByVal sender As Object, ByVal e As EventArgs) Handles CheckForUpdatesToolStripMenuItem.Click
+        frmCheckForUpdates.ShowDialog(Me)
+    End Sub
+
+    Private Sub AboutToolStripMenuItem_Click(ByVal sender As Object, ByVal e As EventArgs) Handles AboutToolStripMenuItem.Click
+        frmAbout.ShowDialog(Me)
+    End Sub
+
+    Private Sub ExitToolStripMenuItem_Click(ByVal sender As Object, ByVal e As EventArgs) Handles ExitToolStripMenuItem.Click
+        Me.Close()
+    End Sub
+
+    ''' <summary>
+    ''' The real-time item is offered only when the preferences allow it, and the recent files are
+    ''' listed as they stand when the menu opens.
+    ''' </summary>
+    Private Sub FileMenu_DropDownOpening(ByVal sender As Object, ByVal e As EventArgs) Handles FileMenu.DropDownOpening
+        RealTimeStudyToolStripMenuItem.Visible = progPrefs.allowRealTime
+        RecentFilesToolStripMenuItem.DropDownItems.Clear()
+        For Each recentFile As String In recentFiles
+            If recentFile <> "" Then
+                RecentFilesToolStripMenuItem.DropDownItems.Add(recentFile, Nothing, AddressOf RecentFile_Click)
+            End If
+        Next
+        RecentFilesToolStripMenuItem.Enabled = RecentFilesToolStripMenuItem.DropDownItems.Count > 0
+    End Sub
+
+    Private Sub RecentFile_Click(ByVal sender As Object, ByVal e As EventArgs)
+        clsIoRoutines.openFiles(CType(sender, ToolStripItem).Text)
+    End Sub
+
+    ''' <summary>
+    ''' The MDI client covers the window, so files dropped on it reach the same handlers.
+    ''' </summary>
+    Private Sub frmMainMDI_Load(ByVal sender As Object, ByVal e As EventArgs) Handles MyBase.Load
+        For Each client As MdiClient In Controls.OfType(Of MdiClient)()
+            client.AllowDrop = True
+            AddHandler client.DragEnter, AddressOf frmMainMDI_DragEnter
+            AddHandler client.DragDrop, AddressOf frmMainMDI_DragDrop
+        Next
+    End Sub
+
+    Private Sub frmMainMDI_DragEnter(ByVal sender As Object, ByVal e As DragEventArgs) Handles Me.DragEnter
+        openWithDragEnter(e)
+    End Sub
+
+    Private Sub frmMainMDI_DragDrop(ByVal sender As Object, ByVal e As DragEventArgs) Handles Me.DragDrop
+        openWithDragDrop(e)
+    End Sub
+
+End Class

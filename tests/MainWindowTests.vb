@@ -1,0 +1,43 @@
+Imports RACPro
+
+Public Class MainWindowTests
+
+    <Fact>
+    Public Sub EachMenuItemOpensItsForm()
+        OnUi(
+            Sub()
+                Dim main As frmMainMDI = RACPro.My.MyProject.Forms.frmMainMDI
+                main.Show()
+                Dim opened As New List(Of String)
+                For Each item As ToolStripMenuItem In {main.OpenToolStripMenuItem, main.MergeToolStripMenuItem, main.DownloadToolStripMenuItem,
+                                                       main.FirmwareUpdateToolStripMenuItem, main.CheckForUpdatesToolStripMenuItem, main.AboutToolStripMenuItem}
+                    opened.AddRange(Answering(Sub() item.PerformClick(), DialogResult.Cancel))
+                Next
+                Assert.Equal({"frmOpen", "frmOpen", "frmDownload", "frmFirmwareUpdate", "frmCheckForUpdates", "frmAbout"}, opened.Where(Function(name) name.StartsWith("frm")))
+            End Sub)
+    End Sub
+
+    <Fact>
+    Public Sub RealTimeStudyIsOfferedOnlyWhenAllowed()
+        OnUi(
+            Sub()
+                Dim main As frmMainMDI = RACPro.My.MyProject.Forms.frmMainMDI
+                main.Show()
+                progPrefs.allowRealTime = False
+                main.FileMenu.ShowDropDown()
+                Assert.False(main.RealTimeStudyToolStripMenuItem.Available)
+                main.FileMenu.HideDropDown()
+
+                progPrefs.allowRealTime = True
+                main.FileMenu.ShowDropDown()
+                Assert.True(main.RealTimeStudyToolStripMenuItem.Available)
+                main.RealTimeStudyToolStripMenuItem.PerformClick()
+                main.FileMenu.HideDropDown()
+                Dim study As frmStudy = main.MdiChildren.OfType(Of frmStudy).Last()
+                Assert.True(study.isRealTime)
+                Assert.True(study.pnlRealTimeControls.Visible)
+                study.Close()
+                progPrefs.allowRealTime = False
+            End Sub)
+    End Sub
+End Class
