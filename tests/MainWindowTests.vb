@@ -40,4 +40,27 @@ Public Class MainWindowTests
                 progPrefs.allowRealTime = False
             End Sub)
     End Sub
+
+    <Fact>
+    Public Sub TheActiveStudysMenusMergeIntoTheMainMenu()
+        OnUi(
+            Sub()
+                Dim main As frmMainMDI = RACPro.My.MyProject.Forms.frmMainMDI
+                main.Show()
+                Dim filePath As String = Path.Combine(TempFolder(), "menus.rac")
+                WriteRac(filePath, {New SurveyEvent With {.Code = 1}})
+                Dim first As frmStudy = clsIoRoutines.openFiles(filePath)(0)
+                Dim second As frmStudy = clsIoRoutines.openFiles(filePath)(0)
+                first.Activate()
+                Application.DoEvents()
+
+                Assert.Contains(first.SaveToolStripMenuItem1, main.FileMenu.DropDownItems.Cast(Of ToolStripItem))
+                Assert.DoesNotContain(main.SaveToolStripMenuItem, main.FileMenu.DropDownItems.Cast(Of ToolStripItem))
+                Assert.Contains(first.FormatToolStripMenuItem, main.MenuStrip.Items.Cast(Of ToolStripItem))
+                first.Close()
+                second.Close()
+                Application.DoEvents()
+                Assert.Contains(main.SaveToolStripMenuItem, main.FileMenu.DropDownItems.Cast(Of ToolStripItem))
+            End Sub)
+    End Sub
 End Class

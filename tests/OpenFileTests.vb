@@ -100,4 +100,61 @@ Public Class OpenFileTests
                 opened(0).Close()
             End Sub)
     End Sub
+
+    <Fact>
+    Public Sub OpenDialogListsTheFolderAndOpensTheChosenFile()
+        OnUi(
+            Sub()
+                Dim folder As String = TempFolder()
+                WriteRac(Path.Combine(folder, "a.rac"), {Ev(1, 10, "10:00:00")})
+                WriteRac(Path.Combine(folder, "b.rac"), {Ev(2, 20, "10:00:00"), Ev(3, 30, "10:00:09")})
+                File.WriteAllBytes(Path.Combine(folder, "c.tmp"), TmpDump({New List(Of Byte()) From {TmpRecord(4, 0, 5, 9, 0, 0, 0, "N"c, 0, "W"c)}}))
+                lastOpenDirectory = folder
+                Dim main As frmMainMDI = RACPro.My.MyProject.Forms.frmMainMDI
+                main.Show()
+                Dim openForm As New frmOpen()
+                openForm.Show(main)
+
+                Assert.Equal({"a.rac", "b.rac"}, openForm.dgvFiles.Rows.Cast(Of DataGridViewRow).Select(Function(r) CStr(r.Cells("Filename").Value)).OrderBy(Function(n) n))
+                openForm.cboSelectFileType.SelectedIndex = openForm.cboSelectFileType.Items.Count - 1
+                Assert.Equal(3, openForm.dgvFiles.Rows.Count)
+
+                Dim before As Integer = main.MdiChildren.Length
+                Dim row As DataGridViewRow = openForm.dgvFiles.Rows.Cast(Of DataGridViewRow).First(Function(r) CStr(r.Cells("Filename").Value) = "b.rac")
+                openForm.dgvFiles.ClearSelection()
+                row.Selected = True
+                openForm.btnOpenOrMerge.PerformClick()
+
+                Assert.True(openForm.IsDisposed)
+                Dim study As frmStudy = main.MdiChildren.OfType(Of frmStudy).Last()
+                Assert.Equal(before + 1, main.MdiChildren.Length)
+                Assert.Equal({"2", "3"}, VisibleRows(study, "EventCode"))
+                study.Close()
+            End Sub)
+    End Sub
+
+    <Fact>
+    Public Sub DroppedFilesOpenAndTheRecentListReopensThem()
+        OnUi(
+            Sub()
+                Dim filePath As String = Path.Combine(TempFolder(), "dropped.rac")
+                WriteRac(filePath, {Ev(9, 10, "10:00:00")})
+                Dim main As frmMainMDI = RACPro.My.MyProject.Forms.frmMainMDI
+                main.Show()
+                Dim before As Integer = main.MdiChildren.Length
+
+                openWithDragDrop(New DragEventArgs(New DataObject(DataFormats.FileDrop, New String() {filePath, filePath & ".txt"}), 0, 0, 0, DragDropEffects.All, DragDropEffects.All))
+
+                Assert.Equal(before + 1, main.MdiChildren.Length)
+                main.MdiChildren.Last().Close()
+                main.FileMenu.ShowDropDown()
+                Dim recent As ToolStripItem = main.RecentFilesToolStripMenuItem.DropDownItems(0)
+                main.FileMenu.HideDropDown()
+                Assert.Equal(filePath, recent.Text)
+                recent.PerformClick()
+                Dim study As frmStudy = main.MdiChildren.OfType(Of frmStudy).Last()
+                Assert.Equal({"9"}, VisibleRows(study, "EventCode"))
+                study.Close()
+            End Sub)
+    End Sub
 End Class

@@ -97,19 +97,19 @@ namespace MapPoint
             if( m_SelectionChangeDelegate != null ) m_SelectionChangeDelegate (a,b);
             return;
         }
-        public void BeforeDblClick(int a, int b, int c, int d, ref bool e)
+        public void BeforeDblClick(int a, int b, int c, int d, out bool e)
         {
             // The control's ref flag reaches the handler as an out parameter. The handler cannot
             // read the value the control passed in and must assign one, and whatever it assigns
             // goes back to the control. With no handler set, the flag goes back as it came.
-            if( m_BeforeDblClickDelegate != null ) m_BeforeDblClickDelegate (a,b,c,d,out e);
+            if( m_BeforeDblClickDelegate != null ) m_BeforeDblClickDelegate (a,b,c,d,out e); else e = false;
             return;
         }
-        public void BeforeClick(int a, int b, int c, int d, ref bool e)
+        public void BeforeClick(int a, int b, int c, int d, out bool e)
         {
             // Same as BeforeDblClick: the handler must assign the flag, and its value is returned
             // to the control.
-            if( m_BeforeClickDelegate != null ) m_BeforeClickDelegate (a,b,c,d,out e);
+            if( m_BeforeClickDelegate != null ) m_BeforeClickDelegate (a,b,c,d,out e); else e = false;
             return;
         }
         public void MouseDown(int a, int b, int c, int d)
@@ -1300,7 +1300,7 @@ namespace MapPoint
         /// </summary>
         public void Dispose()
         {
-            Finalize();
+            this.GetType().GetMethod("Finalize", System.Reflection.BindingFlags.Instance | System.Reflection.BindingFlags.NonPublic).Invoke(this, null);
             GC.SuppressFinalize(this);
         }
     }

@@ -63,14 +63,47 @@ Public Class frmMainMDI
         clsIoRoutines.openFiles(CType(sender, ToolStripItem).Text)
     End Sub
 
+    Private placeholders As New List(Of Tuple(Of ToolStripMenuItem, ToolStripItem, Integer))
+
     ''' <summary>
-    ''' The MDI client covers the window, so files dropped on it reach the same handlers.
+    ''' The active study's MenuStrip1 merges in: its File, Edit and View items replace the
+    ''' disabled ones here of the same text. Mono's own re-merge loses a replaced item, so every
+    ''' activation, and every study closed, puts the disabled items back and merges again.
+    ''' </summary>
+    Private Sub frmMainMDI_MdiChildActivate(ByVal sender As Object, ByVal e As EventArgs) Handles Me.MdiChildActivate
+        BeginInvoke(New MethodInvoker(AddressOf mergeActiveStudy))
+    End Sub
+
+    Private Sub mergeActiveStudy()
+        Try
+            ToolStripManager.RevertMerge(MenuStrip)
+        Catch ex As ArgumentNullException
+            ' Mono throws where nothing is merged.
+        End Try
+        For Each placeholder In placeholders
+            If Not placeholder.Item1.DropDownItems.Cast(Of ToolStripItem).Any(Function(item) item.Text = placeholder.Item2.Text) Then
+                placeholder.Item1.DropDownItems.Insert(Math.Min(placeholder.Item3, placeholder.Item1.DropDownItems.Count), placeholder.Item2)
+            End If
+        Next
+        Dim study As frmStudy = TryCast(ActiveMdiChild, frmStudy)
+        If study IsNot Nothing Then ToolStripManager.Merge(study.MenuStrip1, MenuStrip)
+    End Sub
+
+    ''' <summary>
+    ''' The MDI client covers the window, so files dropped on it reach the same handlers, and it
+    ''' tells when a study closes.
     ''' </summary>
     Private Sub frmMainMDI_Load(ByVal sender As Object, ByVal e As EventArgs) Handles MyBase.Load
+        For Each menu As ToolStripMenuItem In {FileMenu, EditMenu, ViewMenu}
+            For Each item As ToolStripItem In menu.DropDownItems
+                If Not item.Enabled Then placeholders.Add(Tuple.Create(menu, item, menu.DropDownItems.IndexOf(item)))
+            Next
+        Next
         For Each client As MdiClient In Controls.OfType(Of MdiClient)()
             client.AllowDrop = True
             AddHandler client.DragEnter, AddressOf frmMainMDI_DragEnter
             AddHandler client.DragDrop, AddressOf frmMainMDI_DragDrop
+            AddHandler client.ControlRemoved, AddressOf frmMainMDI_MdiChildActivate
         Next
     End Sub
 

@@ -249,21 +249,21 @@ Public Class frmOpen
         ' Get all the filenames based on the filter selected
         Select Case cboSelectFileType.Text
             Case RACPRO_FILTER
-                ' GetFiles matches extensions without regard to case, and a three-letter pattern
-                ' also matches longer extensions such as ".racx".
-                filenames = System.IO.Directory.GetFiles(dirPath, "*.RAC")
+                ' The patterns are the program's own lower-case extensions, which Windows matches without
+                ' regard to case (Mono only as written); a three-letter pattern also matches ".racx".
+                filenames = System.IO.Directory.GetFiles(dirPath, "*.rac")
             Case WINRAC_PLUS_FILTER
-                filenames = System.IO.Directory.GetFiles(dirPath, "*.WRP")
+                filenames = System.IO.Directory.GetFiles(dirPath, "*.wrp")
 
             Case TEMP_FILES_FILTER
-                filenames = System.IO.Directory.GetFiles(dirPath, "*.TMP")
+                filenames = System.IO.Directory.GetFiles(dirPath, "*.tmp")
             ' The combined list keeps the order .rac, then .wrp, then .tmp files; within each
             ' group the order is whatever GetFiles returns.
             Case ALL_FILES_FILTER
                 Dim fileNamesList As New List(Of String)
-                Dim racFileNames() As String = System.IO.Directory.GetFiles(dirPath, "*.RAC")
-                Dim wrpFileNames() As String = System.IO.Directory.GetFiles(dirPath, "*.WRP")
-                Dim tmpFileNames() As String = System.IO.Directory.GetFiles(dirPath, "*.TMP")
+                Dim racFileNames() As String = System.IO.Directory.GetFiles(dirPath, "*.rac")
+                Dim wrpFileNames() As String = System.IO.Directory.GetFiles(dirPath, "*.wrp")
+                Dim tmpFileNames() As String = System.IO.Directory.GetFiles(dirPath, "*.tmp")
                 fileNamesList.AddRange(racFileNames)
                 fileNamesList.AddRange(wrpFileNames)
                 fileNamesList.AddRange(tmpFileNames)

@@ -302,6 +302,7 @@ Partial Class frmStudy
         '
         Me.FormatToolStripMenuItem.DropDownItems.AddRange(New System.Windows.Forms.ToolStripItem() {Me.UnitsToolStripMenuItem1, Me.GPSFormatToolStripMenuItem1})
         Me.FormatToolStripMenuItem.MergeAction = System.Windows.Forms.MergeAction.Insert
+        Me.FormatToolStripMenuItem.MergeIndex = 3
         Me.FormatToolStripMenuItem.Name = "FormatToolStripMenuItem"
         Me.FormatToolStripMenuItem.Size = New System.Drawing.Size(57, 20)
         Me.FormatToolStripMenuItem.Text = "F&ormat"

@@ -320,6 +320,11 @@ Partial Public Class frmStudy
 #Region "Open and display"
 
     ''' <summary>
+    ''' Set once this study counts among frmMainMDI.m_ChildFormNumber's open studies.
+    ''' </summary>
+    Private countedAsOpen As Boolean
+
+    ''' <summary>
     ''' Sets up the window: the receive buffer and port helper for real time, the debug log, the
     ''' autosave interval and the real-time panel, which shows only in a real-time study.
     ''' </summary>
@@ -328,7 +333,6 @@ Partial Public Class frmStudy
         portStuff = New clsComPortStuff
         debugFilePath = EVROREX_TEMP_PATH & "\RealTimeDebug.txt"
         GPSLocked = False
-        MenuStrip1.Visible = False
 
         Select Case progPrefs.realTimeAutosaveInterval
             Case _30_SEC
@@ -360,7 +364,7 @@ Partial Public Class frmStudy
     End Sub
 
     Private Sub frmStudy_FormClosed(ByVal sender As Object, ByVal e As System.Windows.Forms.FormClosedEventArgs) Handles Me.FormClosed
-        If Me.Text <> "" Then frmMainMDI.m_ChildFormNumber -= 1
+        If countedAsOpen Then frmMainMDI.m_ChildFormNumber -= 1
     End Sub
 
     ''' <summary>
@@ -620,7 +624,8 @@ Partial Public Class frmStudy
             txtEndLocation.Text = newFormatHeader.endLocation
             txtNotes.Text = newFormatHeader.Notes
 
-            If Me.Text = "" Then frmMainMDI.m_ChildFormNumber += 1
+            If Not countedAsOpen Then frmMainMDI.m_ChildFormNumber += 1
+            countedAsOpen = True
             Me.Text = frmMainMDI.m_ChildFormNumber & " - " & fileOpenedFrom
 
             studyDataTable = New DataTable("Study")
