@@ -119,6 +119,12 @@ Public Class OpenFileTests
                 openForm.cboSelectFileType.SelectedIndex = openForm.cboSelectFileType.Items.Count - 1
                 Assert.Equal(3, openForm.dgvFiles.Rows.Count)
 
+                openForm.MenuItem1.PerformClick()
+                openForm.MenuItem2.PerformClick()
+                progPrefs.dataDir = "" : progPrefs.schemesDir = ""
+                XMLSettingsReadAll()
+                Assert.Equal({folder, folder}, {progPrefs.dataDir, progPrefs.schemesDir})
+
                 Dim before As Integer = main.MdiChildren.Length
                 Dim row As DataGridViewRow = openForm.dgvFiles.Rows.Cast(Of DataGridViewRow).First(Function(r) CStr(r.Cells("Filename").Value) = "b.rac")
                 openForm.dgvFiles.ClearSelection()
