@@ -101,7 +101,7 @@ namespace MapPoint
         {
             // The control's ref flag reaches the handler as an out parameter. The handler cannot
             // read the value the control passed in and must assign one, and whatever it assigns
-            // goes back to the control. With no handler set, the flag goes back as it came.
+            // goes back to the control. With no handler set, the flag goes back false.
             if( m_BeforeDblClickDelegate != null ) m_BeforeDblClickDelegate (a,b,c,d,out e); else e = false;
             return;
         }

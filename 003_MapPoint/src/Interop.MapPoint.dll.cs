@@ -126,7 +126,7 @@ namespace MapPoint {
     [System.Runtime.InteropServices.TypeLibTypeAttribute(System.Runtime.InteropServices.TypeLibTypeFlags.FCanCreate | System.Runtime.InteropServices.TypeLibTypeFlags.FLicensed)]
     [System.Runtime.InteropServices.ClassInterfaceAttribute(System.Runtime.InteropServices.ClassInterfaceType.None)]
     [System.Runtime.InteropServices.ComSourceInterfacesAttribute("MapPoint._IMappointCtrlEvents\0\0")]
-    public class MappointControlClass : IMappointCtrl, MappointControl, _IMappointCtrlEvents_Event {
+    public partial class MappointControlClass : IMappointCtrl, MappointControl, _IMappointCtrlEvents_Event {
         /// <summary>
         /// Template is passed as a VARIANT, so a caller may omit it by passing a missing value or
         /// give a template path; the returned Map is a new interface reference the caller should

@@ -1616,7 +1616,7 @@ namespace MapPoint
     // Summary:
     //     Provides common functionality of MapPointControl and MapPointInternetControl.
     [ComImport, Guid("65DEDD2D-938D-4083-80B5-9491B073B7AE"), TypeLibType((short)4160)]
-    public interface IMappointCtrl
+    public partial interface IMappointCtrl
     {
         // Summary:
         //     Creates a new map object document.

@@ -109,7 +109,7 @@ namespace AxRalraNo
 		[ComAliasName("stdole.StdFont")]
 		[Browsable(true)]
 		[DesignerSerializationVisibility(DesignerSerializationVisibility.Hidden)]
-		public override Font Font
+		public override System.Drawing.Font Font
 		{
 			get
 			{
@@ -117,7 +117,7 @@ namespace AxRalraNo
 				{
 					// GetFontFromIFont's result is cast to Font. An incompatible return would
 					// throw InvalidCastException here rather than fall back to base.Font.
-					return (Font)GetFontFromIFont(this.ocx.Font);
+					return (System.Drawing.Font)GetFontFromIFont(this.ocx.Font);
 				}
 				return base.Font;
 			}

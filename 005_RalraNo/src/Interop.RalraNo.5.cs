@@ -36,7 +36,7 @@ internal sealed partial class _DSpreadPreviewEvents_EventProvider
     /// </summary>
     public void Dispose()
     {
-        Finalize();
+        this.GetType().GetMethod("Finalize", System.Reflection.BindingFlags.Instance | System.Reflection.BindingFlags.NonPublic).Invoke(this, null);
         System.GC.SuppressFinalize(this);
     }
 

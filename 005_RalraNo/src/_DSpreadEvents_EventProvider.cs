@@ -4182,7 +4182,7 @@ namespace RalraNo
         /// </summary>
         public void Dispose()
         {
-            this.Finalize();
+            this.GetType().GetMethod("Finalize", System.Reflection.BindingFlags.Instance | System.Reflection.BindingFlags.NonPublic).Invoke(this, null);
             // This comes after Finalize, so the object stays registered for finalization if
             // Finalize throws.
             System.GC.SuppressFinalize(this);

@@ -12,7 +12,7 @@ namespace RalraNo
     [System.Runtime.InteropServices.TypeLibTypeAttribute(((short)(4096)))]
     [System.Runtime.InteropServices.GuidAttribute("41F841C3-AE16-11D5-8817-0050DA6EF5E5")]
     [System.Runtime.InteropServices.InterfaceTypeAttribute(System.Runtime.InteropServices.ComInterfaceType.InterfaceIsIDispatch)]
-    public interface _DSpreadSheet
+    public partial interface _DSpreadSheet
     {
         
         /// <summary>

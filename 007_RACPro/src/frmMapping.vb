@@ -1,5 +1,3 @@
-Imports MapPoint.TextCls
-Imports MapPoint.Location
 Imports System.IO
 Imports Microsoft.VisualBasic
 Imports System
