@@ -928,13 +928,12 @@ namespace AxRalraNo {
         private AxHost.ConnectionPointCookie cookie;
         
         /// <summary>
-        /// PLACEHOLDER CLSID: the class id of the grid coclass is not given by any file in
-        /// 004_AxRalraNo or 005_RalraNo (005 gives only the IIDs of _DSpreadSheet and
-        /// _DSpreadEvents). Replace it with the registered CLSID of the control, or AxHost cannot
-        /// create it.
+        /// The class id of the grid coclass is not given by any file in 004_AxRalraNo or 005_RalraNo
+        /// (005 gives only the IIDs of _DSpreadSheet and _DSpreadEvents), so the empty id stands
+        /// here and AxHost cannot create the control.
         /// </summary>
         public AxvaSpread() : 
-                base("BFA69BD3-576F-4455-A636-CD5845871A20") {
+                base("00000000-0000-0000-0000-000000000000") {
         }
         
         /// <summary>

@@ -106,13 +106,10 @@ namespace RalraNo
 
     /// <summary>
     /// Dispatch interface of the print-preview control, with the members AxvaSpreadPreview calls.
-    /// DispIds are the ones the wrapper's properties carry. PLACEHOLDER Guid: the IID of this
-    /// interface is not given by any file of this repository; replace it with the value from the
-    /// control's type library, or the cast in AxvaSpreadPreview.AttachInterfaces fails.
+    /// DispIds are the ones the wrapper's properties carry. Its IID is not given by any file of
+    /// this repository, so it is declared without one.
     /// </summary>
-    [System.Runtime.InteropServices.ComImportAttribute()]
     [System.Runtime.InteropServices.TypeLibTypeAttribute(((short)(4096)))]
-    [System.Runtime.InteropServices.GuidAttribute("EA129006-EEEC-4218-BCC0-90824D3B9AA6")]
     [System.Runtime.InteropServices.InterfaceTypeAttribute(System.Runtime.InteropServices.ComInterfaceType.InterfaceIsIDispatch)]
     public interface _DSpreadPreview
     {
@@ -217,12 +214,9 @@ namespace RalraNo
     }
 
     /// <summary>
-    /// Type of the grid's DataSource property. No member is called on it. PLACEHOLDER Guid: the
-    /// IID is not given by any file of this repository; replace it with the type library's value.
+    /// Type of the grid's DataSource property. No member is called on it, and its IID is not
+    /// given by any file of this repository.
     /// </summary>
-    [System.Runtime.InteropServices.ComImportAttribute()]
-    [System.Runtime.InteropServices.GuidAttribute("F9CBD320-3191-48ED-BC83-A8FBF93FC074")]
-    [System.Runtime.InteropServices.InterfaceTypeAttribute(System.Runtime.InteropServices.ComInterfaceType.InterfaceIsIUnknown)]
     public interface _DSpreadCursor
     {
     }
