@@ -183,6 +183,8 @@ Public Class frmOpen
             ' Set text of buttons
             btnSelect.Visible = True
             btnOpenOrMerge.Text = "&Merge"
+            ' btnSelect enables Merge once two files are listed.
+            btnOpenOrMerge.Enabled = False
             btnExport.Visible = False
 
             ' With the designer values this is 809 - 299 - 6 = 504. refreshFiles shortens the path
@@ -249,21 +251,20 @@ Public Class frmOpen
         ' Get all the filenames based on the filter selected
         Select Case cboSelectFileType.Text
             Case RACPRO_FILTER
-                ' GetFiles matches extensions without regard to case, and a three-letter pattern
-                ' also matches longer extensions such as ".racx".
-                filenames = System.IO.Directory.GetFiles(dirPath, "*.RAC")
+                ' getFilesAnyCase matches extensions without regard to case.
+                filenames = getFilesAnyCase(dirPath, "*.RAC")
             Case WINRAC_PLUS_FILTER
-                filenames = System.IO.Directory.GetFiles(dirPath, "*.WRP")
+                filenames = getFilesAnyCase(dirPath, "*.WRP")
 
             Case TEMP_FILES_FILTER
-                filenames = System.IO.Directory.GetFiles(dirPath, "*.TMP")
+                filenames = getFilesAnyCase(dirPath, "*.TMP")
             ' The combined list keeps the order .rac, then .wrp, then .tmp files; within each
             ' group the order is whatever GetFiles returns.
             Case ALL_FILES_FILTER
                 Dim fileNamesList As New List(Of String)
-                Dim racFileNames() As String = System.IO.Directory.GetFiles(dirPath, "*.RAC")
-                Dim wrpFileNames() As String = System.IO.Directory.GetFiles(dirPath, "*.WRP")
-                Dim tmpFileNames() As String = System.IO.Directory.GetFiles(dirPath, "*.TMP")
+                Dim racFileNames() As String = getFilesAnyCase(dirPath, "*.RAC")
+                Dim wrpFileNames() As String = getFilesAnyCase(dirPath, "*.WRP")
+                Dim tmpFileNames() As String = getFilesAnyCase(dirPath, "*.TMP")
                 fileNamesList.AddRange(racFileNames)
                 fileNamesList.AddRange(wrpFileNames)
                 fileNamesList.AddRange(tmpFileNames)
@@ -274,8 +275,6 @@ Public Class frmOpen
 
             ' Loop through files and add info to the grid
             For Each filename In filenames
-                ' Matching on the lowercased extension skips files that the wildcard picked up
-                ' with longer extensions.
                 Select Case LCase$(Path.GetExtension(filename))
                     Case ".wrp"
 
@@ -404,6 +403,14 @@ Public Class frmOpen
         dgvFiles.RowTemplate.DefaultCellStyle.BackColor = Color.White
 
     End Sub
+
+    ''' <summary>
+    ''' The folder's files whose extension is the pattern's ("*.RAC"), in any case, as GetFiles
+    ''' matches them on Windows; Mono's GetFiles matches the pattern's case exactly.
+    ''' </summary>
+    Private Function getFilesAnyCase(ByVal dirPath As String, ByVal pattern As String) As String()
+        Return System.IO.Directory.GetFiles(dirPath).Where(Function(f) f.EndsWith(pattern.Substring(1), StringComparison.OrdinalIgnoreCase)).ToArray()
+    End Function
 
     ''' <summary>
     ''' RowIndex -1 is the column header row. In merge mode a double-click adds the row to the merge

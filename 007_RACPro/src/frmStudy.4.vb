@@ -8,8 +8,8 @@ Partial Public Class frmStudy
     Inherits System.Windows.Forms.Form
 
     ''' <summary>
-    ''' Writes a self-contained HTML page with one marker per event that has a position, then opens
-    ''' it in the default browser.
+    ''' Writes a self-contained HTML page with one marker per shown event that has a position, then
+    ''' opens it in the default browser.
     ''' </summary>
     Private Sub drpDwnGoogleMaps_Click(sender As Object, e As EventArgs) Handles drpDwnGoogleMaps.Click
         If dgvStudy.RowCount < 0 Then
@@ -96,7 +96,8 @@ Partial Public Class frmStudy
         ' write lat, long, and icon code for each event
         For counter = 0 To dgvStudy.Rows.Count - 1
             latString = formatLat(dgvStudy.Item("LatRAW", counter).Value, "Decimal Degrees", dgvStudy.Item("LatDirRAW", counter).Value)
-            If latString <> "0" Then
+            ' Only shown rows have an icon entry above, so hidden rows get no marker.
+            If latString <> "0" AndAlso dgvStudy.Rows(counter).Visible Then
                 latString = Strings.Left(latString, Len(latString) - 1)
                 longString = formatLong(dgvStudy.Item("LongRAW", counter).Value, "Decimal Degrees", dgvStudy.Item("LongDirRAW", counter).Value)
                 If longString <> "0" Then
@@ -135,23 +136,23 @@ Partial Public Class frmStudy
         outputStream.WriteLine("    </body>")
         outputStream.WriteLine("</html>")
         outputStream.Close()
-        Dim htmlMapFilePath As String = System.IO.Path.GetDirectoryName(tempMapFilePath) & "\" &
-            System.IO.Path.GetFileNameWithoutExtension(tempMapFilePath) & ".htm"
+        Dim htmlMapFilePath As String = System.IO.Path.ChangeExtension(tempMapFilePath, ".htm")
         Rename(tempMapFilePath, htmlMapFilePath)
         Process.Start(htmlMapFilePath)
 
     End Sub
 
     ''' <summary>
-    ''' The KML counterpart of drpDwnGoogleMaps_Click: one placemark per event with a position,
+    ''' The KML counterpart of drpDwnGoogleMaps_Click: one placemark per shown event with a position,
     ''' with its description, comment and icon, opened with Google Earth where the start found it,
     ''' else through the file's association.
     ''' </summary>
     Private Sub drpDwnGoogleEarth_Click(sender As Object, e As EventArgs) Handles drpDwnGoogleEarth.Click
-        Dim kmlFilePath As String = System.IO.Path.ChangeExtension(System.IO.Path.GetTempFileName(), ".kml")
+        Dim tempKmlFilePath As String = System.IO.Path.GetTempFileName()
+        Dim kmlFilePath As String = System.IO.Path.ChangeExtension(tempKmlFilePath, ".kml")
         Dim latString As String
         Dim longString As String
-        Using outputStream As New StreamWriter(kmlFilePath)
+        Using outputStream As New StreamWriter(tempKmlFilePath)
             outputStream.WriteLine("<?xml version=""1.0"" encoding=""UTF-8""?>")
             outputStream.WriteLine("<kml xmlns=""http://www.opengis.net/kml/2.2"">")
             outputStream.WriteLine("  <Document>")
@@ -159,7 +160,7 @@ Partial Public Class frmStudy
             For counter As Integer = 0 To dgvStudy.Rows.Count - 1
                 latString = formatLat(dgvStudy.Item("LatRAW", counter).Value, "Decimal Degrees", dgvStudy.Item("LatDirRAW", counter).Value)
                 longString = formatLong(dgvStudy.Item("LongRAW", counter).Value, "Decimal Degrees", dgvStudy.Item("LongDirRAW", counter).Value)
-                If latString <> "0" AndAlso longString <> "0" Then
+                If latString <> "0" AndAlso longString <> "0" AndAlso dgvStudy.Rows(counter).Visible Then
                     Dim iconPath As String = getEventIconPath(dgvStudy.Item("EventCode", counter).Value)
                     If iconPath = "" Then iconPath = BLUE_SPHERE
                     outputStream.WriteLine("    <Placemark>")
@@ -173,6 +174,7 @@ Partial Public Class frmStudy
             outputStream.WriteLine("  </Document>")
             outputStream.WriteLine("</kml>")
         End Using
+        Rename(tempKmlFilePath, kmlFilePath)
         If GOOGLE_EARTH_INSTALLED Then
             Process.Start(GOOGLE_EARTH_PATH, """" & kmlFilePath & """")
         Else
