@@ -43,8 +43,9 @@ Public Class frmExport
         For i = 0 To UBound(studyForm)
             ' One progress step per visible cell, plus one per visible header for Excel. For
             ' example, 100 rows and 5 visible columns give 500 steps, or 505 for Excel.
-            progressBar.Maximum += studyForm(i).dgvStudy.Rows.Count * studyForm(i).dgvStudy.Columns.GetColumnCount(DataGridViewElementStates.Visible)
-            If exportType = 1 Then progressBar.Maximum += studyForm(i).dgvStudy.Columns.GetColumnCount(DataGridViewElementStates.Visible)
+            ' Visible columns are counted one by one: Mono's GetColumnCount(Visible) gives 0.
+            progressBar.Maximum += studyForm(i).dgvStudy.Rows.Count * studyForm(i).dgvStudy.Columns.Cast(Of DataGridViewColumn).Count(Function(c) c.Visible)
+            If exportType = 1 Then progressBar.Maximum += studyForm(i).dgvStudy.Columns.Cast(Of DataGridViewColumn).Count(Function(c) c.Visible)
         Next i
         System.Windows.Forms.Application.DoEvents()
         Select Case exportType

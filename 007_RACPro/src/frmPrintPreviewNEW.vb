@@ -5,7 +5,7 @@ Public Class frmPrintPreviewNEW
     Friend filename As String
     Public reportHeader As String
 
-    Private Sub C1PreviewPane1_MouseClick(ByVal sender As Object, ByVal e As System.Windows.Forms.MouseEventArgs)
+    Private Sub C1PreviewPane1_MouseClick(ByVal sender As Object, ByVal e As System.Windows.Forms.MouseEventArgs) Handles C1PreviewPane1.MouseClick
         If e.Button = System.Windows.Forms.MouseButtons.Right Then
             C1PreviewPane1.DoZoomOut()
         End If

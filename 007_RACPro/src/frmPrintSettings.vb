@@ -149,11 +149,12 @@ Public Class frmPrintSettings
                     tbl.Cols(destColIndex).Style.TextAlignVert = C1.C1Preview.AlignVertEnum.Center
                     'load values into the table
                     For rowIndex = 0 To dgvStudyData.RowCount - 1
-                        ' Cells whose value is Nothing stay blank.
-                        If dgvStudyData.Item(colIndex, rowIndex).Value IsNot Nothing Then
+                        ' Cells whose value is Nothing or DBNull (an event without an icon) stay blank.
+                        If dgvStudyData.Item(colIndex, rowIndex).Value IsNot Nothing AndAlso Not IsDBNull(dgvStudyData.Item(colIndex, rowIndex).Value) Then
                             ' Icon values are converted to a Bitmap before being placed in the
-                            ' cell. Any other image value is assigned as is.
-                            If dgvStudyData.Item(colIndex, rowIndex).ValueType.Name = "Image" Then
+                            ' cell. Any other image value is assigned as is. The column's type is
+                            ' read, as Mono binds an Image column as text cells of type Object.
+                            If dgvStudyData.Columns(colIndex).ValueType.Name = "Image" Then
                                 If dgvStudyData.Item(colIndex, rowIndex).Value.GetType Is Icon.GetType Then 'With icon this was needed
                                     Dim bmp = CType(dgvStudyData.Item(colIndex, rowIndex).Value, System.Drawing.Icon).ToBitmap
                                     tbl.Cells(rowIndex + 1, destColIndex).Image = bmp
@@ -424,45 +425,45 @@ Public Class frmPrintSettings
     Private Sub txtMarginLeft_Leave(sender As System.Object, e As System.EventArgs) Handles txtMarginLeft.Leave
         If Not IsNumeric(txtMarginLeft.Text) Then
             txtMarginLeft.Text = originalText
+            MsgBox("Invalid value.")
         End If
     End Sub
 
     Private Sub txtMarginLeft_MouseClick(sender As System.Object, e As System.Windows.Forms.MouseEventArgs) Handles txtMarginLeft.MouseClick
         originalText = txtMarginLeft.Text
-        MsgBox("Invalid value.")
     End Sub
 
     Private Sub txtmarginTop_Leave(sender As System.Object, e As System.EventArgs) Handles txtmarginTop.Leave
         If Not IsNumeric(txtmarginTop.Text) Then
             txtmarginTop.Text = originalText
+            MsgBox("Invalid value.")
         End If
     End Sub
 
     Private Sub txtmarginTop_MouseClick(sender As System.Object, e As System.Windows.Forms.MouseEventArgs) Handles txtmarginTop.MouseClick
         originalText = txtmarginTop.Text
-        MsgBox("Invalid value.")
     End Sub
 
     Private Sub txtMarginRight_Leave(sender As System.Object, e As System.EventArgs) Handles txtMarginRight.Leave
         If Not IsNumeric(txtMarginRight.Text) Then
             txtMarginRight.Text = originalText
+            MsgBox("Invalid value.")
         End If
     End Sub
 
     Private Sub txtMarginRight_MouseClick(sender As System.Object, e As System.Windows.Forms.MouseEventArgs) Handles txtMarginRight.MouseClick
         originalText = txtMarginRight.Text
-        MsgBox("Invalid value.")
     End Sub
 
     Private Sub txtMarginBottom_Leave(sender As System.Object, e As System.EventArgs) Handles txtMarginBottom.Leave
         If Not IsNumeric(txtMarginBottom.Text) Then
             txtMarginBottom.Text = originalText
+            MsgBox("Invalid value.")
         End If
     End Sub
 
     Private Sub txtMarginBottom_MouseClick(sender As System.Object, e As System.Windows.Forms.MouseEventArgs) Handles txtMarginBottom.MouseClick
         originalText = txtMarginBottom.Text
-        MsgBox("Invalid value.")
     End Sub
 
     Private Sub btnRestoreDefault_Click(sender As System.Object, e As System.EventArgs) Handles btnRestoreDefault.Click
