@@ -399,7 +399,7 @@ Partial Public Class frmStudy
         writeHeader(fileToSave, fieldID, 0, tempString)
 
         fieldID = 6003
-        tempString = newFormatHeader.startTime.ToString("hh:mm:ss", CultureInfo.InvariantCulture)
+        tempString = newFormatHeader.startTime.ToString("HH:mm:ss", CultureInfo.InvariantCulture)
         writeHeader(fileToSave, fieldID, 0, tempString)
 
         fieldID = 6004

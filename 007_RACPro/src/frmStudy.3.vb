@@ -263,6 +263,7 @@ Partial Public Class frmStudy
     ''' </summary>
     Private Sub DataGridviewStudy_CellBeginEdit(ByVal sender As Object, ByVal e As System.Windows.Forms.DataGridViewCellCancelEventArgs) Handles dgvStudy.CellBeginEdit
         originalCellValue = dgvStudy.Item(e.ColumnIndex, e.RowIndex).Value
+        undoColumn = ""
     End Sub
 
     Private Sub DataGridView_CellEndEdit(ByVal sender As Object, ByVal e As System.Windows.Forms.DataGridViewCellEventArgs) Handles dgvStudy.CellEndEdit
@@ -382,12 +383,17 @@ validationErrorCheck:
             ' Only a real change marks the study as unsaved.
             If dgvStudy.Item(e.ColumnIndex, e.RowIndex).Value <> originalCellValue Then
                 needsToBeSaved = True
+                undoColumn = dgvStudy.Columns(e.ColumnIndex).Name
+                undoRowID = eventNum
             End If
 
             studyDataTable.Rows(eventNum).Item(e.ColumnIndex) = dgvStudy.Item(e.ColumnIndex, e.RowIndex).Value
             ' AcceptChanges clears the row state, so the table does not track edits;
             ' needsToBeSaved is the only dirty flag.
             studyDataTable.AcceptChanges()
+            ' Under Mono AcceptChanges makes the grid's rows anew, all shown; once the edit is
+            ' over the tracking rows are hidden again.
+            BeginInvoke(New MethodInvoker(AddressOf showTrackingRows))
 
         End If
     End Sub
@@ -536,6 +542,190 @@ validationErrorCheck:
     End Sub
 
     Private Sub DataGridView_Resize(ByVal sender As Object, ByVal e As System.EventArgs)
+    End Sub
+
+    ''' <summary>
+    ''' The column and row ID of the cell whose edit Undo takes back (to originalCellValue); ""
+    ''' once an edit begins anywhere or the rows change.
+    ''' </summary>
+    Private undoColumn As String = ""
+    Private undoRowID As Integer
+
+    ''' <summary>
+    ''' Undo gives the focused File Info box the text it had when entered, or else gives the last
+    ''' edited cell its value back through the same rules as an edit; a second Undo redoes.
+    ''' </summary>
+    Private Sub UndoToolStripMenuItem_Click(ByVal sender As Object, ByVal e As System.EventArgs) Handles UndoToolStripMenuItem.Click
+        For Each box As TextBox In {txtSurveyName, txtOther, txtStartLocation, txtEndLocation, txtNotes}
+            If box.Focused Then
+                box.Text = originalTextValue
+                Exit Sub
+            End If
+        Next
+        If undoColumn = "" Then Exit Sub
+
+        For Each gridRow As DataGridViewRow In dgvStudy.Rows
+            If gridRow.Cells("ID").Value = undoRowID Then
+                Dim undoValue As String = originalCellValue
+                dgvStudy.CurrentCell = gridRow.Cells(undoColumn)
+                originalCellValue = dgvStudy.CurrentCell.Value
+                dgvStudy.CurrentCell.Value = undoValue
+                DataGridView_CellEndEdit(dgvStudy, New DataGridViewCellEventArgs(dgvStudy.CurrentCell.ColumnIndex, gridRow.Index))
+                Exit For
+            End If
+        Next
+    End Sub
+
+    Private Sub fileInfoBox_Enter(ByVal sender As Object, ByVal e As System.EventArgs) Handles txtSurveyName.Enter, txtOther.Enter, txtStartLocation.Enter, txtEndLocation.Enter, txtNotes.Enter
+        originalTextValue = CType(sender, TextBox).Text
+    End Sub
+
+    ''' <summary>
+    ''' The File Info fields are the study's header: a change there (once the window is up) goes
+    ''' into newFormatHeader, which Save writes.
+    ''' </summary>
+    Private Sub fileInfo_Changed(ByVal sender As Object, ByVal e As System.EventArgs) Handles txtSurveyName.TextChanged, txtOther.TextChanged, txtStartLocation.TextChanged, txtEndLocation.TextChanged, txtNotes.TextChanged, dtDate.ValueChanged, dtTime.ValueChanged
+        If Not isFormLoaded Then Exit Sub
+        newFormatHeader.SurveyName = txtSurveyName.Text
+        newFormatHeader.other = txtOther.Text
+        newFormatHeader.StartDate = dtDate.Value.Date
+        newFormatHeader.startTime = dtTime.Value
+        newFormatHeader.startLocation = txtStartLocation.Text
+        newFormatHeader.endLocation = txtEndLocation.Text
+        newFormatHeader.Notes = txtNotes.Text
+        needsToBeSaved = True
+    End Sub
+
+    ''' <summary>
+    ''' Add puts a new event after the last one, Insert puts one before the current row.
+    ''' </summary>
+    Private Sub btnAdd_Click(ByVal sender As Object, ByVal e As System.EventArgs) Handles btnAdd.Click
+        dgvStudy.EndEdit()
+        insertStudyRow(studyDataTable.Rows.Count)
+    End Sub
+
+    Private Sub btnInsert_Click(ByVal sender As Object, ByVal e As System.EventArgs) Handles btnInsert.Click
+        dgvStudy.EndEdit()
+        If dgvStudy.CurrentRow Is Nothing Then
+            insertStudyRow(studyDataTable.Rows.Count)
+        Else
+            insertStudyRow(dgvStudy.CurrentRow.Cells("ID").Value)
+        End If
+    End Sub
+
+    Private Sub btnDelete_Click(ByVal sender As Object, ByVal e As System.EventArgs) Handles btnDelete.Click
+        dgvStudy.EndEdit()
+        If dgvStudy.CurrentRow Is Nothing Then Exit Sub
+        Dim deleted As DataRow = studyDataTable.Rows(dgvStudy.CurrentRow.Cells("ID").Value)
+        removeStudyRows(Function(row) row Is deleted)
+    End Sub
+
+    ''' <summary>
+    ''' Clear All (the button or its first item) removes every event; Clear Tracking Events removes
+    ''' the tracking (-9) entries.
+    ''' </summary>
+    Private Sub btnClearAll_Click(ByVal sender As Object, ByVal e As System.EventArgs) Handles btnClearAll.Click, drpDwnClearAll.Click
+        dgvStudy.EndEdit()
+        removeStudyRows(Function(row) True)
+    End Sub
+
+    Private Sub drpDwnClearTrackingEvents_Click(ByVal sender As Object, ByVal e As System.EventArgs) Handles drpDwnClearTrackingEvents.Click
+        dgvStudy.EndEdit()
+        removeStudyRows(Function(row) CStr(row("EventCode")) = "-9")
+    End Sub
+
+    ''' <summary>
+    ''' A new event at position: event code 0, no interval, standing where the event before it
+    ''' stands (total, DMI clock, elapsed time); first in the study it has the first clock.
+    ''' </summary>
+    Private Sub insertStudyRow(ByVal position As Integer)
+        Dim newRow As DataRow = studyDataTable.NewRow
+        newRow("ID") = position
+        newRow("EventNum") = position + 1
+        newRow("EventCode") = "0"
+        newRow("Comment") = ""
+        newRow("IntDistRAW") = 0
+        newRow("TotalDistRAW") = 0
+        newRow("DMIClock") = "00:00:00"
+        newRow("ElapsedTimeRAW") = 0
+        If position > 0 Then
+            newRow("TotalDistRAW") = studyDataTable.Rows(position - 1)("TotalDistRAW")
+            newRow("DMIClock") = studyDataTable.Rows(position - 1)("DMIClock")
+            newRow("ElapsedTimeRAW") = studyDataTable.Rows(position - 1)("ElapsedTimeRAW")
+        ElseIf studyDataTable.Rows.Count > 0 Then
+            newRow("DMIClock") = studyDataTable.Rows(0)("DMIClock")
+        End If
+        newRow("ElapsedTime") = secondsToTime(newRow("ElapsedTimeRAW"))
+        newRow("SpeedRAW") = 0
+        newRow("LatRAW") = 0
+        newRow("LatDirRAW") = "N"
+        newRow("LongRAW") = 0
+        newRow("LongDirRAW") = "W"
+        newRow("HDOP") = 0
+        newRow("Fix") = "0"
+        newRow("Sats") = 0
+
+        ' A DataView lists rows in the order they were made, not by Rows.InsertAt's position, so
+        ' the new row goes last and the values from position on move down a row.
+        Dim values() As Object = newRow.ItemArray
+        studyDataTable.Rows.Add(newRow)
+        For i As Integer = studyDataTable.Rows.Count - 1 To position + 1 Step -1
+            studyDataTable.Rows(i).ItemArray = studyDataTable.Rows(i - 1).ItemArray
+            studyDataTable.Rows(i)("ID") = i
+            studyDataTable.Rows(i)("EventNum") = i + 1
+        Next
+        studyDataTable.Rows(position).ItemArray = values
+        studyRowsChanged()
+    End Sub
+
+    ''' <summary>
+    ''' Removes the rows the test picks. The next kept row's interval takes in the removed ones'
+    ''' intervals, so it still runs from the total before it; IDs stay the row positions.
+    ''' </summary>
+    Private Sub removeStudyRows(ByVal isRemoved As Func(Of DataRow, Boolean))
+        Dim carriedDistance As Single = 0
+        Dim i As Integer = 0
+        Do While i < studyDataTable.Rows.Count
+            Dim row As DataRow = studyDataTable.Rows(i)
+            If isRemoved(row) Then
+                carriedDistance += row("IntDistRAW")
+                studyDataTable.Rows.RemoveAt(i)
+            Else
+                If carriedDistance <> 0 Then row("IntDistRAW") += carriedDistance
+                carriedDistance = 0
+                If row("ID") <> i Then
+                    row("ID") = i
+                    row("EventNum") = i + 1
+                End If
+                i += 1
+            End If
+        Loop
+        studyRowsChanged()
+    End Sub
+
+    ''' <summary>
+    ''' After rows are added or removed: the header counts them (Save writes NumEvents rows), the
+    ''' study needs saving and the grid shows them anew.
+    ''' </summary>
+    Private Sub studyRowsChanged()
+        newFormatHeader.NumEvents = studyDataTable.Rows.Count
+        needsToBeSaved = True
+        undoColumn = ""
+        displayData(False)
+    End Sub
+
+    ''' <summary>
+    ''' A new scheme re-describes the events, and its descriptions become the 0 event's choices.
+    ''' </summary>
+    Private Sub cmbSchemes_SelectionChangeCommitted(ByVal sender As Object, ByVal e As System.EventArgs) Handles cmbSchemes.SelectionChangeCommitted
+        getSchemeDescriptionsV2(CStr(cmbSchemes.SelectedItem))
+        cmbDefine0Event.Items.Clear()
+        If scmEvents.eventDesc IsNot Nothing Then cmbDefine0Event.Items.AddRange(scmEvents.eventDesc)
+        displayData(False)
+    End Sub
+
+    Private Sub cmbDefine0Event_SelectionChangeCommitted(ByVal sender As Object, ByVal e As System.EventArgs) Handles cmbDefine0Event.SelectionChangeCommitted
+        displayData(False)
     End Sub
 
 #End Region

@@ -693,6 +693,7 @@ Partial Public Class frmStudy
         studyDataTable.AcceptChanges()
 
         dgvStudy.DataSource = studyDataTable
+        showTrackingRows()
         updateStatusBar()
     End Sub
 

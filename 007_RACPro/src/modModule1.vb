@@ -542,9 +542,8 @@ Module modModule1
         ' TryParseExact sets that value on failure, and its Boolean result is ignored here.
         Date.TryParseExact(getHeaderValue(binreader, startID, &H0), "M/d/yyyy", CultureInfo.InvariantCulture, DateTimeStyles.None, tSurveyheader.StartDate)
         startID = 6003
-        ' hh is the 12-hour specifier, and the pattern has no AM/PM part. A time-only pattern with
-        ' DateTimeStyles.None fills the date part with today's date.
-        Date.TryParseExact(getHeaderValue(binreader, startID, &H0), "hh:mm:ss", CultureInfo.InvariantCulture, DateTimeStyles.None, tSurveyheader.startTime)
+        ' A time-only pattern with DateTimeStyles.None fills the date part with today's date.
+        Date.TryParseExact(getHeaderValue(binreader, startID, &H0), "HH:mm:ss", CultureInfo.InvariantCulture, DateTimeStyles.None, tSurveyheader.startTime)
         startID = 6004
         tSurveyheader.other = CStr(getHeaderValue(binreader, startID, &H0))
         startID = 6005
