@@ -360,7 +360,7 @@ Partial Public Class frmStudy
     End Sub
 
     Private Sub frmStudy_FormClosed(ByVal sender As Object, ByVal e As System.Windows.Forms.FormClosedEventArgs) Handles Me.FormClosed
-        If Me.Text <> "" Then frmMainMDI.m_ChildFormNumber -= 1
+        If Me.Text <> "Study Data" Then frmMainMDI.m_ChildFormNumber -= 1
     End Sub
 
     ''' <summary>
@@ -620,7 +620,7 @@ Partial Public Class frmStudy
             txtEndLocation.Text = newFormatHeader.endLocation
             txtNotes.Text = newFormatHeader.Notes
 
-            If Me.Text = "" Then frmMainMDI.m_ChildFormNumber += 1
+            If Me.Text = "Study Data" Then frmMainMDI.m_ChildFormNumber += 1
             Me.Text = frmMainMDI.m_ChildFormNumber & " - " & fileOpenedFrom
 
             studyDataTable = New DataTable("Study")
