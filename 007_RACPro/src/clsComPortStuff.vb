@@ -20,6 +20,12 @@ Public Class clsComPortStuff
         allPorts = IO.Ports.SerialPort.GetPortNames.ToList()
         allPorts.Sort()
 
+        ' Mono lists only /dev/tty* devices and opens a port name without a folder, such as COM7,
+        ' in the working folder, so there the folder's COMn entries are COM ports too.
+        If Environment.OSVersion.Platform = PlatformID.Unix Then
+            allPorts.AddRange(IO.Directory.GetFiles(".", "COM*").Select(Function(f) IO.Path.GetFileName(f)).Where(Function(f) System.Text.RegularExpressions.Regex.IsMatch(f, "^COM\d+$")))
+        End If
+
         ' USB runs before Bluetooth. The Bluetooth pass matches whole entries exactly, so an entry
         ' already labelled here is neither renamed nor removed there.
         Call getUSBPorts(allPorts)

@@ -37,7 +37,8 @@ Public Class frmDownload
 
         If progPrefs.dmiCommPort = "" Then
             cboPorts.SelectedIndex = 0
-        Else
+        ElseIf cboPorts.Items.Contains(progPrefs.dmiCommPort) Then
+            ' A port no longer listed keeps the first one selected (Mono would clear the selection).
             cboPorts.SelectedItem = progPrefs.dmiCommPort
         End If
         If progPrefs.dmiBaudrate = 0 Then

@@ -716,11 +716,13 @@ Partial Public Class frmStudy
                                     s("Sats") = fromCounter(31)
 
                                     needsToBeSaved = True
-                                    studyDataTable.Rows.Add(s)
+                                    ' The grid is bound to the table, so the table changes on the
+                                    ' UI thread.
+                                    Invoke(New MethodInvoker(Sub() studyDataTable.Rows.Add(s)))
                                     ' AcceptChanges marks the new row Unchanged, so DataTable
                                     ' change tracking will not report it. needsToBeSaved carries
                                     ' the pending save instead.
-                                    studyDataTable.AcceptChanges()
+                                    Invoke(New MethodInvoker(AddressOf studyDataTable.AcceptChanges))
 
                                     ' UPDATE THE NUMBER OF EVENTS IN HEADER
                                     newFormatHeader.NumEvents = studyDataTable.Rows.Count

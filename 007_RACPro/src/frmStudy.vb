@@ -726,6 +726,12 @@ Partial Public Class frmStudy
     ''' </summary>
     Private Sub showTrackingRows()
         Dim manager As CurrencyManager = CType(BindingContext(dgvStudy.DataSource), CurrencyManager)
+        ' Mono hides no row at the binding position, suspended or not: a tracking row there gives
+        ' the position to the first row that stays shown.
+        If manager.Position >= 0 AndAlso Not chkShowGPSEvents.Checked AndAlso CStr(dgvStudy.Rows(manager.Position).Cells("EventCode").Value) = "-9" Then
+            Dim shownRow As DataGridViewRow = dgvStudy.Rows.Cast(Of DataGridViewRow).FirstOrDefault(Function(r) CStr(r.Cells("EventCode").Value) <> "-9")
+            If shownRow IsNot Nothing Then manager.Position = shownRow.Index
+        End If
         manager.SuspendBinding()
         For Each gridRow As DataGridViewRow In dgvStudy.Rows
             gridRow.Visible = chkShowGPSEvents.Checked OrElse CStr(gridRow.Cells("EventCode").Value) <> "-9"
