@@ -9,10 +9,14 @@ Public Class MainWindowTests
                 Dim main As frmMainMDI = RACPro.My.MyProject.Forms.frmMainMDI
                 main.Show()
                 Dim opened As New List(Of String)
+                Dim proxy As Net.IWebProxy = Net.WebRequest.DefaultWebProxy
+                ' The update check goes to a closed port here, never to the maker's host.
+                Net.WebRequest.DefaultWebProxy = New Net.WebProxy("http://127.0.0.1:9")
                 For Each item As ToolStripMenuItem In {main.OpenToolStripMenuItem, main.MergeToolStripMenuItem, main.DownloadToolStripMenuItem,
                                                        main.FirmwareUpdateToolStripMenuItem, main.CheckForUpdatesToolStripMenuItem, main.AboutToolStripMenuItem}
                     opened.AddRange(Answering(Sub() item.PerformClick(), DialogResult.Cancel))
                 Next
+                Net.WebRequest.DefaultWebProxy = proxy
                 Assert.Equal({"frmOpen", "frmOpen", "frmDownload", "frmFirmwareUpdate", "frmCheckForUpdates", "frmAbout"}, opened.Where(Function(name) name.StartsWith("frm")))
             End Sub)
     End Sub

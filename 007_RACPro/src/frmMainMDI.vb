@@ -66,7 +66,7 @@ Public Class frmMainMDI
     Private placeholders As New List(Of Tuple(Of ToolStripMenuItem, ToolStripItem, Integer))
 
     ''' <summary>
-    ''' The active study's MenuStrip1 merges in: its File, Edit and View items replace the
+    ''' The active study's MenuStrip1 merges in: its File and View items replace the
     ''' disabled ones here of the same text. Mono's own re-merge loses a replaced item, so every
     ''' activation, and every study closed, puts the disabled items back and merges again.
     ''' </summary>
@@ -94,7 +94,7 @@ Public Class frmMainMDI
     ''' tells when a study closes.
     ''' </summary>
     Private Sub frmMainMDI_Load(ByVal sender As Object, ByVal e As EventArgs) Handles MyBase.Load
-        For Each menu As ToolStripMenuItem In {FileMenu, EditMenu, ViewMenu}
+        For Each menu As ToolStripMenuItem In {FileMenu, ViewMenu}
             For Each item As ToolStripItem In menu.DropDownItems
                 If Not item.Enabled Then placeholders.Add(Tuple.Create(menu, item, menu.DropDownItems.IndexOf(item)))
             Next
