@@ -114,35 +114,6 @@ Public Class DeviceTests
         pump.Start()
     End Sub
 
-    Private Shared Sub WaitFor(ByVal condition As Func(Of Boolean))
-        Dim deadline As Date = Now.AddSeconds(10)
-        Do Until condition()
-            Assert.True(Now < deadline, "The device's packets did not arrive.")
-            Application.DoEvents()
-            Threading.Thread.Sleep(10)
-        Loop
-    End Sub
-
-    ''' <summary>
-    ''' Clicks Save and answers Mono's save dialog by typing filePath into it.
-    ''' </summary>
-    Private Shared Sub SaveAs(ByVal study As frmStudy, ByVal filePath As String)
-        Dim typer As New Timer With {.Interval = 50}
-        AddHandler typer.Tick,
-            Sub()
-                For Each dialog As Form In Application.OpenForms.Cast(Of Form).Where(Function(f) f.Modal AndAlso f.Visible).ToList()
-                    dialog.Controls.OfType(Of ComboBox).First(Function(c) c.DropDownStyle = ComboBoxStyle.DropDown).Text = filePath
-                    CType(dialog.AcceptButton, Button).PerformClick()
-                Next
-            End Sub
-        typer.Start()
-        Try
-            study.SaveToolStripMenuItem1.PerformClick()
-        Finally
-            typer.Dispose()
-        End Try
-    End Sub
-
     <Fact>
     Public Sub RealTimeSessionFillsTheGridAndSavesIt()
         OnUi(
@@ -181,7 +152,7 @@ Public Class DeviceTests
                                  {study.txtCurrentDistance.Text, study.txtSpeed.Text, study.txtTime.Text, study.txtLatitude.Text, study.txtLongitude.Text, study.txtHDOP.Text, study.txtFix.Text})
                     Assert.Equal("", study.txtEventCode.Text & study.txtEventComments.Text)
                     Dim filePath As String = Path.Combine(TempFolder(), "realtime.rac")
-                    SaveAs(study, filePath)
+                    SavingAs(filePath, Sub() study.SaveToolStripMenuItem1.PerformClick())
                     study.Close()
 
                     Dim reopened As frmStudy = Assert.Single(clsIoRoutines.openFiles(filePath))

@@ -44,29 +44,6 @@ Public Class StudyEditTests
         GetType(ComboBox).GetMethod("OnSelectionChangeCommitted", BindingFlags.NonPublic Or BindingFlags.Instance).Invoke(combo, {EventArgs.Empty})
     End Sub
 
-    ''' <summary>
-    ''' Runs action, answering the save dialog it opens as a user does: filePath typed in, then Save
-    ''' (the fields of Mono's own dialog form).
-    ''' </summary>
-    Private Shared Sub SavingAs(dialog As SaveFileDialog, filePath As String, action As Action)
-        Dim field = Function(name As String) GetType(FileDialog).GetField(name, BindingFlags.NonPublic Or BindingFlags.Instance).GetValue(dialog)
-        Dim typer As New Timer With {.Interval = 50}
-        AddHandler typer.Tick,
-            Sub()
-                If CType(field("form"), Form).Visible Then
-                    typer.Stop()
-                    CType(field("fileNameComboBox"), ComboBox).Text = filePath
-                    CType(field("openSaveButton"), Button).PerformClick()
-                End If
-            End Sub
-        typer.Start()
-        Try
-            action()
-        Finally
-            typer.Dispose()
-        End Try
-    End Sub
-
     Private Shared ReadOnly Shown As String() = {"EventNum", "EventCode", "EventDesc", "Comment", "IntDist", "TotalDist", "DMIClock", "ElapsedTime", "Speed", "Latitude", "Longitude"}
 
     <Fact>
@@ -83,7 +60,7 @@ Public Class StudyEditTests
                 Dim before As List(Of String) = VisibleRows(study, Shown)
 
                 Dim filePath As String = Path.Combine(TempFolder(), "copy.rac")
-                SavingAs(study.SaveFileDialog, filePath, Sub() study.SaveAsToolStripMenuItem1.PerformClick())
+                SavingAs(filePath, Sub() study.SaveAsToolStripMenuItem1.PerformClick())
                 Assert.EndsWith(" - " & filePath, study.Text)
                 study.Close()
                 Dim reopened As frmStudy = clsIoRoutines.openFiles(filePath)(0)

@@ -43,15 +43,6 @@ Public Class SupportTests
         Return messages
     End Function
 
-    Private Shared Sub WaitFor(ByVal done As Func(Of Boolean))
-        Dim deadline As Date = Now.AddSeconds(30)
-        Do Until done() OrElse Now > deadline
-            Application.DoEvents()
-            Threading.Thread.Sleep(2)
-        Loop
-        Assert.True(done())
-    End Sub
-
     Private Shared Function Main() As frmMainMDI
         Dim mdi As frmMainMDI = RACPro.My.MyProject.Forms.frmMainMDI
         mdi.Show()

@@ -81,6 +81,39 @@ Friend Module TestSupport
         Return messages
     End Function
 
+    ''' <summary>
+    ''' Runs action, answering the save dialog it opens as a user does: filePath typed into Mono's
+    ''' dialog, then its Save button.
+    ''' </summary>
+    Friend Sub SavingAs(ByVal filePath As String, ByVal action As Action)
+        Dim typer As New Timer With {.Interval = 50}
+        AddHandler typer.Tick,
+            Sub()
+                For Each dialog As Form In Application.OpenForms.Cast(Of Form).Where(Function(f) f.Modal AndAlso f.Visible).ToList()
+                    dialog.Controls.OfType(Of ComboBox).First(Function(c) c.DropDownStyle = ComboBoxStyle.DropDown).Text = filePath
+                    CType(dialog.AcceptButton, Button).PerformClick()
+                Next
+            End Sub
+        typer.Start()
+        Try
+            action()
+        Finally
+            typer.Dispose()
+        End Try
+    End Sub
+
+    ''' <summary>
+    ''' Lets the message loop run until condition holds, failing after 30 seconds.
+    ''' </summary>
+    Friend Sub WaitFor(ByVal condition As Func(Of Boolean))
+        Dim deadline As Date = Now.AddSeconds(30)
+        Do Until condition() OrElse Now > deadline
+            Application.DoEvents()
+            Threading.Thread.Sleep(5)
+        Loop
+        Assert.True(condition())
+    End Sub
+
     Friend Function TempFolder() As String
         Dim folder As String = Path.Combine(Path.GetTempPath(), "racpro-tests", Guid.NewGuid().ToString("N"))
         Directory.CreateDirectory(folder)
