@@ -359,6 +359,7 @@ Partial Public Class frmStudy
             newFormatHeader.startTime = Now
             fileOpenedFrom = ""
             displayData(True)
+            btnRefreshPorts_Click(Nothing, Nothing)
         End If
         isFormLoaded = True
     End Sub
