@@ -53,6 +53,14 @@ Namespace Microsoft.VisualBasic.PowerPacks
             End Get
         End Property
 
+        ''' <summary>The shapes scale with the form, as the controls around them do.</summary>
+        Protected Overrides Sub ScaleControl(factor As SizeF, specified As BoundsSpecified)
+            MyBase.ScaleControl(factor, specified)
+            For Each s In _shapes
+                s.Bounds = New Rectangle(CInt(s.Location.X * factor.Width), CInt(s.Location.Y * factor.Height), CInt(s.Size.Width * factor.Width), CInt(s.Size.Height * factor.Height))
+            Next
+        End Sub
+
         Protected Overrides Sub OnPaint(e As PaintEventArgs)
             MyBase.OnPaint(e)
             For Each s In _shapes

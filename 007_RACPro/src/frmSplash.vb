@@ -25,7 +25,6 @@ Public Class frmSplash
         ' The licence: a stored serial that is valid, and not expired unless fully licensed, as
         ' frmAbout's Ok rule. Otherwise frmAbout must return OK or the program ends.
         If Not (validateSerial() AndAlso (Not serialNumberInfo.expired OrElse serialNumberInfo.licenseType = "Fully Licensed")) Then
-            Me.Hide()
             If frmAbout.ShowDialog() <> Windows.Forms.DialogResult.OK Then
                 Me.Close()
                 Exit Sub
