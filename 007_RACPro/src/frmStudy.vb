@@ -348,13 +348,7 @@ Partial Public Class frmStudy
         pnlRealTimeControls.Visible = isRealTime
         grpRealTime.Visible = isRealTime
         If isRealTime AndAlso studyDataTable Is Nothing Then
-            newformatLocalPrefs.gpsFormat = progPrefs.defaultGpsFormat
-            newformatLocalPrefs.measurementUnits = progPrefs.defaultUnits
-            newformatLocalPrefs.reportHeading = progPrefs.defaultHeading
-            newformatLocalPrefs.marginTop = progPrefs.marginTop
-            newformatLocalPrefs.marginBottom = progPrefs.marginBottom
-            newformatLocalPrefs.marginLeft = progPrefs.marginLeft
-            newformatLocalPrefs.marginRight = progPrefs.marginRight
+            useProgramPreferences()
             newFormatHeader.StartDate = Now.Date
             newFormatHeader.startTime = Now
             fileOpenedFrom = ""
@@ -540,13 +534,7 @@ Partial Public Class frmStudy
             Next
         End With
 
-        newformatLocalPrefs.reportHeading = progPrefs.defaultHeading
-        newformatLocalPrefs.marginBottom = progPrefs.marginBottom
-        newformatLocalPrefs.marginLeft = progPrefs.marginLeft
-        newformatLocalPrefs.marginRight = progPrefs.marginRight
-        newformatLocalPrefs.marginTop = progPrefs.marginTop
-        newformatLocalPrefs.gpsFormat = progPrefs.defaultGpsFormat
-        newformatLocalPrefs.measurementUnits = progPrefs.defaultUnits
+        useProgramPreferences()
 
         newFormatAppInfo.appVersion = Application.ProductVersion
         newFormatHeader.SurveyName = Path.GetFileNameWithoutExtension(filePath) & " - Count " & tmpFileHeader.surveyNumber
@@ -571,6 +559,20 @@ Partial Public Class frmStudy
         End If
 
         displayData(True)
+    End Sub
+
+    ''' <summary>
+    ''' A study that brings no file preferences (a .tmp count, a new real-time study) takes the
+    ''' program's: report heading, margins, GPS format and units.
+    ''' </summary>
+    Private Sub useProgramPreferences()
+        newformatLocalPrefs.reportHeading = progPrefs.defaultHeading
+        newformatLocalPrefs.marginBottom = progPrefs.marginBottom
+        newformatLocalPrefs.marginLeft = progPrefs.marginLeft
+        newformatLocalPrefs.marginRight = progPrefs.marginRight
+        newformatLocalPrefs.marginTop = progPrefs.marginTop
+        newformatLocalPrefs.gpsFormat = progPrefs.defaultGpsFormat
+        newformatLocalPrefs.measurementUnits = progPrefs.defaultUnits
     End Sub
 
     ''' <summary>
@@ -901,8 +903,7 @@ Partial Public Class frmStudy
     ''' Format › Units and GPS Format pick the same choices as the two combos.
     ''' </summary>
     Private Sub UnitsMenuItem_Click(ByVal sender As Object, ByVal e As System.EventArgs) Handles FeetMPHToolStripMenuItem1.Click, MilesMPHToolStripMenuItem1.Click, KilometersKPHToolStripMenuItem1.Click, FeetFeetPerSecondToolStripMenuItem1.Click
-        Dim units() As String = {FEET_MPH, MILES_MPH, KILOMETERS_KPH, FEET_FEET_PER_SECOND}
-        cmbUnits.SelectedItem = units(UnitsToolStripMenuItem1.DropDownItems.IndexOf(sender))
+        cmbUnits.SelectedIndex = UnitsToolStripMenuItem1.DropDownItems.IndexOf(sender)
         cmbUnits_SelectionChangeCommitted(cmbUnits, e)
     End Sub
 
