@@ -16,7 +16,7 @@ Public Class DeviceTests
         Assert.True(CStr(Environment.GetEnvironmentVariable("LD_PRELOAD")).Contains("libptyshim.so"), "Mono opens the stand-in's port only with stubs/ptyshim.c preloaded: run tests/run.sh.")
         Dim surveyPath As String = Path.Combine(TempFolder(), "survey.txt")
         File.WriteAllText(surveyPath, survey)
-        Dim device As Process = Process.Start(New ProcessStartInfo(Path.Combine(AppDomain.CurrentDomain.BaseDirectory, "dmi"), """" & surveyPath & """ " & Port) With
+        Dim device As Process = Process.Start(New ProcessStartInfo(Path.Combine(TestsFolder, "dmi"), """" & surveyPath & """ " & Port) With
                                               {.UseShellExecute = False, .RedirectStandardInput = True, .RedirectStandardOutput = True})
         Assert.StartsWith("ready", device.StandardOutput.ReadLine())
         Return device

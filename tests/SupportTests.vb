@@ -67,7 +67,7 @@ Public Class SupportTests
     Private Shared Sub WithUnits(ByVal units As Dictionary(Of String, Byte()), ByVal body As Action(Of String))
         Dim tool As String = Path.Combine(Application.StartupPath, "mcumgr-client.exe")
         Dim placed As Boolean = Not File.Exists(tool)
-        If placed Then File.Copy(Path.Combine(AppDomain.CurrentDomain.BaseDirectory, "mcumgr-client.exe"), tool)
+        If placed Then File.Copy(Path.Combine(TestsFolder, "mcumgr-client.exe"), tool)
         Dim unitFolder As String = TempFolder()
         For Each unit In units
             File.WriteAllBytes(Path.Combine(unitFolder, unit.Key & ".bin"), unit.Value)
@@ -108,7 +108,7 @@ Public Class SupportTests
         probe.Start()
         Dim port As Integer = DirectCast(probe.LocalEndpoint, IPEndPoint).Port
         probe.Stop()
-        Dim server As Process = Process.Start(New ProcessStartInfo(Path.Combine(AppDomain.CurrentDomain.BaseDirectory, "update-server.exe"), Chr(34) & root & Chr(34) & " " & port) With {.UseShellExecute = False, .RedirectStandardOutput = True})
+        Dim server As Process = Process.Start(New ProcessStartInfo(Path.Combine(TestsFolder, "update-server.exe"), Chr(34) & root & Chr(34) & " " & port) With {.UseShellExecute = False, .RedirectStandardOutput = True})
         Dim proxy As IWebProxy = WebRequest.DefaultWebProxy
         Try
             server.StandardOutput.ReadLine()

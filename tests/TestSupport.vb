@@ -114,6 +114,11 @@ Friend Module TestSupport
         Assert.True(condition())
     End Sub
 
+    ''' <summary>
+    ''' The folder the test assembly and the stand-in programs are built into.
+    ''' </summary>
+    Friend ReadOnly TestsFolder As String = Path.GetDirectoryName(GetType(TestSupport).Assembly.Location)
+
     Friend Function TempFolder() As String
         Dim folder As String = Path.Combine(Path.GetTempPath(), "racpro-tests", Guid.NewGuid().ToString("N"))
         Directory.CreateDirectory(folder)

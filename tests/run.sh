@@ -5,7 +5,7 @@ cd "$(dirname "$0")/.."
 dotnet build RACPro.sln -nologo -v q || exit 1
 runner="$(dotnet nuget locals global-packages -l | sed 's/^global-packages: //')/xunit.runner.console/2.9.3/tools/net472/xunit.console.exe"
 export HOME="$(mktemp -d)" MONO_IOMAP=all LD_PRELOAD="$PWD/tests/bin/Debug/libptyshim.so"
-xvfb-run -a -s "-screen 0 1280x1024x24" mono "$runner" tests/bin/Debug/RACPro.Tests.dll -parallel none -noshadow -xml "$HOME/results.xml" "$@"
+xvfb-run -a -s "-screen 0 1280x1024x24" mono "$runner" tests/bin/Debug/RACPro.Tests.dll -parallel none -noshadow -noappdomain -xml "$HOME/results.xml" "$@"
 code=$?
 python3 - "$HOME/results.xml" <<'PY'
 import sys, xml.etree.ElementTree as ET
