@@ -152,7 +152,7 @@ Public Class DeviceTests
                                  {study.txtCurrentDistance.Text, study.txtSpeed.Text, study.txtTime.Text, study.txtLatitude.Text, study.txtLongitude.Text, study.txtHDOP.Text, study.txtFix.Text})
                     Assert.Equal("", study.txtEventCode.Text & study.txtEventComments.Text)
                     Dim filePath As String = Path.Combine(TempFolder(), "realtime.rac")
-                    SavingAs(filePath, Sub() study.SaveToolStripMenuItem1.PerformClick())
+                    Answering(Sub() study.SaveToolStripMenuItem1.PerformClick(), savePath:=filePath)
                     study.Close()
 
                     Dim reopened As frmStudy = Assert.Single(clsIoRoutines.openFiles(filePath))

@@ -67,12 +67,13 @@ Public Class ExportPrintTests
 
     ''' <summary>
     ''' frmExport's step: closes the dialog once the export has written its file (the export runs
-    ''' in Shown, which may still be under way).
+    ''' in Shown, which may still be under way), or after 30 seconds.
     ''' </summary>
     Private Shared Sub CloseWhenDone(ByVal form As Form)
         Dim export As frmExport = CType(form, frmExport)
         Dim poll As New Timer With {.Interval = 20}
-        AddHandler poll.Tick, Sub() If export.btnOpen.Enabled Then poll.Dispose() : export.Close()
+        Dim deadline As Date = Now.AddSeconds(30)
+        AddHandler poll.Tick, Sub() If export.btnOpen.Enabled OrElse Now > deadline Then poll.Dispose() : export.Close()
         poll.Start()
     End Sub
 
@@ -88,6 +89,8 @@ Public Class ExportPrintTests
                 Dim study As frmStudy = OpenStudy(folder)
                 Dim chosen As String = Path.Combine(folder, "chosen.xlsx")
 
+                ' A cancelled save dialog leaves the next export to ask again.
+                Answering(Sub() study.ExcelToolStripMenuItem1.PerformClick(), DialogResult.Cancel)
                 Driving(Sub() study.ExcelToolStripMenuItem1.PerformClick(), New Queue(Of String)({chosen}), ExcelSteps())
 
                 Using book As New XLWorkbook(chosen)

@@ -14,19 +14,19 @@ Public Class OpenFileTests
         OnUi(
             Sub()
                 Dim filePath As String = Path.Combine(TempFolder(), "survey.rac")
-                WriteRac(filePath, {Ev(5, 100, "10:00:00", 4123.4567, 8712.3456, "first"), Ev(-9, 150, "10:00:30"), Ev(7, 200, "10:01:00")})
+                WriteRac(filePath, {Ev(5, 100, "10:00:00", 4123.4567, 8712.3456, "first"), Ev(-9, 150, "10:00:30"), Ev(7, 200, "10:01:00"), Ev(8, 250, "10:01:30", 30.0, 7.668)})
 
                 Dim studies() As frmStudy = clsIoRoutines.openFiles(filePath)
 
                 Dim study As frmStudy = Assert.Single(studies)
                 Assert.Same(RACPro.My.MyProject.Forms.frmMainMDI, study.MdiParent)
-                Assert.Equal({"1|5|Event 5|first|100|10:00:00|30|41.390945°|-87.205760°", "3|7|Event 7||200|10:01:00|30|0|0"},
+                Assert.Equal({"1|5|Event 5|first|100|10:00:00|30|41.390945°|-87.205760°", "3|7|Event 7||200|10:01:00|30|0|0", "4|8|Event 8||250|10:01:30|30|0.500000°|-0.127800°"},
                              VisibleRows(study, "EventNum", "EventCode", "EventDesc", "Comment", "TotalDist", "DMIClock", "Speed", "Latitude", "Longitude"))
                 Assert.False(study.dgvStudy.Columns("LatRAW").Visible)
                 Assert.Equal(filePath, recentFiles(0))
 
                 study.chkShowGPSEvents.Checked = True
-                Assert.Equal(3, VisibleRows(study, "EventNum").Count)
+                Assert.Equal(4, VisibleRows(study, "EventNum").Count)
                 study.Close()
             End Sub)
     End Sub
@@ -48,6 +48,38 @@ Public Class OpenFileTests
                 For Each study As frmStudy In studies
                     study.Close()
                 Next
+            End Sub)
+    End Sub
+
+    <Fact>
+    Public Sub TmpCountKeepsItsStartTimeAndIsSavedAsANewRac()
+        OnUi(
+            Sub()
+                Dim folder As String = TempFolder()
+                Dim filePath As String = Path.Combine(folder, "dump.tmp")
+                File.WriteAllBytes(filePath, TmpDump({New List(Of Byte()) From {TmpRecord(12, 44, 0, 15, 30, 0, 0, "N"c, 0, "W"c), TmpRecord(3, 10, 120, 15, 31, 5, 0, "N"c, 0, "W"c)}}))
+                Dim dump() As Byte = File.ReadAllBytes(filePath)
+                RACPro.My.MyProject.Forms.frmMainMDI.Show()
+
+                Dim study As frmStudy = Assert.Single(clsIoRoutines.openFiles(filePath))
+                Assert.Equal("15:30:00", study.dtTime.Value.ToString("HH:mm:ss"))
+                study.txtNotes.Text = "dry"
+                Dim racPath As String = Path.Combine(folder, "count.rac")
+                Answering(Sub() study.SaveToolStripMenuItem1.PerformClick(), savePath:=racPath)
+                study.Close()
+                Dim reopened As frmStudy = Assert.Single(clsIoRoutines.openFiles(racPath))
+                Assert.Equal({"15:30:00", "dry"}, {reopened.dtTime.Value.ToString("HH:mm:ss"), reopened.txtNotes.Text})
+                Assert.Equal({"12|0|15:30:00", "3|120|15:31:05"}, VisibleRows(reopened, "EventCode", "TotalDist", "DMIClock"))
+                reopened.Close()
+
+                study = Assert.Single(clsIoRoutines.openFiles(filePath))
+                study.txtNotes.Text = "wet"
+                Dim closedPath As String = Path.Combine(folder, "closed.rac")
+                Assert.Equal("Save changes?", Answering(Sub() study.Close(), DialogResult.Yes, closedPath)(0))
+                Assert.Equal(dump, File.ReadAllBytes(filePath))
+                reopened = Assert.Single(clsIoRoutines.openFiles(closedPath))
+                Assert.Equal("wet", reopened.txtNotes.Text)
+                reopened.Close()
             End Sub)
     End Sub
 

@@ -60,7 +60,7 @@ Public Class StudyEditTests
                 Dim before As List(Of String) = VisibleRows(study, Shown)
 
                 Dim filePath As String = Path.Combine(TempFolder(), "copy.rac")
-                SavingAs(filePath, Sub() study.SaveAsToolStripMenuItem1.PerformClick())
+                Answering(Sub() study.SaveAsToolStripMenuItem1.PerformClick(), savePath:=filePath)
                 Assert.EndsWith(" - " & filePath, study.Text)
                 study.Close()
                 Dim reopened As frmStudy = clsIoRoutines.openFiles(filePath)(0)

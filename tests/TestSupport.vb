@@ -53,9 +53,10 @@ Friend Module TestSupport
 
     ''' <summary>
     ''' Runs action on this thread, answering each modal box it shows with answer, and returns
-    ''' in order each message box's text or each other modal form's type name.
+    ''' in order each message box's text or each other modal form's type name. With savePath, a
+    ''' save dialog is answered as a user does: the path typed into Mono's dialog, then Save.
     ''' </summary>
-    Friend Function Answering(ByVal action As Action, Optional ByVal answer As DialogResult = DialogResult.OK) As List(Of String)
+    Friend Function Answering(ByVal action As Action, Optional ByVal answer As DialogResult = DialogResult.OK, Optional ByVal savePath As String = Nothing) As List(Of String)
         Dim messages As New List(Of String)
         Dim closer As New Timer With {.Interval = 50}
         AddHandler closer.Tick,
@@ -66,6 +67,11 @@ Friend Module TestSupport
                             messages.Add(CStr(openForm.GetType().GetField("msgbox_text", BindingFlags.NonPublic Or BindingFlags.Instance).GetValue(openForm)))
                         Else
                             messages.Add(openForm.GetType().Name)
+                            If savePath IsNot Nothing Then
+                                openForm.Controls.OfType(Of ComboBox).First(Function(c) c.DropDownStyle = ComboBoxStyle.DropDown).Text = savePath
+                                CType(openForm.AcceptButton, Button).PerformClick()
+                                Continue For
+                            End If
                         End If
                         openForm.DialogResult = answer
                     End If
@@ -80,27 +86,6 @@ Friend Module TestSupport
         End Try
         Return messages
     End Function
-
-    ''' <summary>
-    ''' Runs action, answering the save dialog it opens as a user does: filePath typed into Mono's
-    ''' dialog, then its Save button.
-    ''' </summary>
-    Friend Sub SavingAs(ByVal filePath As String, ByVal action As Action)
-        Dim typer As New Timer With {.Interval = 50}
-        AddHandler typer.Tick,
-            Sub()
-                For Each dialog As Form In Application.OpenForms.Cast(Of Form).Where(Function(f) f.Modal AndAlso f.Visible).ToList()
-                    dialog.Controls.OfType(Of ComboBox).First(Function(c) c.DropDownStyle = ComboBoxStyle.DropDown).Text = filePath
-                    CType(dialog.AcceptButton, Button).PerformClick()
-                Next
-            End Sub
-        typer.Start()
-        Try
-            action()
-        Finally
-            typer.Dispose()
-        End Try
-    End Sub
 
     ''' <summary>
     ''' Lets the message loop run until condition holds, failing after 30 seconds.

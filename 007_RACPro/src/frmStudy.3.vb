@@ -746,8 +746,8 @@ validationErrorCheck:
 
             Select Case answer
                 Case vbYes
-                    ' With no source path, e.g. a merged study, the user is asked where to save.
-                    If fileOpenedFrom = "" Then
+                    ' A study that is not from a .rac (a merged study, a .wrp or a .tmp) asks where to save.
+                    If LCase(Path.GetExtension(fileOpenedFrom)) <> PROGRAM_EXTENSION Then
                         SaveFileDialog.Filter = "RACPro Files (*.rac)|*.rac|All files (*.*)|*.*"
                         SaveFileDialog.FileName = Path.GetFileNameWithoutExtension(fileOpenedFrom)
                         ' The dialog result replaces the Yes answer, so a cancelled dialog is

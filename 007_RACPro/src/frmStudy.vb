@@ -541,11 +541,15 @@ Partial Public Class frmStudy
         newFormatHeader.NumEvents = events.Count
         Date.TryParseExact(tmpFileHeader.dateRecorded, "MM/dd/yy", Globalization.CultureInfo.InvariantCulture, Globalization.DateTimeStyles.None, newFormatHeader.StartDate)
         newFormatHeader.other = tmpFileHeader.other
+        newFormatHeader.startLocation = ""
+        newFormatHeader.endLocation = ""
+        newFormatHeader.Notes = ""
         newFormatHeader.DateModified = Now.Date
         newFormatHeader.FWVer2 = True
         If events.Count > 0 Then
             With newFormatSurveyData
-                newFormatHeader.startTime = .RealTime(0)
+                ' The clock is given today's date, as a .rac's start time is read.
+                newFormatHeader.startTime = Today.Add(.RealTime(0).TimeOfDay)
                 newFormatHeader.isThereGPS = .Latitude(0) <> 0
                 newFormatHeader.startLatitude.gisDirection = .LatDir(0)
                 newFormatHeader.startLatitude.gisRawGPS = .Latitude(0)
@@ -866,9 +870,8 @@ Partial Public Class frmStudy
 
     Private Sub exportStudy(ByVal exportType As Byte)
         dgvStudy.EndEdit()
-        frmExport.studyForm = {Me}
-        frmExport.exportType = exportType
-        frmExport.ShowDialog()
+        Dim exportForm As New frmExport With {.studyForm = {Me}, .exportType = exportType}
+        exportForm.ShowDialog()
     End Sub
 
     ''' <summary>

@@ -199,7 +199,7 @@ Module modModule1
                     decMinutes = decMinutes.TrimStart("0"c)
 
                     ' put degrees and decimal minutes together to get total
-                    retStr = Format(CInt(degrees) + CDbl(decMinutes) / 60#, "##0.000000") & Chr(176S)
+                    retStr = Format(Val(degrees) + CDbl(decMinutes) / 60#, "##0.000000") & Chr(176S)
 
                 End If
 
@@ -304,7 +304,7 @@ Module modModule1
                     decMinutes = decMinutes.TrimStart("0"c)
 
                     ' put degrees and decimal minutes together to get total
-                    retStr = Format(CInt(degrees) + CDbl(decMinutes) / 60.0#, "##0.000000") & Chr(176S)
+                    retStr = Format(Val(degrees) + CDbl(decMinutes) / 60.0#, "##0.000000") & Chr(176S)
 
                 End If
             Case 1
