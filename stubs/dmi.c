@@ -8,12 +8,14 @@
  * Download: a speed byte (0x80-0x84) switches the rate; once the port is reopened the memory
  * follows in 4096-byte blocks, the next on each 0xC5: the counts as the .tmp reader reads them
  * (AA AA n, 18-byte header, 36-byte records, FF FF FF FF), the rest of the memory FF.
- * Real time: 0xC0 starts (0xC1 with GPS), 0xC2 stops, 0xC3 clears the distance, 0xC4 marks an
- * event. While started it sends the fed events in turn, one each 100 ms, as 37-byte packets:
- * "S", BB BB for a tracking entry or DD DD for an event (this one only once a mark asks), then
- * 34 bytes: speed, BCD clock at 4-6, distance at 10-12, BCD latitude 18-22 and N/S, BCD
- * longitude 24-28 and E/W, fix, satellites, HDOP whole and tenths (GPS ones zero without GPS).
- * Usage: dmi SURVEY COMn. Prints "ready" once the port is served; ends when stdin closes.
+ * Real time: 0xC0 starts counting the distance from 0 (0xC1 with GPS), 0xC2 stops, 0xC3 clears
+ * the distance, 0xC4 marks an event. While started it sends the fed events in turn, one each
+ * 100 ms, as 37-byte packets: "S", BB BB for a tracking entry or DD DD for an event (this one
+ * only once a mark asks), then 34 bytes: speed, BCD clock at 4-6, distance at 10-12, BCD
+ * latitude 18-22 and N/S, BCD longitude 24-28 and E/W, fix, satellites, HDOP whole and tenths
+ * (GPS ones zero without GPS).
+ * Usage: dmi SURVEY COMn. Prints "ready" once the port is served; ends when stdin closes (what
+ * the port does not take within a second, as when no one reads it, is dropped).
  * Build: gcc -o dmi dmi.c
  */
 #define _XOPEN_SOURCE 600
@@ -43,9 +45,9 @@ static void bcd(unsigned char *out, long value, int bytes)
 
 static void writeAll(int fd, const unsigned char *data, size_t length)
 {
-    while (length > 0) {
+    for (int waits = 0; length > 0 && waits < 1000; waits++) {
         ssize_t n = write(fd, data, length);
-        if (n > 0) { data += n; length -= (size_t)n; } else usleep(1000);
+        if (n > 0) { data += n; length -= (size_t)n; waits = 0; } else usleep(1000);
     }
 }
 
@@ -131,7 +133,7 @@ int main(int argc, char **argv)
     readSurvey(argv[1]);
     unsigned char *memory = buildMemory(&memoryLength);
 
-    int master = posix_openpt(O_RDWR | O_NOCTTY);
+    int master = posix_openpt(O_RDWR | O_NOCTTY | O_NONBLOCK);
     if (master < 0 || grantpt(master) || unlockpt(master)) { perror("pty"); return 1; }
     tcgetattr(master, &raw);
     cfmakeraw(&raw);
@@ -158,6 +160,7 @@ int main(int argc, char **argv)
             } else if (c == 0xC0 || c == 0xC1) {
                 running = 1;
                 gps = c == 0xC1;
+                clearedAt = lastFeet;
             } else if (c == 0xC2) {
                 running = 0;
             } else if (c == 0xC3) {
