@@ -1,5 +1,3 @@
-Imports System.IO.Ports
-Imports System.Reflection
 Imports RACPro
 
 ''' <summary>
@@ -95,25 +93,10 @@ Public Class DeviceTests
     End Sub
 
     ''' <summary>
-    ''' Mono's SerialPort never raises DataReceived: this raises it as .NET does, from a worker
-    ''' thread whenever bytes wait, until owner is disposed.
+    ''' Start, Mark Event, Clear Distance, Mark Event, Pause, Start, Mark Event, Stop and Save through
+    ''' the program's own reading of the port: after Clear the device counts from 0, and after Pause
+    ''' and Start it counts from 0 again while the totals go on from the paused one.
     ''' </summary>
-    Private Shared Sub RaiseDataReceived(ByVal port As SerialPort, ByVal owner As Control)
-        Dim raise As MethodInfo = GetType(SerialPort).GetMethod("OnDataReceived", BindingFlags.NonPublic Or BindingFlags.Instance, Nothing, {GetType(SerialDataReceivedEventArgs)}, Nothing)
-        Dim args As Object = Activator.CreateInstance(GetType(SerialDataReceivedEventArgs), BindingFlags.NonPublic Or BindingFlags.Instance, Nothing, {SerialData.Chars}, Nothing)
-        Dim pump As New Threading.Thread(
-            Sub()
-                Do Until owner.IsDisposed
-                    Try
-                        If port.IsOpen AndAlso port.BytesToRead > 0 Then raise.Invoke(port, {args})
-                    Catch ex As Exception When Not port.IsOpen
-                    End Try
-                    Threading.Thread.Sleep(5)
-                Loop
-            End Sub) With {.IsBackground = True}
-        pump.Start()
-    End Sub
-
     <Fact>
     Public Sub RealTimeSessionFillsTheGridAndSavesIt()
         OnUi(
@@ -121,8 +104,9 @@ Public Class DeviceTests
                 Dim device As Process = StartDevice("count 030425 RT" & vbLf &
                                                     "event -9 40 20 10:00:00 4123.4567 N 8712.3456 W 3 7 1.5" & vbLf &
                                                     "event 5 90 25 10:00:05 4123.4600 N 8712.3400 W 3 8 1.2" & vbLf &
-                                                    "event -9 150 30 10:00:09 4123.4700 N 8712.3300 W 3 8 1.2" & vbLf &
-                                                    "event 7 200 30 10:00:12 4123.4800 N 8712.3200 W 2 9 2.4" & vbLf)
+                                                    "event 7 200 30 10:00:12 4123.4800 N 8712.3200 W 2 9 2.4" & vbLf &
+                                                    "event -9 340 30 10:00:15 4123.4900 N 8712.3100 W 2 9 2.4" & vbLf &
+                                                    "event 9 490 35 10:02:00 4123.5500 N 8712.2500 W 3 9 1.2" & vbLf)
                 Try
                     Dim main As frmMainMDI = RACPro.My.MyProject.Forms.frmMainMDI
                     main.Show()
@@ -132,23 +116,29 @@ Public Class DeviceTests
                     study.btnRefreshPorts.PerformClick()
                     study.cmbPorts.SelectedItem = Port
                     study.rdoWithGPS.Checked = True
-                    RaiseDataReceived(study.Serial1, study)
+                    Dim mark = Sub(code As String, comment As String, rows As Integer)
+                                   study.txtEventCode.Text = code
+                                   study.txtEventComments.Text = comment
+                                   study.btnRtMarkEvent.PerformClick()
+                                   WaitFor(Function() study.dgvStudy.Rows.Count = rows AndAlso study.btnRtMarkEvent.Enabled)
+                               End Sub
 
                     study.btnStartPause.PerformClick()
                     WaitFor(Function() study.btnRtMarkEvent.Enabled)
-                    study.txtEventCode.Text = "5"
-                    study.txtEventComments.Text = "sign"
-                    study.btnRtMarkEvent.PerformClick()
-                    WaitFor(Function() study.dgvStudy.Rows.Count = 3 AndAlso study.btnRtMarkEvent.Enabled)
-                    study.txtEventCode.Text = "7"
-                    study.txtEventComments.Text = "curb"
-                    study.btnRtMarkEvent.PerformClick()
-                    WaitFor(Function() study.dgvStudy.Rows.Count = 4 AndAlso study.btnRtMarkEvent.Enabled)
+                    mark("5", "sign", 2)
+                    study.btnRtClearDistance.PerformClick()
+                    mark("7", "curb", 4)
+                    Assert.Equal("Pause", study.btnStartPause.Text)
+                    study.btnStartPause.PerformClick()
+                    study.btnStartPause.PerformClick()
+                    mark("9", "pole", 5)
                     study.btnStop.PerformClick()
 
-                    Dim expected() As String = {"5|sign|50|90|10:00:05|17|41° 23.4600' N|87° 12.3400' W", "7|curb|50|200|10:00:12|20|41° 23.4800' N|87° 12.3200' W"}
+                    Dim expected() As String = {"5|sign|50|90|10:00:05|17|41° 23.4600' N|87° 12.3400' W",
+                                                "7|curb|110|110|10:00:12|20|41° 23.4800' N|87° 12.3200' W",
+                                                "9|pole|150|400|10:02:00|24|41° 23.5500' N|87° 12.2500' W"}
                     Assert.Equal(expected, VisibleRows(study, "EventCode", "Comment", "IntDist", "TotalDist", "DMIClock", "Speed", "Latitude", "Longitude"))
-                    Assert.Equal({"200", "20", "10:00:12", "41° 23.4800' N", "87° 12.3200' W", "2", "2"},
+                    Assert.Equal({"400", "24", "10:02:00", "41° 23.5500' N", "87° 12.2500' W", "1", "3"},
                                  {study.txtCurrentDistance.Text, study.txtSpeed.Text, study.txtTime.Text, study.txtLatitude.Text, study.txtLongitude.Text, study.txtHDOP.Text, study.txtFix.Text})
                     Assert.Equal("", study.txtEventCode.Text & study.txtEventComments.Text)
                     Dim filePath As String = Path.Combine(TempFolder(), "realtime.rac")

@@ -311,15 +311,21 @@ Partial Public Class frmStudy
     End Sub
 
     Private parseThread As Thread
+    Private readThread As Thread
 
     ''' <summary>
-    ''' Opens Serial1 on the chosen port. Returns "" on success, else why it failed.
+    ''' Opens Serial1 on the chosen port. Returns "" on success, else why it failed. Mono's
+    ''' SerialPort never raises DataReceived, so under Mono readSerial1 calls its handler instead.
     ''' </summary>
     Private Function connectToRAC() As String
         Try
             If Not Serial1.IsOpen Then
                 Serial1.PortName = portStuff.parsePortName(cmbPorts.Text, False)
                 Serial1.Open()
+                If Type.GetType("Mono.Runtime") IsNot Nothing AndAlso (readThread Is Nothing OrElse Not readThread.IsAlive) Then
+                    readThread = New Thread(AddressOf readSerial1) With {.IsBackground = True}
+                    readThread.Start()
+                End If
             End If
             Return ""
         Catch ex As Exception
@@ -327,6 +333,20 @@ Partial Public Class frmStudy
             Return ex.Message
         End Try
     End Function
+
+    ''' <summary>
+    ''' As .NET's port raises DataReceived from a worker thread, this calls its handler while
+    ''' Serial1 is open and bytes wait; it ends once the port is closed.
+    ''' </summary>
+    Private Sub readSerial1()
+        Do While Serial1.IsOpen
+            Try
+                If Serial1.BytesToRead > 0 Then Serial1_DataReceived1(Serial1, Nothing)
+            Catch ex As Exception When Not Serial1.IsOpen
+            End Try
+            Thread.Sleep(5)
+        Loop
+    End Sub
 
     Private Sub btnRefreshPorts_Click(sender As Object, e As EventArgs) Handles btnRefreshPorts.Click
         cmbPorts.Items.Clear()
