@@ -113,7 +113,7 @@ Public Class frmCheckForUpdates
         End Select
     End Sub
 
-    Private Sub txtDescription_KeyPress(sender As Object, e As System.Windows.Forms.KeyPressEventArgs)
+    Private Sub txtDescription_KeyPress(sender As Object, e As System.Windows.Forms.KeyPressEventArgs) Handles txtDescription.KeyPress
         e.KeyChar = ""
     End Sub
 
