@@ -1,5 +1,5 @@
 ' Stand-in for FarPoint Spread for Windows Forms (namespaces FarPoint.Win.Spread,
-' FarPoint.Win.Spread.CellType and FarPoint.Excel), with what frmExport.vb calls: a RalraNo whose
+' FarPoint.Win.Spread.CellType and FarPoint.Excel), with what frmExport.vb calls: an FpSpread whose
 ' Sheets get a SheetView (SheetName, ColumnCount, RowCount, SetValue, Cells(row, col).CellType,
 ' Protect), then SaveExcel(fileName, ExcelSaveFlags.UseOOXMLFormat). (frmStudy.vb imports
 ' FarPoint.Excel and uses nothing from it.)
@@ -68,7 +68,7 @@ Namespace FarPoint.Win.Spread
     End Class
 
     ''' <summary>The spreadsheet: sheets saved together as an Excel workbook.</summary>
-    Public Class RalraNo
+    Public Class FpSpread
         Public ReadOnly Property Sheets As New List(Of SheetView)
 
         Public Function SaveExcel(fileName As String, flags As Global.FarPoint.Excel.ExcelSaveFlags) As Boolean
