@@ -130,8 +130,7 @@ Namespace C1.Win.C1Input
                 Dim mi As New ToolStripMenuItem(it.Text, it.Image)
                 mi.Name = it.Name
                 mi.Enabled = it.Enabled
-                Dim target = it
-                AddHandler mi.Click, Sub(s, e) target.PerformClick()
+                AddHandler mi.Click, Sub(s, e) it.PerformClick()
                 menu.Items.Add(mi)
             Next
             If menu.Items.Count = 0 Then

@@ -5,12 +5,10 @@ Option Strict On
 
 Namespace C1.C1Report
 
-    ''' <summary>Names the report library this stand-in replaces; nothing in RACPro uses it.</summary>
-    Public NotInheritable Class C1ReportStandIn
+    ''' <summary>The report component; nothing in RACPro uses it.</summary>
+    Public NotInheritable Class C1Report
         Private Sub New()
         End Sub
-
-        Public Const Description As String = "C1.C1Report is imported by RACPro but none of its types are used."
     End Class
 
 End Namespace

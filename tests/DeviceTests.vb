@@ -11,7 +11,7 @@ Public Class DeviceTests
     ''' Starts the stand-in fed with survey; it serves the port until its input is closed.
     ''' </summary>
     Private Shared Function StartDevice(ByVal survey As String) As Process
-        Assert.True(CStr(Environment.GetEnvironmentVariable("LD_PRELOAD")).Contains("libptyshim.so"), "Mono opens the stand-in's port only with stubs/ptyshim.c preloaded: run tests/run.sh.")
+        Assert.True(Environment.GetEnvironmentVariable("LD_PRELOAD").Contains("libptyshim.so"), "Mono opens the stand-in's port only with stubs/ptyshim.c preloaded: run tests/run.sh.")
         Dim surveyPath As String = Path.Combine(TempFolder(), "survey.txt")
         File.WriteAllText(surveyPath, survey)
         Dim device As Process = Process.Start(New ProcessStartInfo(Path.Combine(TestsFolder, "dmi"), """" & surveyPath & """ " & Port) With

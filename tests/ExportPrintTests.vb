@@ -32,15 +32,14 @@ Public Class ExportPrintTests
         Dim driver As New Timer With {.Interval = 20}
         AddHandler driver.Tick,
             Sub()
-                For Each openForm As Form In Application.OpenForms.Cast(Of Form).ToList()
-                    If Not openForm.Modal OrElse Not openForm.Visible OrElse Not taken.Add(openForm) Then Continue For
-                    Dim modalForm As Form = openForm
+                For Each modalForm As Form In Application.OpenForms.Cast(Of Form).ToList()
+                    If Not modalForm.Modal OrElse Not modalForm.Visible OrElse Not taken.Add(modalForm) Then Continue For
                     Select Case modalForm.GetType().Name
                         Case "DialogForm"
                             modalForm.Controls.OfType(Of ComboBox).Single(Function(c) c.GetType() Is GetType(ComboBox) AndAlso c.DropDownStyle = ComboBoxStyle.DropDown).Text = paths.Dequeue()
-                            modalForm.BeginInvoke(New MethodInvoker(Sub() CType(modalForm.AcceptButton, Button).PerformClick()))
+                            modalForm.BeginInvoke(New MethodInvoker(Sub() modalForm.AcceptButton.PerformClick()))
                         Case "MessageBoxForm"
-                            messages.Add(CStr(modalForm.GetType().GetField("msgbox_text", BindingFlags.NonPublic Or BindingFlags.Instance).GetValue(modalForm)))
+                            messages.Add(MessageBoxText(modalForm))
                             modalForm.DialogResult = DialogResult.OK
                         Case Else
                             modalForm.BeginInvoke(New MethodInvoker(

@@ -1,5 +1,4 @@
 Imports System.Net
-Imports System.Reflection
 Imports Microsoft.VisualBasic.PowerPacks
 Imports RACPro
 
@@ -21,7 +20,7 @@ Public Class SupportTests
             Sub()
                 Dim boxes As List(Of Form) = Application.OpenForms.Cast(Of Form).Where(Function(f) f.Visible AndAlso f.GetType().Name = "MessageBoxForm").ToList()
                 For Each box As Form In boxes
-                    messages.Add(CStr(box.GetType().GetField("msgbox_text", BindingFlags.NonPublic Or BindingFlags.Instance).GetValue(box)))
+                    messages.Add(MessageBoxText(box))
                     box.DialogResult = answer
                 Next
                 Dim dialog As T = Application.OpenForms.OfType(Of T).FirstOrDefault(Function(f) f.Visible)

@@ -51,6 +51,11 @@ Friend Module TestSupport
         frmSplash.writeIconFiles()
     End Sub
 
+    ''' <summary>The text Mono's message box shows.</summary>
+    Friend Function MessageBoxText(ByVal box As Form) As String
+        Return CStr(box.GetType().GetField("msgbox_text", BindingFlags.NonPublic Or BindingFlags.Instance).GetValue(box))
+    End Function
+
     ''' <summary>
     ''' Runs action on this thread, answering each modal box it shows with answer, and returns
     ''' in order each message box's text or each other modal form's type name. With savePath, a
@@ -64,12 +69,12 @@ Friend Module TestSupport
                 For Each openForm As Form In Application.OpenForms.Cast(Of Form).ToList()
                     If openForm.Modal AndAlso openForm.Visible Then
                         If openForm.GetType().Name = "MessageBoxForm" Then
-                            messages.Add(CStr(openForm.GetType().GetField("msgbox_text", BindingFlags.NonPublic Or BindingFlags.Instance).GetValue(openForm)))
+                            messages.Add(MessageBoxText(openForm))
                         Else
                             messages.Add(openForm.GetType().Name)
                             If savePath IsNot Nothing Then
                                 openForm.Controls.OfType(Of ComboBox).First(Function(c) c.DropDownStyle = ComboBoxStyle.DropDown).Text = savePath
-                                CType(openForm.AcceptButton, Button).PerformClick()
+                                openForm.AcceptButton.PerformClick()
                                 Continue For
                             End If
                         End If
@@ -131,7 +136,7 @@ Friend Module TestSupport
     ''' Writes a .rac as saveNewRacFormat lays it out; extraTag adds a header field this version
     ''' does not know, and eventCount overrides the count the header gives.
     ''' </summary>
-    Friend Sub WriteRac(ByVal filePath As String, ByVal events As IList(Of SurveyEvent), Optional ByVal extraTag As Boolean = False, Optional ByVal eventCount As Integer = -1, Optional ByVal units As String = "Feet - MPH", Optional ByVal gpsFormat As String = "Decimal Degrees")
+    Friend Sub WriteRac(ByVal filePath As String, ByVal events As IList(Of SurveyEvent), Optional ByVal extraTag As Boolean = False, Optional ByVal eventCount As Integer = -1, Optional ByVal units As String = FEET_MPH, Optional ByVal gpsFormat As String = DECIMAL_DEGREES)
         Using w As New BinaryWriter(File.Open(filePath, FileMode.Create))
             Dim tag = Sub(id As Short, type As Short, value As Object)
                           w.Write(id) : w.Write(type) : w.Write(value)
