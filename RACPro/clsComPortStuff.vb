@@ -177,17 +177,17 @@ Public Class clsComPortStuff
         'Bluetooth_UniqueId in format 000280F25C63 (deviceAddress string in other)
         Dim checkBlueToothPortsPath As String = "SYSTEM\CurrentControlSet\Enum\BTHENUM"
         Dim deviceInfoPath As String = "SYSTEM\CurrentControlSet\services\BTHPORT\Parameters\Devices"
-        Dim getKeys As Microsoft.Win32.RegistryKey = Registry.LocalMachine.OpenSubKey(checkBlueToothPortsPath)
+        Dim bluetoothPortsKey As Microsoft.Win32.RegistryKey = Registry.LocalMachine.OpenSubKey(checkBlueToothPortsPath)
         Dim deepKey As Microsoft.Win32.RegistryKey
-        Dim hardwareKey As String
+        Dim deviceAddress As String
         Dim supposedDeviceName As String
         Dim portName As String
         Dim x As Int16 = 0
         ' Without a BTHENUM key the list is left unchanged. Any exception stops the scan, keeping
         ' changes already made.
-        If IsNothing(getKeys) = False Then
+        If IsNothing(bluetoothPortsKey) = False Then
             Try
-                For Each subKeyName As String In getKeys.GetSubKeyNames
+                For Each subKeyName As String In bluetoothPortsKey.GetSubKeyNames
                     For Each subSubKeyName As String In Registry.LocalMachine.OpenSubKey(checkBlueToothPortsPath & "\" & subKeyName).GetSubKeyNames()
                         Dim mainRegKey As Microsoft.Win32.RegistryKey
                         mainRegKey = Registry.LocalMachine.OpenSubKey(checkBlueToothPortsPath & "\" & subKeyName & "\" & subSubKeyName)
@@ -198,9 +198,9 @@ Public Class clsComPortStuff
                             ' Takes 12 characters starting at character 40. These are compared
                             ' with upper-cased Devices key names, so they must already be
                             ' upper-case to match.
-                            hardwareKey = Mid(deepKeyValue, 40, 12)
+                            deviceAddress = Mid(deepKeyValue, 40, 12)
                             Dim supposedDevice As Microsoft.Win32.RegistryKey = Registry.LocalMachine.OpenSubKey(deviceInfoPath)
-                            supposedDeviceName = hardwareKey
+                            supposedDeviceName = deviceAddress
                             If supposedDevice.GetSubKeyNames.ToList.Find(Function(j) UCase(j) = supposedDeviceName) <> "" Then
                                 Dim supposedKeyDevice As Microsoft.Win32.RegistryKey = Registry.LocalMachine.OpenSubKey(deviceInfoPath & "\" & supposedDeviceName)
                                 Dim returnInfo() As Byte

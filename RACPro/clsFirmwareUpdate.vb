@@ -19,7 +19,7 @@ Class clsFirmwareUpdate
     ''' Blocks until the tool exits. Any exception is swallowed, so a tool that fails to start
     ''' leaves receivedData empty.
     ''' </summary>
-    Private Sub runCommandUPDATE(ByVal programToRun As String, ByVal argumentsToPass As String)
+    Private Sub runCommand(ByVal programToRun As String, ByVal argumentsToPass As String)
         Try
             ' Cleared first so callers parse only this run's output.
             receivedData = ""
@@ -93,7 +93,7 @@ Class clsFirmwareUpdate
         Dim allFirmwareInfo As firmwareInfo
         Dim responseStartIndex As Int16
         Dim returnedData As String
-        runCommandUPDATE(Application.StartupPath & "\" & MCUMGR_PATH, "-t " & MCUMGR_TIMEOUT & " -d " & Me.Port & " list")
+        runCommand(Application.StartupPath & "\" & MCUMGR_PATH, "-t " & MCUMGR_TIMEOUT & " -d " & Me.Port & " list")
         returnedData = receivedData
         If returnedData.Contains("response: {") Then
             ' "response: " is 10 characters, so +10 lands on the opening brace. For example, a
@@ -119,7 +119,7 @@ Class clsFirmwareUpdate
         Me.updateCompleted = False
         Me.updateError = False
         ' The quotes keep a path containing spaces as a single argument.
-        runCommandUPDATE(Application.StartupPath & "\" & MCUMGR_PATH, "-t " & MCUMGR_TIMEOUT & " -d " & Me.Port & " upload " & Chr(34) & firmwarePath & Chr(34))
+        runCommand(Application.StartupPath & "\" & MCUMGR_PATH, "-t " & MCUMGR_TIMEOUT & " -d " & Me.Port & " upload " & Chr(34) & firmwarePath & Chr(34))
     End Sub
 
     ''' <summary>

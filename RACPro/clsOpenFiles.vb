@@ -4,11 +4,11 @@ Public Class clsOpenFiles
     ''' or invalid .tmp or a cancelled open.
     ''' </summary>
     Public Function openFiles(filePath As String, Optional hideForm As Boolean = False) As frmStudy()
-        Dim TestForm As New frmStudy()
+        Dim studyForm As New frmStudy()
         Dim formArray(0) As frmStudy
         Dim alreadyMade As Boolean = False
 
-        TestForm.MdiParent = frmMainMDI
+        studyForm.MdiParent = frmMainMDI
 
         Select Case LCase(IO.Path.GetExtension(filePath))
             Case ".tmp"
@@ -39,7 +39,7 @@ Public Class clsOpenFiles
                     Case Else
                         'not a valid file
                         rawDataReader.Close()
-                        TestForm.Close()
+                        studyForm.Close()
 
                         MsgBox("Invalid TMP file.")
                         openFiles = Nothing
@@ -64,7 +64,7 @@ Public Class clsOpenFiles
                 'handle no records
                 If currentFile = 0 Then
                     rawDataReader.Close()
-                    TestForm.Close()
+                    studyForm.Close()
 
                     MsgBox("No counts found.")
                     openFiles = Nothing
@@ -89,27 +89,27 @@ Public Class clsOpenFiles
                     End If
                 Next
 
-                ' Prevents TestForm from also being shown below.
+                ' Prevents studyForm from also being shown below.
                 alreadyMade = True
 
             Case ".wrp"
-                formArray(0) = TestForm
-                TestForm.openWRPCOMPACT(filePath)
+                formArray(0) = studyForm
+                studyForm.openWRPCOMPACT(filePath)
             Case ".rac"
-                formArray(0) = TestForm
+                formArray(0) = studyForm
                 If hideForm Then
-                    TestForm.openNewFormatTESTINGcompact(filePath, True)
+                    studyForm.openNewFormatTESTINGcompact(filePath, True)
                 Else
-                    TestForm.openNewFormatTESTINGcompact(filePath, True)
+                    studyForm.openNewFormatTESTINGcompact(filePath, True)
                 End If
             Case Else
 
         End Select
 
         frmMainMDI.Enabled = True
-        ' Only TestForm's cancel state is checked, so .tmp forms are returned whatever it holds.
-        If TestForm.cancelOpen = True Then
-            TestForm.Close()
+        ' Only studyForm's cancel state is checked, so .tmp forms are returned whatever it holds.
+        If studyForm.cancelOpen = True Then
+            studyForm.Close()
             openFiles = Nothing
         Else
             If Not hideForm Then
@@ -119,7 +119,7 @@ Public Class clsOpenFiles
             ' ones.
             lastOpenDirectory = System.IO.Path.GetDirectoryName(filePath)
             If Not hideForm And Not alreadyMade Then
-                TestForm.Show()
+                studyForm.Show()
             End If
             openFiles = formArray
         End If

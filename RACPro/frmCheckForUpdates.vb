@@ -52,8 +52,7 @@ Public Class frmCheckForUpdates
 
         Dim ConfirmResponse As HttpWebResponse
         Dim totalFileSize As Long
-        Dim initialSafeDel As Integer
-        Dim fileLocation As FileStream
+        Dim updateFile As FileStream
         Dim totalDownloadedByte As Integer
 
         Try
@@ -65,10 +64,9 @@ Public Class frmCheckForUpdates
         End Try
 
         totalFileSize = xmlFileSize
-        initialSafeDel = 0
-        Invoke(safedelegate, initialSafeDel)
+        Invoke(safedelegate, 0)
 
-        fileLocation = New FileStream(exeSavePath, FileMode.Create)
+        updateFile = New FileStream(exeSavePath, FileMode.Create)
         totalDownloadedByte = 0
 
         startSecond = Now
@@ -86,11 +84,11 @@ Public Class frmCheckForUpdates
             startSecond = Now
             Invoke(safedelegate, percentage)
             If byteSize = 0 Then Exit Do
-            fileLocation.Write(downBuffer, 0, byteSize)
+            updateFile.Write(downBuffer, 0, byteSize)
         Loop
 
         ConfirmResponse.GetResponseStream.Close()
-        fileLocation.Close()
+        updateFile.Close()
 
         'check if Cancel was pressed, if yes stop
         If BackgroundWorker1.CancellationPending Then

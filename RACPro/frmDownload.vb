@@ -78,9 +78,9 @@ Public Class frmDownload
         Dim failed As Boolean
         Dim tmpFilename As String
 
-        Dim offset() As Integer
-        Dim numrecs() As Integer
-        Dim numreccount As Short
+        Dim countStarts() As Integer
+        Dim countEnds() As Integer
+        Dim countsFound As Short
         Dim i As Short
 
         tmpDir = txtTempDir.Text & "\"
@@ -107,19 +107,19 @@ Public Class frmDownload
             Select Case cmbBaudRate.Text
 
                 Case "57600"
-                    info(0) = &H84
+                    info(0) = BAUD_57600
 
                 Case "38400"
-                    info(0) = &H83
+                    info(0) = BAUD_38400
 
                 Case "19200"
-                    info(0) = &H82
+                    info(0) = BAUD_19200
 
                 Case "9600"
-                    info(0) = &H81
+                    info(0) = BAUD_9600
 
                 Case "4800"
-                    info(0) = &H80
+                    info(0) = BAUD_4800
 
             End Select
 
@@ -145,10 +145,10 @@ Public Class frmDownload
             'Download data until the memory is empty
             Do
                 'stop when the last four bytes of the block are all &HFF
-                If (CInt(fromCounter(4092)) + fromCounter(4093) + fromCounter(4094) + fromCounter(4095)) = &H3FC Then Exit Do
+                If (CInt(fromCounter(4092)) + fromCounter(4093) + fromCounter(4094) + fromCounter(4095)) = END_OF_DOWNLOAD Then Exit Do
 
                 ' This byte is sent before each further 4096-byte block is read.
-                info(0) = &HC5
+                info(0) = SEND_NEXT_BLOCK
                 Serial1.Write(info, 0, 1)
 
                 readSerial(4096)
@@ -192,30 +192,30 @@ Public Class frmDownload
 
         Dim br As New BinaryReader(File.Open(tmpDir & tmpFilename, FileMode.Open))
 
-        ReDim offset(255)
-        ReDim numrecs(255)
-        numreccount = 0
+        ReDim countStarts(255)
+        ReDim countEnds(255)
+        countsFound = 0
         Do
             If CByte(br.BaseStream.ReadByte()) = &HAA Then
                 If CByte(br.BaseStream.ReadByte()) = &HAA Then
                     ' Count numbers must run 1, 2, 3 in order; a header with any other number is
-                    ' skipped. Since this is a byte, numreccount stops at 255, which fits the
+                    ' skipped. Since this is a byte, countsFound stops at 255, which fits the
                     ' 256-entry arrays.
-                    If CByte(br.BaseStream.ReadByte()) = numreccount + 1 Then  'may or may not need this
+                    If CByte(br.BaseStream.ReadByte()) = countsFound + 1 Then  'may or may not need this
                         ' Three bytes were just read, so Position - 3 is the first &HAA of the
                         ' header; a header at byte 0 gives offset 0.
-                        offset(numreccount) = br.BaseStream.Position - 3
-                        If numreccount > 0 Then
-                            numrecs(numreccount - 1) = offset(numreccount) - 2
+                        countStarts(countsFound) = br.BaseStream.Position - 3
+                        If countsFound > 0 Then
+                            countEnds(countsFound - 1) = countStarts(countsFound) - 2
                         End If
-                        numreccount = numreccount + 1
+                        countsFound = countsFound + 1
                     End If
                 End If
             End If
         Loop While br.BaseStream.Position <> br.BaseStream.Length
-        If numreccount > 0 Then
+        If countsFound > 0 Then
             ' The last count runs to the end of the dump.
-            numrecs(numreccount - 1) = br.BaseStream.Length
+            countEnds(countsFound - 1) = br.BaseStream.Length
         Else
             ProgressBar1.Value = 0
             MsgBox("No counts found.")
@@ -223,17 +223,17 @@ Public Class frmDownload
         br.Close()
 
         ' Each count opens in its own child window of the main MDI form.
-        For i = 0 To numreccount - 1
+        For i = 0 To countsFound - 1
             Dim compactForm As New frmStudy
             compactForm.MdiParent = frmMainMDI
-            compactForm.openTMPCompact(tmpDir & tmpFilename, offset(i), numrecs(i))
+            compactForm.openTMPCompact(tmpDir & tmpFilename, countStarts(i), countEnds(i))
             compactForm.Show()
         Next i
         Me.Cursor = Cursors.Default
         Me.Enabled = True
 
         ' With no counts found the form stays open so the user can retry.
-        If numreccount > 0 Then
+        If countsFound > 0 Then
             Me.Close()
         End If
 

@@ -17,11 +17,11 @@ Public Class frmExport
     ''' </summary>
     Private Sub frmExport_Load(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles MyBase.Load
         Select Case exportType
-            Case 0
+            Case ACCESS_EXPORT
                 Me.Text = "Access Export"
-            Case 1
+            Case EXCEL_EXPORT
                 Me.Text = "Excel Export"
-            Case 2
+            Case CSV_EXPORT
                 Me.Text = "CSV Export"
         End Select
 
@@ -45,11 +45,11 @@ Public Class frmExport
             ' example, 100 rows and 5 visible columns give 500 steps, or 505 for Excel.
             ' Visible columns are counted one by one: Mono's GetColumnCount(Visible) gives 0.
             progressBar.Maximum += studyForm(i).dgvStudy.Rows.Count * studyForm(i).dgvStudy.Columns.Cast(Of DataGridViewColumn).Count(Function(c) c.Visible)
-            If exportType = 1 Then progressBar.Maximum += studyForm(i).dgvStudy.Columns.Cast(Of DataGridViewColumn).Count(Function(c) c.Visible)
+            If exportType = EXCEL_EXPORT Then progressBar.Maximum += studyForm(i).dgvStudy.Columns.Cast(Of DataGridViewColumn).Count(Function(c) c.Visible)
         Next i
         System.Windows.Forms.Application.DoEvents()
         Select Case exportType
-            Case 0
+            Case ACCESS_EXPORT
                 ' Create an Access file, write to it, and save it.
                 ' Remember that a database is a catalog, which just 
                 ' happens to have definitions for its tables. So, to
@@ -167,7 +167,7 @@ Public Class frmExport
                     ' filename now holds the latest file written, which is what btnOpen uses.
                     btnOpen.Enabled = True
                 Next studyIndex
-            Case 1
+            Case EXCEL_EXPORT
                 Dim j As Integer
                 Dim k As Integer
                 For i = 0 To UBound(studyForm)

@@ -15,7 +15,7 @@ Public Class frmFirmwareUpdate
     Private Sub refreshPorts()
         Dim a As Short
         ' The selection is saved before Clear, because clearing drops it.
-        Dim cp As String = cboPorts.SelectedItem
+        Dim previousPort As String = cboPorts.SelectedItem
 
         cboPorts.Items.Clear()
         cboPorts.Items.AddRange(portStuff.getDetailedPorts(Nothing))
@@ -30,8 +30,8 @@ Public Class frmFirmwareUpdate
             For a = 0 To cboPorts.Items.Count - 1
                 ' Restoring the previous port exits early. Otherwise the first port is selected,
                 ' which raises SelectedIndexChanged and re-checks the button.
-                If cboPorts.Items(a) = cp Then
-                    cboPorts.SelectedItem = cp
+                If cboPorts.Items(a) = previousPort Then
+                    cboPorts.SelectedItem = previousPort
                     Exit Sub
                 End If
             Next a
@@ -89,7 +89,7 @@ Public Class frmFirmwareUpdate
         ' The token is passed to Task.Run for getFirmwareInfo, and a cancellation shows
         ' "Communication timed out".
         cts.CancelAfter(500) 'timeout before operation cancelled
-        Dim uf As clsFirmwareUpdate.firmwareInfo        'holds  version info of unit
+        Dim unitInfo As clsFirmwareUpdate.firmwareInfo        'holds  version info of unit
         'Set(disable) gui controls and do other updating outside of threads
         updateInProgress()
         'check that a port was selected
@@ -120,9 +120,9 @@ Public Class frmFirmwareUpdate
             Exit Sub
         End Try
         Try
-            uf = Await Task.Run(Function() firmwareUpdate.getFirmwareInfo, cts.Token)
+            unitInfo = Await Task.Run(Function() firmwareUpdate.getFirmwareInfo, cts.Token)
         Catch ex As OperationCanceledException
-            uf = Nothing
+            unitInfo = Nothing
             MsgBox("Communication timed out")
             updateInProgress(False)
             Exit Sub
@@ -132,7 +132,7 @@ Public Class frmFirmwareUpdate
             Exit Sub
         End Try
         'check for exceptions
-        If IsNothing(uf) Then
+        If IsNothing(unitInfo) Then
             MsgBox("Invalid response from unit")
             updateInProgress(False)
             Exit Sub
@@ -143,8 +143,8 @@ Public Class frmFirmwareUpdate
         Try
             ' An empty version, a missing image or an unparsable string all leave unitFW_ver as
             ' Nothing. The update is still offered, from an unknown version.
-            If uf.images(0).version <> "" Then
-                unitFW_ver = New Version(uf.images(0).version)
+            If unitInfo.images(0).version <> "" Then
+                unitFW_ver = New Version(unitInfo.images(0).version)
                 If unitFW_ver.Revision <> fileFW_ver.Revision Then
                     MsgBox("Selected firmware file isn't compatible with the connected unit")
                     updateInProgress(False)
@@ -247,7 +247,7 @@ Public Class frmFirmwareUpdate
             ' failures from running updateFirmware.
             Await Task.Run(Sub() firmwareUpdate.updateFirmware(txtFirmwarePath.Text), cts.Token)
         Catch ex As OperationCanceledException
-            uf = Nothing
+            unitInfo = Nothing
             MsgBox("Communication timed out")
             updateInProgress(False)
         Catch ex As Exception
@@ -257,7 +257,7 @@ Public Class frmFirmwareUpdate
     End Sub
 
     Private Async Sub btnDebug_Click(sender As Object, e As EventArgs) Handles btnDebug.Click
-        Dim rac As clsFirmwareUpdate.firmwareInfo
+        Dim unitInfo As clsFirmwareUpdate.firmwareInfo
         cts = New CancellationTokenSource()
         cts.CancelAfter(500)
         Dim fileFW_ver As Version       'firmware version of firmware file
@@ -274,7 +274,7 @@ Public Class frmFirmwareUpdate
             updateInProgress(False)
             Exit Sub
         End If
-        Dim racFW_file As String = ""       'firmware build of unit
+        Dim bootLoaderVersion As String = ""       'boot loader version of unit
         fileFW_file = firmwareUpdate.getFirmwareVersionFromFile(txtFirmwarePath.Text)
         Try
             If fileFW_file <> "" Then
@@ -290,9 +290,9 @@ Public Class frmFirmwareUpdate
             Exit Sub
         End Try
         Try
-            rac = Await Task.Run(Function() firmwareUpdate.getFirmwareInfo(), cts.Token)
+            unitInfo = Await Task.Run(Function() firmwareUpdate.getFirmwareInfo(), cts.Token)
         Catch ex As OperationCanceledException
-            rac = Nothing
+            unitInfo = Nothing
             MsgBox("Communication timed out")
             updateInProgress(False)
             Exit Sub
@@ -302,13 +302,13 @@ Public Class frmFirmwareUpdate
             Exit Sub
         End Try
         'check for exceptions
-        If IsNothing(rac) Then
+        If IsNothing(unitInfo) Then
             MsgBox("Invalid response from unit")
             updateInProgress(False)
         Else
             Try
-                If rac.images(0).version <> "" Then
-                    racFW_ver = New Version(rac.images(0).version)
+                If unitInfo.images(0).version <> "" Then
+                    racFW_ver = New Version(unitInfo.images(0).version)
                 Else
                     MsgBox("Unknown unit firmware")
                     updateInProgress(False)
@@ -326,13 +326,13 @@ Public Class frmFirmwareUpdate
                 updateInProgress(False)
             Else
                 'grab boot loader version (this doesn't matter in terms of compatibility)
-                If rac.boot_rev <> "" Then
-                    racFW_file = rac.boot_rev
+                If unitInfo.boot_rev <> "" Then
+                    bootLoaderVersion = unitInfo.boot_rev
                 Else
-                    racFW_file = "Unknown"
+                    bootLoaderVersion = "Unknown"
                 End If
-                MsgBox("Unit Firmware: " & rac.images(0).version & vbCrLf &
-                       "Unit Boot Loader: " & racFW_file & vbCrLf & vbCrLf &
+                MsgBox("Unit Firmware: " & unitInfo.images(0).version & vbCrLf &
+                       "Unit Boot Loader: " & bootLoaderVersion & vbCrLf & vbCrLf &
                        "File Firmware: " & fileFW_file)
                 updateInProgress(False)
             End If

@@ -76,8 +76,8 @@ Public Class frmMapping
         Me.Show()
         'load both the Blue and Red Sphere symbols into the current map
         'and create references to them
-        Dim sym1 As MapPoint.Symbol = objMap.Symbols.Add(BLUE_SPHERE)
-        Dim sym5 As MapPoint.Symbol = objMap.Symbols.Add(RED_SPHERE)
+        Dim blueSphere As MapPoint.Symbol = objMap.Symbols.Add(BLUE_SPHERE)
+        Dim redSphere As MapPoint.Symbol = objMap.Symbols.Add(RED_SPHERE)
 
         Dim symbolToUse As MapPoint.Symbol
 
@@ -106,7 +106,7 @@ Public Class frmMapping
                 pushpinArrayLong(i) = Replace(pushpinArrayLong(i), " ", "")
                 thisLocation = objMap.GetLocation(pushpinArrayLat(i), pushpinArrayLong(i), 6)
                 Dim p1 As MapPoint.Pushpin = objMap.AddPushpin(thisLocation, pushpinArrayLabel(i))
-                p1.Symbol = sym5.ID
+                p1.Symbol = redSphere.ID
                 ' Chr(13) puts each field on its own line in the pin's note.
                 p1.Note = "Latitude: " & pushpinArrayLat(i) & Chr(13) & "Longitude: " & pushpinArrayLong(i) & Chr(13) & "Comments: " & pushpinArrayComment(i)
             End If
@@ -145,10 +145,10 @@ Public Class frmMapping
                         Case Is = 1, 2, 3, 5, 6, 7, 8, 10, 15, 25, 30, 35, 40, 45, 50, 55, 60
                             symbolToUse = objMap.Symbols.Add(EVROREX_TEMP_PATH & "\" & pushpinArrayEventCode(i) & ".ico")
                         Case Else
-                            symbolToUse = sym1
+                            symbolToUse = blueSphere
                     End Select
                 Else
-                    symbolToUse = sym1
+                    symbolToUse = blueSphere
                 End If
 
                 Dim p1 As MapPoint.Pushpin = objMap.AddPushpin(thisLocation, pushpinArrayLabel(i))

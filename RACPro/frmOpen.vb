@@ -726,7 +726,7 @@ Public Class frmOpen
 
     Private Sub btnSelect_Click(sender As Object, e As EventArgs) Handles btnSelect.Click
 
-        Dim filePath As String
+        Dim extension As String
 
         If dgvFiles.CurrentRow Is Nothing Then
             Exit Sub
@@ -734,9 +734,9 @@ Public Class frmOpen
 
         ' The extension comes from the visible Filename column, so a red empty WinRAC Plus row,
         ' which has no Filename, is rejected here.
-        filePath = LCase(Path.GetExtension(dgvFiles("Filename", dgvFiles.CurrentRow.Index).Value))
+        extension = LCase(Path.GetExtension(dgvFiles("Filename", dgvFiles.CurrentRow.Index).Value))
 
-        If filePath <> ".rac" Then
+        If extension <> ".rac" Then
             MsgBox("Only RACPro files can be merged.")
             Exit Sub
         End If

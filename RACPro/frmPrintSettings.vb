@@ -242,9 +242,10 @@ Public Class frmPrintSettings
     End Function
 
     ''' <summary>
-    ''' Printed title per grid column Name. Unlisted names print as the Name itself.
+    ''' Title per grid column Name, printed and shown in the study grid. Unlisted names keep the
+    ''' Name itself.
     ''' </summary>
-    Private Function getColumnTitle(ByVal columnName As String) As String
+    Friend Shared Function getColumnTitle(ByVal columnName As String) As String
 
         Select Case columnName
             Case "ID"
@@ -343,8 +344,8 @@ Public Class frmPrintSettings
             chkStartDate.Visible = False
             chkStartTime.Checked = False
             chkStartTime.Visible = False
-            chkOther.Checked = False 'Added for Request #217
-            chkOther.Visible = False 'Added for Request #217
+            chkOther.Checked = False
+            chkOther.Visible = False
             chkStartLocation.Checked = False
             chkStartLocation.Visible = False
             chkEndLocation.Checked = False

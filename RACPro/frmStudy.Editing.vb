@@ -246,10 +246,10 @@ Partial Public Class frmStudy
     ''' For id 6001 the position is recorded after the two Int16 tags, i.e. where that field's value
     ''' starts in the stream.
     ''' </summary>
-    Private Sub writeHeader(ByVal binWriter As BinaryWriter, ByVal idByte As Int16, ByVal dataType As Int16, ByVal data As Object)
-        binWriter.Write(idByte)
+    Private Sub writeHeader(ByVal binWriter As BinaryWriter, ByVal fieldID As Int16, ByVal dataType As Int16, ByVal data As Object)
+        binWriter.Write(fieldID)
         binWriter.Write(dataType)
-        If idByte = 6001 Then
+        If fieldID = 6001 Then
             numberOfEventsLocation = binWriter.BaseStream.Position
         End If
         binWriter.Write(data)
@@ -819,11 +819,11 @@ validationErrorCheck:
         Else
 
             ' The scheme list is fetched once and cached for the life of the form.
-            If schemesTest Is Nothing Then
-                schemesTest = getSchemes()
+            If schemeList Is Nothing Then
+                schemeList = getSchemes()
             End If
 
-            For Each newRacSchemePath In schemesTest
+            For Each newRacSchemePath In schemeList
                 ' Only external entries are matched, by exact case-sensitive name. If none match,
                 ' schActive has no .scm2 extension and the invalid-type message is shown.
                 If Not newRacSchemePath.isEmbedded Then

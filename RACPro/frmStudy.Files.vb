@@ -119,7 +119,7 @@ Partial Public Class frmStudy
 
             ' Two null chars mean no fix was recorded, and they are stored as "0".
             If winRacSurveyData.FixChar(t) = "" & Chr(0) & Chr(0) Then
-                newFormatSurveyData.FixChar(t) = CStr(0)
+                newFormatSurveyData.FixChar(t) = "0"
             Else
                 newFormatSurveyData.FixChar(t) = winRacSurveyData.FixChar(t)
             End If
@@ -357,100 +357,99 @@ Partial Public Class frmStudy
         ' FileMode.Create overwrites any existing file at this path.
         fileToSave = New BinaryWriter(File.Open(filePath, FileMode.Create))
 
-        ' Each header field is written with an ID and a type code. In the calls below, code 4 goes
-        ' with Boolean values, 5 with direction chars and 7 with raw coordinates. IDs in the 1000s
-        ' cover the file, the 5000s preferences and the 6000s the survey header.
+        ' Each header field is written with an ID and a type code. IDs in the 1000s cover the file,
+        ' the 5000s preferences and the 6000s the survey header.
         fieldID = 1000
-        writeHeader(fileToSave, fieldID, 0, Application.ProductVersion)
+        writeHeader(fileToSave, fieldID, dataTypes.typeString, Application.ProductVersion)
 
         fieldID = 1001 'fileState
-        writeHeader(fileToSave, fieldID, 4, fileState)
+        writeHeader(fileToSave, fieldID, dataTypes.typeBool, fileState)
 
         fieldID = 5000 ' GPS Format
-        writeHeader(fileToSave, fieldID, 0, newformatLocalPrefs.gpsFormat)
+        writeHeader(fileToSave, fieldID, dataTypes.typeString, newformatLocalPrefs.gpsFormat)
 
         fieldID = 5001 ' Report Heading
-        writeHeader(fileToSave, fieldID, 0, newformatLocalPrefs.reportHeading)
+        writeHeader(fileToSave, fieldID, dataTypes.typeString, newformatLocalPrefs.reportHeading)
 
         fieldID = 5002 ' Measurement Units
-        writeHeader(fileToSave, fieldID, 0, newformatLocalPrefs.measurementUnits)
+        writeHeader(fileToSave, fieldID, dataTypes.typeString, newformatLocalPrefs.measurementUnits)
 
         fieldID = 5003 ' Margin Bottom
-        writeHeader(fileToSave, fieldID, 0, newformatLocalPrefs.marginBottom)
+        writeHeader(fileToSave, fieldID, dataTypes.typeString, newformatLocalPrefs.marginBottom)
 
         fieldID = 5004 ' Margin Left
-        writeHeader(fileToSave, fieldID, 0, newformatLocalPrefs.marginLeft)
+        writeHeader(fileToSave, fieldID, dataTypes.typeString, newformatLocalPrefs.marginLeft)
 
         fieldID = 5005 ' Margin Right
-        writeHeader(fileToSave, fieldID, 0, newformatLocalPrefs.marginRight)
+        writeHeader(fileToSave, fieldID, dataTypes.typeString, newformatLocalPrefs.marginRight)
 
         fieldID = 5006 ' Margin Top
-        writeHeader(fileToSave, fieldID, 0, newformatLocalPrefs.marginTop)
+        writeHeader(fileToSave, fieldID, dataTypes.typeString, newformatLocalPrefs.marginTop)
 
         fieldID = 6000
-        writeHeader(fileToSave, fieldID, 0, newFormatHeader.SurveyName)
+        writeHeader(fileToSave, fieldID, dataTypes.typeString, newFormatHeader.SurveyName)
 
         fieldID = 6001
-        writeHeader(fileToSave, fieldID, 2, newFormatHeader.NumEvents)
+        writeHeader(fileToSave, fieldID, dataTypes.typeInteger, newFormatHeader.NumEvents)
 
         fieldID = 6002
         ' The invariant culture keeps the stored date independent of the user's regional settings.
         tempString = newFormatHeader.StartDate.ToString("M/d/yyyy", CultureInfo.InvariantCulture)
-        writeHeader(fileToSave, fieldID, 0, tempString)
+        writeHeader(fileToSave, fieldID, dataTypes.typeString, tempString)
 
         fieldID = 6003
         tempString = newFormatHeader.startTime.ToString("HH:mm:ss", CultureInfo.InvariantCulture)
-        writeHeader(fileToSave, fieldID, 0, tempString)
+        writeHeader(fileToSave, fieldID, dataTypes.typeString, tempString)
 
         fieldID = 6004
-        writeHeader(fileToSave, fieldID, 0, newFormatHeader.other)
+        writeHeader(fileToSave, fieldID, dataTypes.typeString, newFormatHeader.other)
 
         fieldID = 6005
-        writeHeader(fileToSave, fieldID, 0, newFormatHeader.startLocation)
+        writeHeader(fileToSave, fieldID, dataTypes.typeString, newFormatHeader.startLocation)
 
         fieldID = 6006
-        writeHeader(fileToSave, fieldID, 0, newFormatHeader.endLocation)
+        writeHeader(fileToSave, fieldID, dataTypes.typeString, newFormatHeader.endLocation)
 
         fieldID = 6007
         tempString = newFormatHeader.DateModified.ToString("M/d/yyyy", CultureInfo.InvariantCulture)
-        writeHeader(fileToSave, fieldID, 0, tempString)
+        writeHeader(fileToSave, fieldID, dataTypes.typeString, tempString)
 
         fieldID = 6008
-        writeHeader(fileToSave, fieldID, 4, newFormatHeader.isThereGPS)
+        writeHeader(fileToSave, fieldID, dataTypes.typeBool, newFormatHeader.isThereGPS)
 
         fieldID = 6009
-        writeHeader(fileToSave, fieldID, 5, newFormatHeader.startLatitude.gisDirection)
+        writeHeader(fileToSave, fieldID, dataTypes.typeChar, newFormatHeader.startLatitude.gisDirection)
 
         fieldID = 6010
-        writeHeader(fileToSave, fieldID, 7, newFormatHeader.startLatitude.gisRawGPS)
+        writeHeader(fileToSave, fieldID, dataTypes.typeDouble, newFormatHeader.startLatitude.gisRawGPS)
 
         fieldID = 6011
-        writeHeader(fileToSave, fieldID, 5, newFormatHeader.startLongitude.gisDirection)
+        writeHeader(fileToSave, fieldID, dataTypes.typeChar, newFormatHeader.startLongitude.gisDirection)
 
         fieldID = 6012
-        writeHeader(fileToSave, fieldID, 7, newFormatHeader.startLongitude.gisRawGPS)
+        writeHeader(fileToSave, fieldID, dataTypes.typeDouble, newFormatHeader.startLongitude.gisRawGPS)
 
         fieldID = 6013
-        writeHeader(fileToSave, fieldID, 5, newFormatHeader.endLatitude.gisDirection)
+        writeHeader(fileToSave, fieldID, dataTypes.typeChar, newFormatHeader.endLatitude.gisDirection)
 
         fieldID = 6014
-        writeHeader(fileToSave, fieldID, 7, newFormatHeader.endLatitude.gisRawGPS)
+        writeHeader(fileToSave, fieldID, dataTypes.typeDouble, newFormatHeader.endLatitude.gisRawGPS)
 
         fieldID = 6015
-        writeHeader(fileToSave, fieldID, 5, newFormatHeader.endLongitude.gisDirection)
+        writeHeader(fileToSave, fieldID, dataTypes.typeChar, newFormatHeader.endLongitude.gisDirection)
 
         fieldID = 6016
-        writeHeader(fileToSave, fieldID, 7, newFormatHeader.endLongitude.gisRawGPS)
+        writeHeader(fileToSave, fieldID, dataTypes.typeDouble, newFormatHeader.endLongitude.gisRawGPS)
 
         fieldID = 6017
-        writeHeader(fileToSave, fieldID, 4, newFormatHeader.FWVer2)
+        writeHeader(fileToSave, fieldID, dataTypes.typeBool, newFormatHeader.FWVer2)
 
         fieldID = 6018
-        writeHeader(fileToSave, fieldID, 0, newFormatHeader.Notes)
+        writeHeader(fileToSave, fieldID, dataTypes.typeString, newFormatHeader.Notes)
 
         ' Field 9000 is the last header field. The event records follow straight after it.
         fieldID = 9000 '-Valid data start
-        writeHeader(fileToSave, fieldID, 4, True)
+        writeHeader(fileToSave, fieldID, dataTypes.typeBool, True)
 
         ' Exactly NumEvents rows are written, indexed from the start of studyDataTable. The table
         ' must hold at least that many rows, and rows past NumEvents are not saved.
@@ -474,7 +473,7 @@ Partial Public Class frmStudy
                 fileToSave.Write(CStr(studyDataTable.Rows(RowNo).Item("Fix")))
                 fileToSave.Write(CShort(studyDataTable.Rows(RowNo).Item("Sats")))
             Else
-                fileToSave.Write(-99)
+                fileToSave.Write(ERROR_EVENT_CODE)
                 fileToSave.Write("EVENT ERROR")
                 fileToSave.Write(0.0F)
                 fileToSave.Write(0.0F)

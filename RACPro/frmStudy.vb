@@ -231,7 +231,7 @@ Partial Public Class frmStudy
     Private processingEvent As Boolean
 
     'new_format
-    Private schemesTest() As schemePathAndName
+    Private schemeList() As schemePathAndName
 
     'new_format
     Private scmHeader As schemeHeader
@@ -608,9 +608,9 @@ Partial Public Class frmStudy
             cmbGPS.SelectedItem = newformatLocalPrefs.gpsFormat
 
             cmbSchemes.Items.Clear()
-            If schemesTest Is Nothing Then schemesTest = getSchemes()
-            If schemesTest IsNot Nothing Then
-                For Each scheme As schemePathAndName In schemesTest
+            If schemeList Is Nothing Then schemeList = getSchemes()
+            If schemeList IsNot Nothing Then
+                For Each scheme As schemePathAndName In schemeList
                     cmbSchemes.Items.Add(scheme.name)
                 Next
             End If
@@ -710,31 +710,6 @@ Partial Public Class frmStudy
     End Sub
 
     ''' <summary>
-    ''' The grid's column titles: those the study window names, else the column's own name.
-    ''' </summary>
-    Private Function getColumnHeader(ByVal columnName As String) As String
-        Select Case columnName
-            Case "EventNum"
-                Return "Event #"
-            Case "EventCode"
-                Return "Event Code"
-            Case "EventDesc"
-                Return "Event Description"
-            Case "EventIcon"
-                Return "Icon"
-            Case "IntDist"
-                Return "Interval Distance"
-            Case "TotalDist"
-                Return "Total Distance"
-            Case "DMIClock"
-                Return "DMI Clock"
-            Case "ElapsedTime"
-                Return "Elapsed Time"
-        End Select
-        Return columnName
-    End Function
-
-    ''' <summary>
     ''' Tracking entries (code -9) show only while Show Tracking Events is checked.
     ''' </summary>
     Private Sub showTrackingRows()
@@ -759,7 +734,7 @@ Partial Public Class frmStudy
     Private Sub dgvStudy_DataBindingComplete(ByVal sender As Object, ByVal e As System.Windows.Forms.DataGridViewBindingCompleteEventArgs) Handles dgvStudy.DataBindingComplete
         For Each column As DataGridViewColumn In dgvStudy.Columns
             column.Visible = SHOW_RAW_COLUMNS OrElse Not column.Name.EndsWith("RAW")
-            column.HeaderText = getColumnHeader(column.Name)
+            column.HeaderText = frmPrintSettings.getColumnTitle(column.Name)
         Next
         dgvStudy.Columns("ID").Visible = False
         dgvStudy.Columns("EventNum").DisplayIndex = progPrefs.eventNumberPosition

@@ -114,7 +114,7 @@ Module modModule1
                 .distance = CStr(tbyteBuffer(3) * 256 * 256 + tbyteBuffer(4) * 256 + tbyteBuffer(5))
                 ' Each time byte holds two decimal digits, so Hex returns them as written: 0x09,
                 ' 0x30, 0x15 read as "9:30:15". Single-digit values keep no leading zero.
-                .time = System.Convert.ToString(Hex(tbyteBuffer(6))) & ":" & Convert.ToString(Hex(tbyteBuffer(7))) & ":" & Convert.ToString(Hex(tbyteBuffer(8)))
+                .time = Hex(tbyteBuffer(6)) & ":" & Hex(tbyteBuffer(7)) & ":" & Hex(tbyteBuffer(8))
                 ' The Hex digit strings are converted to numbers for the arithmetic, so 0x01,
                 ' 0x02, 0x03 count as 3600 + 120 + 3 = 3723 seconds. The value tshortSeconds held
                 ' from the previous record is then subtracted.
@@ -465,9 +465,9 @@ Module modModule1
         Dim tApp As modNewRacDeclares.appInfo
 
         startID = 1000
-        tApp.appVersion = CStr(getHeaderValue(binReader, startID, &H0))
+        tApp.appVersion = CStr(getHeaderValue(binReader, startID, dataTypes.typeString))
         startID = 1001
-        tApp.fileOpen = CBool(getHeaderValue(binReader, startID, &H4))
+        tApp.fileOpen = CBool(getHeaderValue(binReader, startID, dataTypes.typeBool))
 
         Return tApp
     End Function
@@ -482,33 +482,33 @@ Module modModule1
         Dim tPrefs As modNewRacDeclares.Preferences
 
         startID = 2000
-        tPrefs.tempPath = CStr(getHeaderValue(binReader, startID, &H0))
+        tPrefs.tempPath = CStr(getHeaderValue(binReader, startID, dataTypes.typeString))
         startID = 2001
-        tPrefs.dataPath = CStr(getHeaderValue(binReader, startID, &H0))
+        tPrefs.dataPath = CStr(getHeaderValue(binReader, startID, dataTypes.typeString))
         startID = 2002
-        tPrefs.schemesPath = CStr(getHeaderValue(binReader, startID, &H0))
+        tPrefs.schemesPath = CStr(getHeaderValue(binReader, startID, dataTypes.typeString))
         startID = 2003
-        tPrefs.DefaultScheme = CStr(getHeaderValue(binReader, startID, &H0))
+        tPrefs.DefaultScheme = CStr(getHeaderValue(binReader, startID, dataTypes.typeString))
         MsgBox(tPrefs.DefaultScheme)
         startID = 2004
-        tPrefs.Units = CStr(getHeaderValue(binReader, startID, &H0))
+        tPrefs.Units = CStr(getHeaderValue(binReader, startID, dataTypes.typeString))
         startID = 2005
-        tPrefs.GPSFormat = CStr(getHeaderValue(binReader, startID, &H0))
+        tPrefs.GPSFormat = CStr(getHeaderValue(binReader, startID, dataTypes.typeString))
         startID = 2006
-        tPrefs.ElapsedTimeHMS = CStr(getHeaderValue(binReader, startID, &H0))
+        tPrefs.ElapsedTimeHMS = CStr(getHeaderValue(binReader, startID, dataTypes.typeString))
 
         startID = 3000
-        tPrefs.DMICommPort = CStr(getHeaderValue(binReader, startID, &H0))
+        tPrefs.DMICommPort = CStr(getHeaderValue(binReader, startID, dataTypes.typeString))
         startID = 3001
-        tPrefs.DMIBaudRate = CInt(getHeaderValue(binReader, startID, &H2))
+        tPrefs.DMIBaudRate = CInt(getHeaderValue(binReader, startID, dataTypes.typeInteger))
         startID = 3002
-        tPrefs.DMIType = CStr(getHeaderValue(binReader, startID, &H0))
+        tPrefs.DMIType = CStr(getHeaderValue(binReader, startID, dataTypes.typeString))
 
 
         '=====================================================
 
         startID = 4000
-        tPrefs.defaultHeadings = CStr(getHeaderValue(binReader, startID, &H0))
+        tPrefs.defaultHeadings = CStr(getHeaderValue(binReader, startID, dataTypes.typeString))
 
 
         Return tPrefs
@@ -533,51 +533,51 @@ Module modModule1
         '== will allow us to just add to the definitions
         '== should we need to in the future.
         startID = 6000                                                  '-- The value contains a reference to the field I want to return.
-        tSurveyheader.SurveyName = CStr(getHeaderValue(binreader, startID, &H0))
+        tSurveyheader.SurveyName = CStr(getHeaderValue(binreader, startID, dataTypes.typeString))
 
         startID = 6001
-        tSurveyheader.NumEvents = CInt(getHeaderValue(binreader, startID, &H2))
+        tSurveyheader.NumEvents = CInt(getHeaderValue(binreader, startID, dataTypes.typeInteger))
         startID = 6002
         ' A date that is missing or not in M/d/yyyy leaves StartDate at Date.MinValue.
         ' TryParseExact sets that value on failure, and its Boolean result is ignored here.
-        Date.TryParseExact(getHeaderValue(binreader, startID, &H0), "M/d/yyyy", CultureInfo.InvariantCulture, DateTimeStyles.None, tSurveyheader.StartDate)
+        Date.TryParseExact(getHeaderValue(binreader, startID, dataTypes.typeString), "M/d/yyyy", CultureInfo.InvariantCulture, DateTimeStyles.None, tSurveyheader.StartDate)
         startID = 6003
         ' A time-only pattern with DateTimeStyles.None fills the date part with today's date.
-        Date.TryParseExact(getHeaderValue(binreader, startID, &H0), "HH:mm:ss", CultureInfo.InvariantCulture, DateTimeStyles.None, tSurveyheader.startTime)
+        Date.TryParseExact(getHeaderValue(binreader, startID, dataTypes.typeString), "HH:mm:ss", CultureInfo.InvariantCulture, DateTimeStyles.None, tSurveyheader.startTime)
         startID = 6004
-        tSurveyheader.other = CStr(getHeaderValue(binreader, startID, &H0))
+        tSurveyheader.other = CStr(getHeaderValue(binreader, startID, dataTypes.typeString))
         startID = 6005
-        tSurveyheader.startLocation = CStr(getHeaderValue(binreader, startID, &H0))
+        tSurveyheader.startLocation = CStr(getHeaderValue(binreader, startID, dataTypes.typeString))
         startID = 6006
-        tSurveyheader.endLocation = CStr(getHeaderValue(binreader, startID, &H0))
+        tSurveyheader.endLocation = CStr(getHeaderValue(binreader, startID, dataTypes.typeString))
         startID = 6007
-        Date.TryParseExact(getHeaderValue(binreader, startID, &H0), "M/d/yyyy", CultureInfo.InvariantCulture, DateTimeStyles.None, tSurveyheader.DateModified)
+        Date.TryParseExact(getHeaderValue(binreader, startID, dataTypes.typeString), "M/d/yyyy", CultureInfo.InvariantCulture, DateTimeStyles.None, tSurveyheader.DateModified)
         startID = 6008
-        tSurveyheader.isThereGPS = CBool(getHeaderValue(binreader, startID, &H4))
+        tSurveyheader.isThereGPS = CBool(getHeaderValue(binreader, startID, dataTypes.typeBool))
         startID = 6009
         ' CChar keeps only the first character of the value.
-        tSurveyheader.startLatitude.gisDirection = CChar(getHeaderValue(binreader, startID, &H5))
+        tSurveyheader.startLatitude.gisDirection = CChar(getHeaderValue(binreader, startID, dataTypes.typeChar))
 
         startID = 6010
-        tSurveyheader.startLatitude.gisRawGPS = CDbl(getHeaderValue(binreader, startID, &H7))
+        tSurveyheader.startLatitude.gisRawGPS = CDbl(getHeaderValue(binreader, startID, dataTypes.typeDouble))
         startID = 6011
-        tSurveyheader.startLongitude.gisDirection = CChar(getHeaderValue(binreader, startID, &H5))
+        tSurveyheader.startLongitude.gisDirection = CChar(getHeaderValue(binreader, startID, dataTypes.typeChar))
         startID = 6012
-        tSurveyheader.startLongitude.gisRawGPS = CDbl(getHeaderValue(binreader, startID, &H7))
+        tSurveyheader.startLongitude.gisRawGPS = CDbl(getHeaderValue(binreader, startID, dataTypes.typeDouble))
 
         startID = 6013
-        tSurveyheader.endLatitude.gisDirection = CChar(getHeaderValue(binreader, startID, &H5))
+        tSurveyheader.endLatitude.gisDirection = CChar(getHeaderValue(binreader, startID, dataTypes.typeChar))
         startID = 6014
-        tSurveyheader.endLatitude.gisRawGPS = CDbl(getHeaderValue(binreader, startID, &H7))
+        tSurveyheader.endLatitude.gisRawGPS = CDbl(getHeaderValue(binreader, startID, dataTypes.typeDouble))
 
         startID = 6015
-        tSurveyheader.endLongitude.gisDirection = CChar(getHeaderValue(binreader, startID, &H5))
+        tSurveyheader.endLongitude.gisDirection = CChar(getHeaderValue(binreader, startID, dataTypes.typeChar))
         startID = 6016
-        tSurveyheader.endLongitude.gisRawGPS = CDbl(getHeaderValue(binreader, startID, &H7))
+        tSurveyheader.endLongitude.gisRawGPS = CDbl(getHeaderValue(binreader, startID, dataTypes.typeDouble))
         startID = 6017
-        tSurveyheader.FWVer2 = CBool(getHeaderValue(binreader, startID, &H4))
+        tSurveyheader.FWVer2 = CBool(getHeaderValue(binreader, startID, dataTypes.typeBool))
         startID = 6018
-        tSurveyheader.Notes = CStr(getHeaderValue(binreader, startID, &H0))
+        tSurveyheader.Notes = CStr(getHeaderValue(binreader, startID, dataTypes.typeString))
 
         Return tSurveyheader
 
@@ -600,19 +600,19 @@ Module modModule1
         '== will allow us to just add to the definitions
         '== should we need to in the future.
         startID = 5000
-        tFilePrefs.gpsFormat = getHeaderValue(binReader, startID, &H0)
+        tFilePrefs.gpsFormat = getHeaderValue(binReader, startID, dataTypes.typeString)
         startID = 5001
-        tFilePrefs.reportHeading = getHeaderValue(binReader, startID, &H0)
+        tFilePrefs.reportHeading = getHeaderValue(binReader, startID, dataTypes.typeString)
         startID = 5002
-        tFilePrefs.measurementUnits = getHeaderValue(binReader, startID, &H0)
+        tFilePrefs.measurementUnits = getHeaderValue(binReader, startID, dataTypes.typeString)
         startID = 5003
-        tFilePrefs.marginBottom = getHeaderValue(binReader, startID, &H0)
+        tFilePrefs.marginBottom = getHeaderValue(binReader, startID, dataTypes.typeString)
         startID = 5004
-        tFilePrefs.marginLeft = getHeaderValue(binReader, startID, &H0)
+        tFilePrefs.marginLeft = getHeaderValue(binReader, startID, dataTypes.typeString)
         startID = 5005
-        tFilePrefs.marginRight = getHeaderValue(binReader, startID, &H0)
+        tFilePrefs.marginRight = getHeaderValue(binReader, startID, dataTypes.typeString)
         startID = 5006
-        tFilePrefs.marginTop = getHeaderValue(binReader, startID, &H0)
+        tFilePrefs.marginTop = getHeaderValue(binReader, startID, dataTypes.typeString)
 
         ' ensure the 1.2 preference settings are there in proper case or get correct them
         updateOldRacProPreferences(tFilePrefs)
@@ -682,33 +682,33 @@ Module modModule1
     ''' </summary>
     Public Function getSurveyDataStart(ByVal binreader As BinaryReader) As Boolean
         Dim startID As Int16
-        Dim tnextByte As Int16
+        Dim tag As Int16
         startID = 9000                                  '-- The value contains the field where we know the survey data starts
         '== This is a "Forever" loop in case
         '== the tag is not found.
         Do
             ' The tag is compared only after the record's value has been read, so the 9000
             ' record's own value is skipped as well.
-            tnextByte = binreader.ReadInt16()                       '-- ID1, ID2 not really useful here.  Don't read, do increment though.
+            tag = binreader.ReadInt16()                       '-- ID1, ID2 not really useful here.  Don't read, do increment though.
             Select Case CShort(binreader.ReadUInt16())
-                Case 0
+                Case dataTypes.typeString
                     binreader.ReadString()
-                Case 1
+                Case dataTypes.typeShort
                     binreader.ReadInt16()
-                Case 2
+                Case dataTypes.typeInteger
                     binreader.ReadInt32()
-                Case 3
+                Case dataTypes.typeDate
                     binreader.ReadString()
-                Case 4
+                Case dataTypes.typeBool
                     binreader.ReadBoolean()
-                Case 5
+                Case dataTypes.typeChar
                     binreader.ReadChar()
-                Case 6
+                Case dataTypes.typeSingle
                     binreader.ReadSingle()
-                Case 7
+                Case dataTypes.typeDouble
                     binreader.ReadDouble()
             End Select
-        Loop Until tnextByte = startID
+        Loop Until tag = startID
         getSurveyDataStart = True
     End Function
 
@@ -734,7 +734,7 @@ Module modModule1
     ''' read; the file's type code does. The reader never rewinds, so callers must request tags in
     ''' the order they occur in the file, and a tag that has already been passed is not found again.
     ''' </summary>
-    Private Function getHeaderValue(ByVal binReader As BinaryReader, ByVal idByte As Int16, ByVal dataType As Int16) As Object
+    Private Function getHeaderValue(ByVal binReader As BinaryReader, ByVal fieldID As Int16, ByVal dataType As Int16) As Object
         '== Sometimes StartID has information that
         '== we are not actually receiving from
         '== our incoming data file.  It acts
@@ -749,43 +749,43 @@ Module modModule1
         Dim startPos As Integer
         Dim tobjReturn As Object = Nothing
         startPos = binReader.BaseStream.Position
-        Dim tbyteTag As Int16
+        Dim tag As Int16
         '== This is a "Forever" loop in case
         '== the tag is not found.
 
         Do
-            tbyteTag = binReader.ReadInt16()                       '-- ID1, ID2 not really useful here.  Don't read, do increment though.
+            tag = binReader.ReadInt16()                       '-- ID1, ID2 not really useful here.  Don't read, do increment though.
             ' CShort on a type code above 32767 throws OverflowException. A code outside 0 to 7
             ' reads no value, so the next pass takes that value's bytes as the following tag.
             Select Case CShort(binReader.ReadUInt16())                                               '-- Store what value it is!
-                Case 0
-                    tobjReturn = CStr(binReader.ReadString())
-                Case 1
+                Case dataTypes.typeString
+                    tobjReturn = binReader.ReadString()
+                Case dataTypes.typeShort
                     tobjReturn = binReader.ReadInt16()
-                Case 2
-                    tobjReturn = CInt(binReader.ReadInt32())
-                Case 3
-                    tobjReturn = CStr(binReader.ReadString())
-                Case 4
-                    tobjReturn = CBool(binReader.ReadBoolean())
-                Case 5
-                    tobjReturn = CChar(binReader.ReadChar())
-                Case 6
-                    tobjReturn = CSng(binReader.ReadSingle())
-                Case 7
-                    tobjReturn = CDbl(binReader.ReadDouble())
+                Case dataTypes.typeInteger
+                    tobjReturn = binReader.ReadInt32()
+                Case dataTypes.typeDate
+                    tobjReturn = binReader.ReadString()
+                Case dataTypes.typeBool
+                    tobjReturn = binReader.ReadBoolean()
+                Case dataTypes.typeChar
+                    tobjReturn = binReader.ReadChar()
+                Case dataTypes.typeSingle
+                    tobjReturn = binReader.ReadSingle()
+                Case dataTypes.typeDouble
+                    tobjReturn = binReader.ReadDouble()
             End Select
 
             ' Every record passed over on the way to the requested tag adds one to openErrors;
             ' openForMerge takes a nonzero count as a sign that the file carries fields this
             ' reader does not ask for.
-            If idByte = tbyteTag Then
+            If fieldID = tag Then
                 Exit Do                                                     '-- Found the data, no longer need  to loop
             Else
                 openErrors += 1
             End If
 
-        Loop Until tbyteTag = idByte
+        Loop Until tag = fieldID
         Return tobjReturn
     End Function
 
@@ -1011,7 +1011,7 @@ Module modModule1
                 Case -1
             End Select
 
-            If svyEvents(2).EventCode(i) = CDbl("-2") Then If j = 1 Then Dim tDate As Date = Now
+            If svyEvents(2).EventCode(i) = -2 Then If j = 1 Then Dim tDate As Date = Now
 
             If surveyHdr.isThereGPS Then
 
@@ -1021,7 +1021,7 @@ Module modModule1
             End If
 
             If svyEvents(2).Latitude(0) <> 0.0# And svyEvents(2).Longitude(0) <> 0.0# Then
-                If svyEvents(2).EventCode(i) <> CDbl("-9") Then
+                If svyEvents(2).EventCode(i) <> -9 Then
 
                 End If
             End If
