@@ -15,19 +15,18 @@ namespace FPSpread
         /// </summary>
         void Init()
         {
-            IConnectionPoint    icp = null;
+            IConnectionPoint    connectionPoint = null;
             // This is the interface ID of the event interface, given as the 16 raw bytes that
             // Guid(byte[]) requires. The control must expose a connection point for exactly this
             // ID, or FindConnectionPoint fails and nothing is subscribed.
-            Guid                IID_Ifp = new System.Guid(new byte[] { 0xc5, 0x41, 0xf8, 0x41, 0x16, 0xae, 0xd5, 0x11, 0x88, 0x17, 0x0, 0x50, 0xda, 0x6e, 0xf5, 0xe5 });
+            Guid                eventsIid = new System.Guid(new byte[] { 0xc5, 0x41, 0xf8, 0x41, 0x16, 0xae, 0xd5, 0x11, 0x88, 0x17, 0x0, 0x50, 0xda, 0x6e, 0xf5, 0xe5 });
 
             // The container came from the constructor and is kept for the object's whole life,
             // because this lookup runs again after every full release of the connection point.
-            m_ConnectionPointContainer.FindConnectionPoint(ref IID_Ifp, out icp);
-            m_ConnectionPoint = (IConnectionPoint)icp;
+            m_ConnectionPointContainer.FindConnectionPoint(ref eventsIid, out connectionPoint);
+            m_ConnectionPoint = connectionPoint;
             // The list is created together with the connection point, and the remove methods set
-            // both to null at the same moment. In the shown code either both are set or both are
-            // null.
+            // both to null at the same moment, so either both are set or both are null.
             m_aEventSinkHelpers = new ArrayList();
         }
 
@@ -38,7 +37,7 @@ namespace FPSpread
         /// handler that was already added. Adding the same delegate twice leaves two sinks at the
         /// control, and two removals are needed.
         /// </summary>
-        public void add_ScriptKeyUp(_DSpreadEvents_ScriptKeyUpEventHandler c)
+        public void add_ScriptKeyUp(_DSpreadEvents_ScriptKeyUpEventHandler handler)
         {
             // Every add and remove method locks this same instance. The lazy Init, the Advise and
             // the list update therefore run as one step relative to every other subscription
@@ -54,18 +53,18 @@ namespace FPSpread
                     Init();
                 }
 
-                _DSpreadEvents_SinkHelper sh = new _DSpreadEvents_SinkHelper();
-                int fc = 0;
+                _DSpreadEvents_SinkHelper helper = new _DSpreadEvents_SinkHelper();
+                int cookie = 0;
                 // Advise runs before the helper enters the list. If it throws, the list never
                 // holds an entry whose cookie was not issued.
-                m_ConnectionPoint.Advise(sh, out fc);
+                m_ConnectionPoint.Advise(helper, out cookie);
                 // The cookie is the only key Unadvise accepts, so it has to stay on the helper
                 // until removal.
-                sh.m_dwCookie = fc;
+                helper.m_dwCookie = cookie;
                 // Only this event's delegate slot is set. The remove methods find helpers by that
                 // slot, so each helper serves exactly one event.
-                sh.m_ScriptKeyUpDelegate = c;
-                m_aEventSinkHelpers.Add(sh);
+                helper.m_ScriptKeyUpDelegate = handler;
+                m_aEventSinkHelpers.Add(helper);
 
             }
             finally
@@ -75,10 +74,10 @@ namespace FPSpread
             }
         }
         /// <summary>
-        /// Unsubscribes the first sink whose ScriptKeyUp delegate equals c, then stops. A handler
-        /// that was never added, or a null c, matches nothing, and the call has no effect.
+        /// Unsubscribes the first sink whose ScriptKeyUp delegate equals handler, then stops. A handler
+        /// that was never added, or a null handler, matches nothing, and the call has no effect.
         /// </summary>
-        public void remove_ScriptKeyUp(_DSpreadEvents_ScriptKeyUpEventHandler c)
+        public void remove_ScriptKeyUp(_DSpreadEvents_ScriptKeyUpEventHandler handler)
         {
             System.Threading.Monitor.Enter(this);
             try
@@ -90,19 +89,19 @@ namespace FPSpread
                     // The count is read before RemoveAt shrinks the list. The loop breaks right
                     // after a removal, so this old bound is never used to index the shorter list.
                     int             cEventSinkHelpers = m_aEventSinkHelpers.Count;
-                    _DSpreadEvents_SinkHelper  sh;
+                    _DSpreadEvents_SinkHelper  helper;
                     for (int i = 0; i < cEventSinkHelpers; i++)
                     {
-                        sh = (_DSpreadEvents_SinkHelper)m_aEventSinkHelpers[i];
+                        helper = (_DSpreadEvents_SinkHelper)m_aEventSinkHelpers[i];
                         // Delegate.Equals compares target and method, so a new delegate built from
                         // the same method on the same object still matches. The null test skips
                         // helpers that serve other events.
-                        if (sh.m_ScriptKeyUpDelegate != null && sh.m_ScriptKeyUpDelegate.Equals(c))
+                        if (helper.m_ScriptKeyUpDelegate != null && helper.m_ScriptKeyUpDelegate.Equals(handler))
                         {
                             m_aEventSinkHelpers.RemoveAt(i);
                             // Ends only this sink's subscription at the control, using the cookie
                             // from Advise. Sinks of other handlers keep receiving calls.
-                            m_ConnectionPoint.Unadvise(sh.m_dwCookie);
+                            m_ConnectionPoint.Unadvise(helper.m_dwCookie);
                             // The list is shared by all events, so this count covers every handler
                             // of every event. Example: with 3 helpers the count is 3 and the
                             // connection point stays. With exactly 1, the list is now empty and
@@ -135,7 +134,7 @@ namespace FPSpread
         /// Adds one OLECompleteDrag handler on a sink and cookie of its own. The connection point
         /// is looked up first if none is held.
         /// </summary>
-        public void add_OLECompleteDrag(_DSpreadEvents_OLECompleteDragEventHandler c)
+        public void add_OLECompleteDrag(_DSpreadEvents_OLECompleteDragEventHandler handler)
         {
             System.Threading.Monitor.Enter(this);
             try
@@ -145,12 +144,12 @@ namespace FPSpread
                     Init();
                 }
 
-                _DSpreadEvents_SinkHelper sh = new _DSpreadEvents_SinkHelper();
-                int fc = 0;
-                m_ConnectionPoint.Advise(sh, out fc);
-                sh.m_dwCookie = fc;
-                sh.m_OLECompleteDragDelegate = c;
-                m_aEventSinkHelpers.Add(sh);
+                _DSpreadEvents_SinkHelper helper = new _DSpreadEvents_SinkHelper();
+                int cookie = 0;
+                m_ConnectionPoint.Advise(helper, out cookie);
+                helper.m_dwCookie = cookie;
+                helper.m_OLECompleteDragDelegate = handler;
+                m_aEventSinkHelpers.Add(helper);
 
             }
             finally
@@ -159,10 +158,10 @@ namespace FPSpread
             }
         }
         /// <summary>
-        /// Removes the first sink whose OLECompleteDrag delegate equals c and unadvises its cookie.
+        /// Removes the first sink whose OLECompleteDrag delegate equals handler and unadvises its cookie.
         /// If that sink was the last one for any event, the connection point is released too.
         /// </summary>
-        public void remove_OLECompleteDrag(_DSpreadEvents_OLECompleteDragEventHandler c)
+        public void remove_OLECompleteDrag(_DSpreadEvents_OLECompleteDragEventHandler handler)
         {
             System.Threading.Monitor.Enter(this);
             try
@@ -170,14 +169,14 @@ namespace FPSpread
                 if (m_aEventSinkHelpers != null)
                 {
                     int             cEventSinkHelpers = m_aEventSinkHelpers.Count;
-                    _DSpreadEvents_SinkHelper  sh;
+                    _DSpreadEvents_SinkHelper  helper;
                     for (int i = 0; i < cEventSinkHelpers; i++)
                     {
-                        sh = (_DSpreadEvents_SinkHelper)m_aEventSinkHelpers[i];
-                        if (sh.m_OLECompleteDragDelegate != null && sh.m_OLECompleteDragDelegate.Equals(c))
+                        helper = (_DSpreadEvents_SinkHelper)m_aEventSinkHelpers[i];
+                        if (helper.m_OLECompleteDragDelegate != null && helper.m_OLECompleteDragDelegate.Equals(handler))
                         {
                             m_aEventSinkHelpers.RemoveAt(i);
-                            m_ConnectionPoint.Unadvise(sh.m_dwCookie);
+                            m_ConnectionPoint.Unadvise(helper.m_dwCookie);
                             // A count of 1 before removal means this was the only sink left of any
                             // event.
                             if (cEventSinkHelpers == 1)
@@ -201,7 +200,7 @@ namespace FPSpread
         /// Adds an OLEDragDrop handler. Each call advises a separate sink, so duplicate adds give
         /// duplicate subscriptions.
         /// </summary>
-        public void add_OLEDragDrop(_DSpreadEvents_OLEDragDropEventHandler c)
+        public void add_OLEDragDrop(_DSpreadEvents_OLEDragDropEventHandler handler)
         {
             System.Threading.Monitor.Enter(this);
             try
@@ -211,12 +210,12 @@ namespace FPSpread
                     Init();
                 }
 
-                _DSpreadEvents_SinkHelper sh = new _DSpreadEvents_SinkHelper();
-                int fc = 0;
-                m_ConnectionPoint.Advise(sh, out fc);
-                sh.m_dwCookie = fc;
-                sh.m_OLEDragDropDelegate = c;
-                m_aEventSinkHelpers.Add(sh);
+                _DSpreadEvents_SinkHelper helper = new _DSpreadEvents_SinkHelper();
+                int cookie = 0;
+                m_ConnectionPoint.Advise(helper, out cookie);
+                helper.m_dwCookie = cookie;
+                helper.m_OLEDragDropDelegate = handler;
+                m_aEventSinkHelpers.Add(helper);
 
             }
             finally
@@ -225,10 +224,10 @@ namespace FPSpread
             }
         }
         /// <summary>
-        /// Removes one OLEDragDrop subscription matching c. Null or unknown handlers leave
+        /// Removes one OLEDragDrop subscription matching handler. Null or unknown handlers leave
         /// everything unchanged.
         /// </summary>
-        public void remove_OLEDragDrop(_DSpreadEvents_OLEDragDropEventHandler c)
+        public void remove_OLEDragDrop(_DSpreadEvents_OLEDragDropEventHandler handler)
         {
             System.Threading.Monitor.Enter(this);
             try
@@ -236,14 +235,14 @@ namespace FPSpread
                 if (m_aEventSinkHelpers != null)
                 {
                     int             cEventSinkHelpers = m_aEventSinkHelpers.Count;
-                    _DSpreadEvents_SinkHelper  sh;
+                    _DSpreadEvents_SinkHelper  helper;
                     for (int i = 0; i < cEventSinkHelpers; i++)
                     {
-                        sh = (_DSpreadEvents_SinkHelper)m_aEventSinkHelpers[i];
-                        if (sh.m_OLEDragDropDelegate != null && sh.m_OLEDragDropDelegate.Equals(c))
+                        helper = (_DSpreadEvents_SinkHelper)m_aEventSinkHelpers[i];
+                        if (helper.m_OLEDragDropDelegate != null && helper.m_OLEDragDropDelegate.Equals(handler))
                         {
                             m_aEventSinkHelpers.RemoveAt(i);
-                            m_ConnectionPoint.Unadvise(sh.m_dwCookie);
+                            m_ConnectionPoint.Unadvise(helper.m_dwCookie);
                             if (cEventSinkHelpers == 1)
                             {
                                 Marshal.ReleaseComObject(m_ConnectionPoint);
@@ -265,7 +264,7 @@ namespace FPSpread
         /// Adds an OLEDragOver handler on a new sink. Init runs first when the connection point was
         /// released or never fetched.
         /// </summary>
-        public void add_OLEDragOver(_DSpreadEvents_OLEDragOverEventHandler c)
+        public void add_OLEDragOver(_DSpreadEvents_OLEDragOverEventHandler handler)
         {
             System.Threading.Monitor.Enter(this);
             try
@@ -275,12 +274,12 @@ namespace FPSpread
                     Init();
                 }
 
-                _DSpreadEvents_SinkHelper sh = new _DSpreadEvents_SinkHelper();
-                int fc = 0;
-                m_ConnectionPoint.Advise(sh, out fc);
-                sh.m_dwCookie = fc;
-                sh.m_OLEDragOverDelegate = c;
-                m_aEventSinkHelpers.Add(sh);
+                _DSpreadEvents_SinkHelper helper = new _DSpreadEvents_SinkHelper();
+                int cookie = 0;
+                m_ConnectionPoint.Advise(helper, out cookie);
+                helper.m_dwCookie = cookie;
+                helper.m_OLEDragOverDelegate = handler;
+                m_aEventSinkHelpers.Add(helper);
 
             }
             finally
@@ -289,10 +288,10 @@ namespace FPSpread
             }
         }
         /// <summary>
-        /// Removes one OLEDragOver subscription for c. The connection point is released only when
+        /// Removes one OLEDragOver subscription for handler. The connection point is released only when
         /// no sink of any event remains.
         /// </summary>
-        public void remove_OLEDragOver(_DSpreadEvents_OLEDragOverEventHandler c)
+        public void remove_OLEDragOver(_DSpreadEvents_OLEDragOverEventHandler handler)
         {
             System.Threading.Monitor.Enter(this);
             try
@@ -300,14 +299,14 @@ namespace FPSpread
                 if (m_aEventSinkHelpers != null)
                 {
                     int             cEventSinkHelpers = m_aEventSinkHelpers.Count;
-                    _DSpreadEvents_SinkHelper  sh;
+                    _DSpreadEvents_SinkHelper  helper;
                     for (int i = 0; i < cEventSinkHelpers; i++)
                     {
-                        sh = (_DSpreadEvents_SinkHelper)m_aEventSinkHelpers[i];
-                        if (sh.m_OLEDragOverDelegate != null && sh.m_OLEDragOverDelegate.Equals(c))
+                        helper = (_DSpreadEvents_SinkHelper)m_aEventSinkHelpers[i];
+                        if (helper.m_OLEDragOverDelegate != null && helper.m_OLEDragOverDelegate.Equals(handler))
                         {
                             m_aEventSinkHelpers.RemoveAt(i);
-                            m_ConnectionPoint.Unadvise(sh.m_dwCookie);
+                            m_ConnectionPoint.Unadvise(helper.m_dwCookie);
                             if (cEventSinkHelpers == 1)
                             {
                                 Marshal.ReleaseComObject(m_ConnectionPoint);
@@ -329,7 +328,7 @@ namespace FPSpread
         /// Adds an OLEGiveFeedback handler on its own sink. The cookie it gets back is the key for
         /// its later removal.
         /// </summary>
-        public void add_OLEGiveFeedback(_DSpreadEvents_OLEGiveFeedbackEventHandler c)
+        public void add_OLEGiveFeedback(_DSpreadEvents_OLEGiveFeedbackEventHandler handler)
         {
             System.Threading.Monitor.Enter(this);
             try
@@ -339,12 +338,12 @@ namespace FPSpread
                     Init();
                 }
 
-                _DSpreadEvents_SinkHelper sh = new _DSpreadEvents_SinkHelper();
-                int fc = 0;
-                m_ConnectionPoint.Advise(sh, out fc);
-                sh.m_dwCookie = fc;
-                sh.m_OLEGiveFeedbackDelegate = c;
-                m_aEventSinkHelpers.Add(sh);
+                _DSpreadEvents_SinkHelper helper = new _DSpreadEvents_SinkHelper();
+                int cookie = 0;
+                m_ConnectionPoint.Advise(helper, out cookie);
+                helper.m_dwCookie = cookie;
+                helper.m_OLEGiveFeedbackDelegate = handler;
+                m_aEventSinkHelpers.Add(helper);
 
             }
             finally
@@ -353,10 +352,10 @@ namespace FPSpread
             }
         }
         /// <summary>
-        /// Removes the first OLEGiveFeedback sink whose delegate equals c. A second identical
+        /// Removes the first OLEGiveFeedback sink whose delegate equals handler. A second identical
         /// handler stays subscribed until a second call.
         /// </summary>
-        public void remove_OLEGiveFeedback(_DSpreadEvents_OLEGiveFeedbackEventHandler c)
+        public void remove_OLEGiveFeedback(_DSpreadEvents_OLEGiveFeedbackEventHandler handler)
         {
             System.Threading.Monitor.Enter(this);
             try
@@ -364,14 +363,14 @@ namespace FPSpread
                 if (m_aEventSinkHelpers != null)
                 {
                     int             cEventSinkHelpers = m_aEventSinkHelpers.Count;
-                    _DSpreadEvents_SinkHelper  sh;
+                    _DSpreadEvents_SinkHelper  helper;
                     for (int i = 0; i < cEventSinkHelpers; i++)
                     {
-                        sh = (_DSpreadEvents_SinkHelper)m_aEventSinkHelpers[i];
-                        if (sh.m_OLEGiveFeedbackDelegate != null && sh.m_OLEGiveFeedbackDelegate.Equals(c))
+                        helper = (_DSpreadEvents_SinkHelper)m_aEventSinkHelpers[i];
+                        if (helper.m_OLEGiveFeedbackDelegate != null && helper.m_OLEGiveFeedbackDelegate.Equals(handler))
                         {
                             m_aEventSinkHelpers.RemoveAt(i);
-                            m_ConnectionPoint.Unadvise(sh.m_dwCookie);
+                            m_ConnectionPoint.Unadvise(helper.m_dwCookie);
                             if (cEventSinkHelpers == 1)
                             {
                                 Marshal.ReleaseComObject(m_ConnectionPoint);
@@ -392,7 +391,7 @@ namespace FPSpread
         /// <summary>
         /// Adds an OLESetData handler. If Advise fails, nothing enters the sink list.
         /// </summary>
-        public void add_OLESetData(_DSpreadEvents_OLESetDataEventHandler c)
+        public void add_OLESetData(_DSpreadEvents_OLESetDataEventHandler handler)
         {
             System.Threading.Monitor.Enter(this);
             try
@@ -402,12 +401,12 @@ namespace FPSpread
                     Init();
                 }
 
-                _DSpreadEvents_SinkHelper sh = new _DSpreadEvents_SinkHelper();
-                int fc = 0;
-                m_ConnectionPoint.Advise(sh, out fc);
-                sh.m_dwCookie = fc;
-                sh.m_OLESetDataDelegate = c;
-                m_aEventSinkHelpers.Add(sh);
+                _DSpreadEvents_SinkHelper helper = new _DSpreadEvents_SinkHelper();
+                int cookie = 0;
+                m_ConnectionPoint.Advise(helper, out cookie);
+                helper.m_dwCookie = cookie;
+                helper.m_OLESetDataDelegate = handler;
+                m_aEventSinkHelpers.Add(helper);
 
             }
             finally
@@ -416,10 +415,10 @@ namespace FPSpread
             }
         }
         /// <summary>
-        /// Removes one OLESetData subscription for c. Removing before any add returns at once,
+        /// Removes one OLESetData subscription for handler. Removing before any add returns at once,
         /// because the list is null.
         /// </summary>
-        public void remove_OLESetData(_DSpreadEvents_OLESetDataEventHandler c)
+        public void remove_OLESetData(_DSpreadEvents_OLESetDataEventHandler handler)
         {
             System.Threading.Monitor.Enter(this);
             try
@@ -427,14 +426,14 @@ namespace FPSpread
                 if (m_aEventSinkHelpers != null)
                 {
                     int             cEventSinkHelpers = m_aEventSinkHelpers.Count;
-                    _DSpreadEvents_SinkHelper  sh;
+                    _DSpreadEvents_SinkHelper  helper;
                     for (int i = 0; i < cEventSinkHelpers; i++)
                     {
-                        sh = (_DSpreadEvents_SinkHelper)m_aEventSinkHelpers[i];
-                        if (sh.m_OLESetDataDelegate != null && sh.m_OLESetDataDelegate.Equals(c))
+                        helper = (_DSpreadEvents_SinkHelper)m_aEventSinkHelpers[i];
+                        if (helper.m_OLESetDataDelegate != null && helper.m_OLESetDataDelegate.Equals(handler))
                         {
                             m_aEventSinkHelpers.RemoveAt(i);
-                            m_ConnectionPoint.Unadvise(sh.m_dwCookie);
+                            m_ConnectionPoint.Unadvise(helper.m_dwCookie);
                             if (cEventSinkHelpers == 1)
                             {
                                 Marshal.ReleaseComObject(m_ConnectionPoint);
@@ -456,7 +455,7 @@ namespace FPSpread
         /// Adds an OLEStartDrag handler. It takes the same instance lock as every other add and
         /// remove.
         /// </summary>
-        public void add_OLEStartDrag(_DSpreadEvents_OLEStartDragEventHandler c)
+        public void add_OLEStartDrag(_DSpreadEvents_OLEStartDragEventHandler handler)
         {
             System.Threading.Monitor.Enter(this);
             try
@@ -466,12 +465,12 @@ namespace FPSpread
                     Init();
                 }
 
-                _DSpreadEvents_SinkHelper sh = new _DSpreadEvents_SinkHelper();
-                int fc = 0;
-                m_ConnectionPoint.Advise(sh, out fc);
-                sh.m_dwCookie = fc;
-                sh.m_OLEStartDragDelegate = c;
-                m_aEventSinkHelpers.Add(sh);
+                _DSpreadEvents_SinkHelper helper = new _DSpreadEvents_SinkHelper();
+                int cookie = 0;
+                m_ConnectionPoint.Advise(helper, out cookie);
+                helper.m_dwCookie = cookie;
+                helper.m_OLEStartDragDelegate = handler;
+                m_aEventSinkHelpers.Add(helper);
 
             }
             finally
@@ -480,10 +479,10 @@ namespace FPSpread
             }
         }
         /// <summary>
-        /// Removes one OLEStartDrag subscription for c. The search runs over the helpers of all
+        /// Removes one OLEStartDrag subscription for handler. The search runs over the helpers of all
         /// events and skips those whose OLEStartDrag slot is empty.
         /// </summary>
-        public void remove_OLEStartDrag(_DSpreadEvents_OLEStartDragEventHandler c)
+        public void remove_OLEStartDrag(_DSpreadEvents_OLEStartDragEventHandler handler)
         {
             System.Threading.Monitor.Enter(this);
             try
@@ -491,14 +490,14 @@ namespace FPSpread
                 if (m_aEventSinkHelpers != null)
                 {
                     int             cEventSinkHelpers = m_aEventSinkHelpers.Count;
-                    _DSpreadEvents_SinkHelper  sh;
+                    _DSpreadEvents_SinkHelper  helper;
                     for (int i = 0; i < cEventSinkHelpers; i++)
                     {
-                        sh = (_DSpreadEvents_SinkHelper)m_aEventSinkHelpers[i];
-                        if (sh.m_OLEStartDragDelegate != null && sh.m_OLEStartDragDelegate.Equals(c))
+                        helper = (_DSpreadEvents_SinkHelper)m_aEventSinkHelpers[i];
+                        if (helper.m_OLEStartDragDelegate != null && helper.m_OLEStartDragDelegate.Equals(handler))
                         {
                             m_aEventSinkHelpers.RemoveAt(i);
-                            m_ConnectionPoint.Unadvise(sh.m_dwCookie);
+                            m_ConnectionPoint.Unadvise(helper.m_dwCookie);
                             if (cEventSinkHelpers == 1)
                             {
                                 Marshal.ReleaseComObject(m_ConnectionPoint);
@@ -519,7 +518,7 @@ namespace FPSpread
         /// <summary>
         /// Adds a BeforeUserSort handler on a new sink with its own cookie.
         /// </summary>
-        public void add_BeforeUserSort(_DSpreadEvents_BeforeUserSortEventHandler c)
+        public void add_BeforeUserSort(_DSpreadEvents_BeforeUserSortEventHandler handler)
         {
             System.Threading.Monitor.Enter(this);
             try
@@ -529,12 +528,12 @@ namespace FPSpread
                     Init();
                 }
 
-                _DSpreadEvents_SinkHelper sh = new _DSpreadEvents_SinkHelper();
-                int fc = 0;
-                m_ConnectionPoint.Advise(sh, out fc);
-                sh.m_dwCookie = fc;
-                sh.m_BeforeUserSortDelegate = c;
-                m_aEventSinkHelpers.Add(sh);
+                _DSpreadEvents_SinkHelper helper = new _DSpreadEvents_SinkHelper();
+                int cookie = 0;
+                m_ConnectionPoint.Advise(helper, out cookie);
+                helper.m_dwCookie = cookie;
+                helper.m_BeforeUserSortDelegate = handler;
+                m_aEventSinkHelpers.Add(helper);
 
             }
             finally
@@ -543,10 +542,10 @@ namespace FPSpread
             }
         }
         /// <summary>
-        /// Removes the first BeforeUserSort sink that equals c. If it was the only sink of any
+        /// Removes the first BeforeUserSort sink that equals handler. If it was the only sink of any
         /// event, the connection point and the list are both dropped.
         /// </summary>
-        public void remove_BeforeUserSort(_DSpreadEvents_BeforeUserSortEventHandler c)
+        public void remove_BeforeUserSort(_DSpreadEvents_BeforeUserSortEventHandler handler)
         {
             System.Threading.Monitor.Enter(this);
             try
@@ -554,14 +553,14 @@ namespace FPSpread
                 if (m_aEventSinkHelpers != null)
                 {
                     int             cEventSinkHelpers = m_aEventSinkHelpers.Count;
-                    _DSpreadEvents_SinkHelper  sh;
+                    _DSpreadEvents_SinkHelper  helper;
                     for (int i = 0; i < cEventSinkHelpers; i++)
                     {
-                        sh = (_DSpreadEvents_SinkHelper)m_aEventSinkHelpers[i];
-                        if (sh.m_BeforeUserSortDelegate != null && sh.m_BeforeUserSortDelegate.Equals(c))
+                        helper = (_DSpreadEvents_SinkHelper)m_aEventSinkHelpers[i];
+                        if (helper.m_BeforeUserSortDelegate != null && helper.m_BeforeUserSortDelegate.Equals(handler))
                         {
                             m_aEventSinkHelpers.RemoveAt(i);
-                            m_ConnectionPoint.Unadvise(sh.m_dwCookie);
+                            m_ConnectionPoint.Unadvise(helper.m_dwCookie);
                             if (cEventSinkHelpers == 1)
                             {
                                 Marshal.ReleaseComObject(m_ConnectionPoint);
@@ -583,7 +582,7 @@ namespace FPSpread
         /// Adds an AfterUserSort handler. The connection point is fetched lazily here when none is
         /// held.
         /// </summary>
-        public void add_AfterUserSort(_DSpreadEvents_AfterUserSortEventHandler c)
+        public void add_AfterUserSort(_DSpreadEvents_AfterUserSortEventHandler handler)
         {
             System.Threading.Monitor.Enter(this);
             try
@@ -593,12 +592,12 @@ namespace FPSpread
                     Init();
                 }
 
-                _DSpreadEvents_SinkHelper sh = new _DSpreadEvents_SinkHelper();
-                int fc = 0;
-                m_ConnectionPoint.Advise(sh, out fc);
-                sh.m_dwCookie = fc;
-                sh.m_AfterUserSortDelegate = c;
-                m_aEventSinkHelpers.Add(sh);
+                _DSpreadEvents_SinkHelper helper = new _DSpreadEvents_SinkHelper();
+                int cookie = 0;
+                m_ConnectionPoint.Advise(helper, out cookie);
+                helper.m_dwCookie = cookie;
+                helper.m_AfterUserSortDelegate = handler;
+                m_aEventSinkHelpers.Add(helper);
 
             }
             finally
@@ -607,10 +606,10 @@ namespace FPSpread
             }
         }
         /// <summary>
-        /// Removes one AfterUserSort subscription for c. A handler built from the same method and
+        /// Removes one AfterUserSort subscription for handler. A handler built from the same method and
         /// target also matches, through Delegate.Equals.
         /// </summary>
-        public void remove_AfterUserSort(_DSpreadEvents_AfterUserSortEventHandler c)
+        public void remove_AfterUserSort(_DSpreadEvents_AfterUserSortEventHandler handler)
         {
             System.Threading.Monitor.Enter(this);
             try
@@ -618,14 +617,14 @@ namespace FPSpread
                 if (m_aEventSinkHelpers != null)
                 {
                     int             cEventSinkHelpers = m_aEventSinkHelpers.Count;
-                    _DSpreadEvents_SinkHelper  sh;
+                    _DSpreadEvents_SinkHelper  helper;
                     for (int i = 0; i < cEventSinkHelpers; i++)
                     {
-                        sh = (_DSpreadEvents_SinkHelper)m_aEventSinkHelpers[i];
-                        if (sh.m_AfterUserSortDelegate != null && sh.m_AfterUserSortDelegate.Equals(c))
+                        helper = (_DSpreadEvents_SinkHelper)m_aEventSinkHelpers[i];
+                        if (helper.m_AfterUserSortDelegate != null && helper.m_AfterUserSortDelegate.Equals(handler))
                         {
                             m_aEventSinkHelpers.RemoveAt(i);
-                            m_ConnectionPoint.Unadvise(sh.m_dwCookie);
+                            m_ConnectionPoint.Unadvise(helper.m_dwCookie);
                             if (cEventSinkHelpers == 1)
                             {
                                 Marshal.ReleaseComObject(m_ConnectionPoint);
@@ -647,7 +646,7 @@ namespace FPSpread
         /// Adds a KeyDown handler. Every add gets a separate sink, even for a delegate that is
         /// already subscribed.
         /// </summary>
-        public void add_KeyDown(_DSpreadEvents_KeyDownEventHandler c)
+        public void add_KeyDown(_DSpreadEvents_KeyDownEventHandler handler)
         {
             System.Threading.Monitor.Enter(this);
             try
@@ -657,12 +656,12 @@ namespace FPSpread
                     Init();
                 }
 
-                _DSpreadEvents_SinkHelper sh = new _DSpreadEvents_SinkHelper();
-                int fc = 0;
-                m_ConnectionPoint.Advise(sh, out fc);
-                sh.m_dwCookie = fc;
-                sh.m_KeyDownDelegate = c;
-                m_aEventSinkHelpers.Add(sh);
+                _DSpreadEvents_SinkHelper helper = new _DSpreadEvents_SinkHelper();
+                int cookie = 0;
+                m_ConnectionPoint.Advise(helper, out cookie);
+                helper.m_dwCookie = cookie;
+                helper.m_KeyDownDelegate = handler;
+                m_aEventSinkHelpers.Add(helper);
 
             }
             finally
@@ -671,10 +670,10 @@ namespace FPSpread
             }
         }
         /// <summary>
-        /// Removes one KeyDown subscription for c, stopping at the first match. Unknown handlers
+        /// Removes one KeyDown subscription for handler, stopping at the first match. Unknown handlers
         /// change nothing.
         /// </summary>
-        public void remove_KeyDown(_DSpreadEvents_KeyDownEventHandler c)
+        public void remove_KeyDown(_DSpreadEvents_KeyDownEventHandler handler)
         {
             System.Threading.Monitor.Enter(this);
             try
@@ -682,14 +681,14 @@ namespace FPSpread
                 if (m_aEventSinkHelpers != null)
                 {
                     int             cEventSinkHelpers = m_aEventSinkHelpers.Count;
-                    _DSpreadEvents_SinkHelper  sh;
+                    _DSpreadEvents_SinkHelper  helper;
                     for (int i = 0; i < cEventSinkHelpers; i++)
                     {
-                        sh = (_DSpreadEvents_SinkHelper)m_aEventSinkHelpers[i];
-                        if (sh.m_KeyDownDelegate != null && sh.m_KeyDownDelegate.Equals(c))
+                        helper = (_DSpreadEvents_SinkHelper)m_aEventSinkHelpers[i];
+                        if (helper.m_KeyDownDelegate != null && helper.m_KeyDownDelegate.Equals(handler))
                         {
                             m_aEventSinkHelpers.RemoveAt(i);
-                            m_ConnectionPoint.Unadvise(sh.m_dwCookie);
+                            m_ConnectionPoint.Unadvise(helper.m_dwCookie);
                             if (cEventSinkHelpers == 1)
                             {
                                 Marshal.ReleaseComObject(m_ConnectionPoint);
@@ -710,7 +709,7 @@ namespace FPSpread
         /// <summary>
         /// Adds a KeyPress handler on its own sink and cookie.
         /// </summary>
-        public void add_KeyPress(_DSpreadEvents_KeyPressEventHandler c)
+        public void add_KeyPress(_DSpreadEvents_KeyPressEventHandler handler)
         {
             System.Threading.Monitor.Enter(this);
             try
@@ -720,12 +719,12 @@ namespace FPSpread
                     Init();
                 }
 
-                _DSpreadEvents_SinkHelper sh = new _DSpreadEvents_SinkHelper();
-                int fc = 0;
-                m_ConnectionPoint.Advise(sh, out fc);
-                sh.m_dwCookie = fc;
-                sh.m_KeyPressDelegate = c;
-                m_aEventSinkHelpers.Add(sh);
+                _DSpreadEvents_SinkHelper helper = new _DSpreadEvents_SinkHelper();
+                int cookie = 0;
+                m_ConnectionPoint.Advise(helper, out cookie);
+                helper.m_dwCookie = cookie;
+                helper.m_KeyPressDelegate = handler;
+                m_aEventSinkHelpers.Add(helper);
 
             }
             finally
@@ -734,10 +733,10 @@ namespace FPSpread
             }
         }
         /// <summary>
-        /// Removes the first KeyPress sink matching c. The connection point stays while helpers of
+        /// Removes the first KeyPress sink matching handler. The connection point stays while helpers of
         /// other events remain.
         /// </summary>
-        public void remove_KeyPress(_DSpreadEvents_KeyPressEventHandler c)
+        public void remove_KeyPress(_DSpreadEvents_KeyPressEventHandler handler)
         {
             System.Threading.Monitor.Enter(this);
             try
@@ -745,14 +744,14 @@ namespace FPSpread
                 if (m_aEventSinkHelpers != null)
                 {
                     int             cEventSinkHelpers = m_aEventSinkHelpers.Count;
-                    _DSpreadEvents_SinkHelper  sh;
+                    _DSpreadEvents_SinkHelper  helper;
                     for (int i = 0; i < cEventSinkHelpers; i++)
                     {
-                        sh = (_DSpreadEvents_SinkHelper)m_aEventSinkHelpers[i];
-                        if (sh.m_KeyPressDelegate != null && sh.m_KeyPressDelegate.Equals(c))
+                        helper = (_DSpreadEvents_SinkHelper)m_aEventSinkHelpers[i];
+                        if (helper.m_KeyPressDelegate != null && helper.m_KeyPressDelegate.Equals(handler))
                         {
                             m_aEventSinkHelpers.RemoveAt(i);
-                            m_ConnectionPoint.Unadvise(sh.m_dwCookie);
+                            m_ConnectionPoint.Unadvise(helper.m_dwCookie);
                             if (cEventSinkHelpers == 1)
                             {
                                 Marshal.ReleaseComObject(m_ConnectionPoint);
@@ -774,7 +773,7 @@ namespace FPSpread
         /// Adds a KeyUp handler. Its cookie is saved on the helper so the same sink can later be
         /// unadvised.
         /// </summary>
-        public void add_KeyUp(_DSpreadEvents_KeyUpEventHandler c)
+        public void add_KeyUp(_DSpreadEvents_KeyUpEventHandler handler)
         {
             System.Threading.Monitor.Enter(this);
             try
@@ -784,12 +783,12 @@ namespace FPSpread
                     Init();
                 }
 
-                _DSpreadEvents_SinkHelper sh = new _DSpreadEvents_SinkHelper();
-                int fc = 0;
-                m_ConnectionPoint.Advise(sh, out fc);
-                sh.m_dwCookie = fc;
-                sh.m_KeyUpDelegate = c;
-                m_aEventSinkHelpers.Add(sh);
+                _DSpreadEvents_SinkHelper helper = new _DSpreadEvents_SinkHelper();
+                int cookie = 0;
+                m_ConnectionPoint.Advise(helper, out cookie);
+                helper.m_dwCookie = cookie;
+                helper.m_KeyUpDelegate = handler;
+                m_aEventSinkHelpers.Add(helper);
 
             }
             finally
@@ -798,10 +797,10 @@ namespace FPSpread
             }
         }
         /// <summary>
-        /// Removes one KeyUp subscription for c. A null c never matches, because of the null test
+        /// Removes one KeyUp subscription for handler. A null handler never matches, because of the null test
         /// on the stored delegate.
         /// </summary>
-        public void remove_KeyUp(_DSpreadEvents_KeyUpEventHandler c)
+        public void remove_KeyUp(_DSpreadEvents_KeyUpEventHandler handler)
         {
             System.Threading.Monitor.Enter(this);
             try
@@ -809,14 +808,14 @@ namespace FPSpread
                 if (m_aEventSinkHelpers != null)
                 {
                     int             cEventSinkHelpers = m_aEventSinkHelpers.Count;
-                    _DSpreadEvents_SinkHelper  sh;
+                    _DSpreadEvents_SinkHelper  helper;
                     for (int i = 0; i < cEventSinkHelpers; i++)
                     {
-                        sh = (_DSpreadEvents_SinkHelper)m_aEventSinkHelpers[i];
-                        if (sh.m_KeyUpDelegate != null && sh.m_KeyUpDelegate.Equals(c))
+                        helper = (_DSpreadEvents_SinkHelper)m_aEventSinkHelpers[i];
+                        if (helper.m_KeyUpDelegate != null && helper.m_KeyUpDelegate.Equals(handler))
                         {
                             m_aEventSinkHelpers.RemoveAt(i);
-                            m_ConnectionPoint.Unadvise(sh.m_dwCookie);
+                            m_ConnectionPoint.Unadvise(helper.m_dwCookie);
                             if (cEventSinkHelpers == 1)
                             {
                                 Marshal.ReleaseComObject(m_ConnectionPoint);
@@ -837,7 +836,7 @@ namespace FPSpread
         /// <summary>
         /// Adds a MouseDown handler on a new sink. Init runs first if the connection point is null.
         /// </summary>
-        public void add_MouseDown(_DSpreadEvents_MouseDownEventHandler c)
+        public void add_MouseDown(_DSpreadEvents_MouseDownEventHandler handler)
         {
             System.Threading.Monitor.Enter(this);
             try
@@ -847,12 +846,12 @@ namespace FPSpread
                     Init();
                 }
 
-                _DSpreadEvents_SinkHelper sh = new _DSpreadEvents_SinkHelper();
-                int fc = 0;
-                m_ConnectionPoint.Advise(sh, out fc);
-                sh.m_dwCookie = fc;
-                sh.m_MouseDownDelegate = c;
-                m_aEventSinkHelpers.Add(sh);
+                _DSpreadEvents_SinkHelper helper = new _DSpreadEvents_SinkHelper();
+                int cookie = 0;
+                m_ConnectionPoint.Advise(helper, out cookie);
+                helper.m_dwCookie = cookie;
+                helper.m_MouseDownDelegate = handler;
+                m_aEventSinkHelpers.Add(helper);
 
             }
             finally
@@ -861,10 +860,10 @@ namespace FPSpread
             }
         }
         /// <summary>
-        /// Removes the first MouseDown sink equal to c. If it was the last sink overall, the next
+        /// Removes the first MouseDown sink equal to handler. If it was the last sink overall, the next
         /// add looks up the connection point again.
         /// </summary>
-        public void remove_MouseDown(_DSpreadEvents_MouseDownEventHandler c)
+        public void remove_MouseDown(_DSpreadEvents_MouseDownEventHandler handler)
         {
             System.Threading.Monitor.Enter(this);
             try
@@ -872,14 +871,14 @@ namespace FPSpread
                 if (m_aEventSinkHelpers != null)
                 {
                     int             cEventSinkHelpers = m_aEventSinkHelpers.Count;
-                    _DSpreadEvents_SinkHelper  sh;
+                    _DSpreadEvents_SinkHelper  helper;
                     for (int i = 0; i < cEventSinkHelpers; i++)
                     {
-                        sh = (_DSpreadEvents_SinkHelper)m_aEventSinkHelpers[i];
-                        if (sh.m_MouseDownDelegate != null && sh.m_MouseDownDelegate.Equals(c))
+                        helper = (_DSpreadEvents_SinkHelper)m_aEventSinkHelpers[i];
+                        if (helper.m_MouseDownDelegate != null && helper.m_MouseDownDelegate.Equals(handler))
                         {
                             m_aEventSinkHelpers.RemoveAt(i);
-                            m_ConnectionPoint.Unadvise(sh.m_dwCookie);
+                            m_ConnectionPoint.Unadvise(helper.m_dwCookie);
                             if (cEventSinkHelpers == 1)
                             {
                                 Marshal.ReleaseComObject(m_ConnectionPoint);
@@ -901,7 +900,7 @@ namespace FPSpread
         /// Adds a MouseMove handler. The lazy Init, the Advise and the list update all happen under
         /// the instance lock.
         /// </summary>
-        public void add_MouseMove(_DSpreadEvents_MouseMoveEventHandler c)
+        public void add_MouseMove(_DSpreadEvents_MouseMoveEventHandler handler)
         {
             System.Threading.Monitor.Enter(this);
             try
@@ -911,12 +910,12 @@ namespace FPSpread
                     Init();
                 }
 
-                _DSpreadEvents_SinkHelper sh = new _DSpreadEvents_SinkHelper();
-                int fc = 0;
-                m_ConnectionPoint.Advise(sh, out fc);
-                sh.m_dwCookie = fc;
-                sh.m_MouseMoveDelegate = c;
-                m_aEventSinkHelpers.Add(sh);
+                _DSpreadEvents_SinkHelper helper = new _DSpreadEvents_SinkHelper();
+                int cookie = 0;
+                m_ConnectionPoint.Advise(helper, out cookie);
+                helper.m_dwCookie = cookie;
+                helper.m_MouseMoveDelegate = handler;
+                m_aEventSinkHelpers.Add(helper);
 
             }
             finally
@@ -925,10 +924,10 @@ namespace FPSpread
             }
         }
         /// <summary>
-        /// Removes one MouseMove subscription for c. Each added copy of the same handler needs its
+        /// Removes one MouseMove subscription for handler. Each added copy of the same handler needs its
         /// own removal.
         /// </summary>
-        public void remove_MouseMove(_DSpreadEvents_MouseMoveEventHandler c)
+        public void remove_MouseMove(_DSpreadEvents_MouseMoveEventHandler handler)
         {
             System.Threading.Monitor.Enter(this);
             try
@@ -936,14 +935,14 @@ namespace FPSpread
                 if (m_aEventSinkHelpers != null)
                 {
                     int             cEventSinkHelpers = m_aEventSinkHelpers.Count;
-                    _DSpreadEvents_SinkHelper  sh;
+                    _DSpreadEvents_SinkHelper  helper;
                     for (int i = 0; i < cEventSinkHelpers; i++)
                     {
-                        sh = (_DSpreadEvents_SinkHelper)m_aEventSinkHelpers[i];
-                        if (sh.m_MouseMoveDelegate != null && sh.m_MouseMoveDelegate.Equals(c))
+                        helper = (_DSpreadEvents_SinkHelper)m_aEventSinkHelpers[i];
+                        if (helper.m_MouseMoveDelegate != null && helper.m_MouseMoveDelegate.Equals(handler))
                         {
                             m_aEventSinkHelpers.RemoveAt(i);
-                            m_ConnectionPoint.Unadvise(sh.m_dwCookie);
+                            m_ConnectionPoint.Unadvise(helper.m_dwCookie);
                             if (cEventSinkHelpers == 1)
                             {
                                 Marshal.ReleaseComObject(m_ConnectionPoint);
@@ -964,7 +963,7 @@ namespace FPSpread
         /// <summary>
         /// Adds a MouseUp handler on its own sink and cookie.
         /// </summary>
-        public void add_MouseUp(_DSpreadEvents_MouseUpEventHandler c)
+        public void add_MouseUp(_DSpreadEvents_MouseUpEventHandler handler)
         {
             System.Threading.Monitor.Enter(this);
             try
@@ -974,12 +973,12 @@ namespace FPSpread
                     Init();
                 }
 
-                _DSpreadEvents_SinkHelper sh = new _DSpreadEvents_SinkHelper();
-                int fc = 0;
-                m_ConnectionPoint.Advise(sh, out fc);
-                sh.m_dwCookie = fc;
-                sh.m_MouseUpDelegate = c;
-                m_aEventSinkHelpers.Add(sh);
+                _DSpreadEvents_SinkHelper helper = new _DSpreadEvents_SinkHelper();
+                int cookie = 0;
+                m_ConnectionPoint.Advise(helper, out cookie);
+                helper.m_dwCookie = cookie;
+                helper.m_MouseUpDelegate = handler;
+                m_aEventSinkHelpers.Add(helper);
 
             }
             finally
@@ -988,10 +987,10 @@ namespace FPSpread
             }
         }
         /// <summary>
-        /// Removes the first MouseUp sink matching c and unadvises it. The count taken before
+        /// Removes the first MouseUp sink matching handler and unadvises it. The count taken before
         /// removal decides whether the connection point is released.
         /// </summary>
-        public void remove_MouseUp(_DSpreadEvents_MouseUpEventHandler c)
+        public void remove_MouseUp(_DSpreadEvents_MouseUpEventHandler handler)
         {
             System.Threading.Monitor.Enter(this);
             try
@@ -999,14 +998,14 @@ namespace FPSpread
                 if (m_aEventSinkHelpers != null)
                 {
                     int             cEventSinkHelpers = m_aEventSinkHelpers.Count;
-                    _DSpreadEvents_SinkHelper  sh;
+                    _DSpreadEvents_SinkHelper  helper;
                     for (int i = 0; i < cEventSinkHelpers; i++)
                     {
-                        sh = (_DSpreadEvents_SinkHelper)m_aEventSinkHelpers[i];
-                        if (sh.m_MouseUpDelegate != null && sh.m_MouseUpDelegate.Equals(c))
+                        helper = (_DSpreadEvents_SinkHelper)m_aEventSinkHelpers[i];
+                        if (helper.m_MouseUpDelegate != null && helper.m_MouseUpDelegate.Equals(handler))
                         {
                             m_aEventSinkHelpers.RemoveAt(i);
-                            m_ConnectionPoint.Unadvise(sh.m_dwCookie);
+                            m_ConnectionPoint.Unadvise(helper.m_dwCookie);
                             if (cEventSinkHelpers == 1)
                             {
                                 Marshal.ReleaseComObject(m_ConnectionPoint);
@@ -1028,7 +1027,7 @@ namespace FPSpread
         /// Adds a ScriptCustomFunction handler. Duplicate adds create duplicate sinks at the
         /// control.
         /// </summary>
-        public void add_ScriptCustomFunction(_DSpreadEvents_ScriptCustomFunctionEventHandler c)
+        public void add_ScriptCustomFunction(_DSpreadEvents_ScriptCustomFunctionEventHandler handler)
         {
             System.Threading.Monitor.Enter(this);
             try
@@ -1038,12 +1037,12 @@ namespace FPSpread
                     Init();
                 }
 
-                _DSpreadEvents_SinkHelper sh = new _DSpreadEvents_SinkHelper();
-                int fc = 0;
-                m_ConnectionPoint.Advise(sh, out fc);
-                sh.m_dwCookie = fc;
-                sh.m_ScriptCustomFunctionDelegate = c;
-                m_aEventSinkHelpers.Add(sh);
+                _DSpreadEvents_SinkHelper helper = new _DSpreadEvents_SinkHelper();
+                int cookie = 0;
+                m_ConnectionPoint.Advise(helper, out cookie);
+                helper.m_dwCookie = cookie;
+                helper.m_ScriptCustomFunctionDelegate = handler;
+                m_aEventSinkHelpers.Add(helper);
 
             }
             finally
@@ -1052,10 +1051,10 @@ namespace FPSpread
             }
         }
         /// <summary>
-        /// Removes one ScriptCustomFunction subscription for c. Calls with nothing subscribed
+        /// Removes one ScriptCustomFunction subscription for handler. Calls with nothing subscribed
         /// return without effect.
         /// </summary>
-        public void remove_ScriptCustomFunction(_DSpreadEvents_ScriptCustomFunctionEventHandler c)
+        public void remove_ScriptCustomFunction(_DSpreadEvents_ScriptCustomFunctionEventHandler handler)
         {
             System.Threading.Monitor.Enter(this);
             try
@@ -1063,14 +1062,14 @@ namespace FPSpread
                 if (m_aEventSinkHelpers != null)
                 {
                     int             cEventSinkHelpers = m_aEventSinkHelpers.Count;
-                    _DSpreadEvents_SinkHelper  sh;
+                    _DSpreadEvents_SinkHelper  helper;
                     for (int i = 0; i < cEventSinkHelpers; i++)
                     {
-                        sh = (_DSpreadEvents_SinkHelper)m_aEventSinkHelpers[i];
-                        if (sh.m_ScriptCustomFunctionDelegate != null && sh.m_ScriptCustomFunctionDelegate.Equals(c))
+                        helper = (_DSpreadEvents_SinkHelper)m_aEventSinkHelpers[i];
+                        if (helper.m_ScriptCustomFunctionDelegate != null && helper.m_ScriptCustomFunctionDelegate.Equals(handler))
                         {
                             m_aEventSinkHelpers.RemoveAt(i);
-                            m_ConnectionPoint.Unadvise(sh.m_dwCookie);
+                            m_ConnectionPoint.Unadvise(helper.m_dwCookie);
                             if (cEventSinkHelpers == 1)
                             {
                                 Marshal.ReleaseComObject(m_ConnectionPoint);
@@ -1092,7 +1091,7 @@ namespace FPSpread
         /// Adds a ScriptDataFill handler on a new sink. The connection point is fetched first if
         /// none is held.
         /// </summary>
-        public void add_ScriptDataFill(_DSpreadEvents_ScriptDataFillEventHandler c)
+        public void add_ScriptDataFill(_DSpreadEvents_ScriptDataFillEventHandler handler)
         {
             System.Threading.Monitor.Enter(this);
             try
@@ -1102,12 +1101,12 @@ namespace FPSpread
                     Init();
                 }
 
-                _DSpreadEvents_SinkHelper sh = new _DSpreadEvents_SinkHelper();
-                int fc = 0;
-                m_ConnectionPoint.Advise(sh, out fc);
-                sh.m_dwCookie = fc;
-                sh.m_ScriptDataFillDelegate = c;
-                m_aEventSinkHelpers.Add(sh);
+                _DSpreadEvents_SinkHelper helper = new _DSpreadEvents_SinkHelper();
+                int cookie = 0;
+                m_ConnectionPoint.Advise(helper, out cookie);
+                helper.m_dwCookie = cookie;
+                helper.m_ScriptDataFillDelegate = handler;
+                m_aEventSinkHelpers.Add(helper);
 
             }
             finally
@@ -1116,10 +1115,10 @@ namespace FPSpread
             }
         }
         /// <summary>
-        /// Removes the first ScriptDataFill sink equal to c. Release happens only when it was the
+        /// Removes the first ScriptDataFill sink equal to handler. Release happens only when it was the
         /// single remaining helper of any event.
         /// </summary>
-        public void remove_ScriptDataFill(_DSpreadEvents_ScriptDataFillEventHandler c)
+        public void remove_ScriptDataFill(_DSpreadEvents_ScriptDataFillEventHandler handler)
         {
             System.Threading.Monitor.Enter(this);
             try
@@ -1127,14 +1126,14 @@ namespace FPSpread
                 if (m_aEventSinkHelpers != null)
                 {
                     int             cEventSinkHelpers = m_aEventSinkHelpers.Count;
-                    _DSpreadEvents_SinkHelper  sh;
+                    _DSpreadEvents_SinkHelper  helper;
                     for (int i = 0; i < cEventSinkHelpers; i++)
                     {
-                        sh = (_DSpreadEvents_SinkHelper)m_aEventSinkHelpers[i];
-                        if (sh.m_ScriptDataFillDelegate != null && sh.m_ScriptDataFillDelegate.Equals(c))
+                        helper = (_DSpreadEvents_SinkHelper)m_aEventSinkHelpers[i];
+                        if (helper.m_ScriptDataFillDelegate != null && helper.m_ScriptDataFillDelegate.Equals(handler))
                         {
                             m_aEventSinkHelpers.RemoveAt(i);
-                            m_ConnectionPoint.Unadvise(sh.m_dwCookie);
+                            m_ConnectionPoint.Unadvise(helper.m_dwCookie);
                             if (cEventSinkHelpers == 1)
                             {
                                 Marshal.ReleaseComObject(m_ConnectionPoint);
@@ -1155,7 +1154,7 @@ namespace FPSpread
         /// <summary>
         /// Adds a ScriptDragDropBlock handler with a cookie of its own.
         /// </summary>
-        public void add_ScriptDragDropBlock(_DSpreadEvents_ScriptDragDropBlockEventHandler c)
+        public void add_ScriptDragDropBlock(_DSpreadEvents_ScriptDragDropBlockEventHandler handler)
         {
             System.Threading.Monitor.Enter(this);
             try
@@ -1165,12 +1164,12 @@ namespace FPSpread
                     Init();
                 }
 
-                _DSpreadEvents_SinkHelper sh = new _DSpreadEvents_SinkHelper();
-                int fc = 0;
-                m_ConnectionPoint.Advise(sh, out fc);
-                sh.m_dwCookie = fc;
-                sh.m_ScriptDragDropBlockDelegate = c;
-                m_aEventSinkHelpers.Add(sh);
+                _DSpreadEvents_SinkHelper helper = new _DSpreadEvents_SinkHelper();
+                int cookie = 0;
+                m_ConnectionPoint.Advise(helper, out cookie);
+                helper.m_dwCookie = cookie;
+                helper.m_ScriptDragDropBlockDelegate = handler;
+                m_aEventSinkHelpers.Add(helper);
 
             }
             finally
@@ -1179,10 +1178,10 @@ namespace FPSpread
             }
         }
         /// <summary>
-        /// Removes one ScriptDragDropBlock subscription for c. Helpers of other events are passed
+        /// Removes one ScriptDragDropBlock subscription for handler. Helpers of other events are passed
         /// over, because their slot for this event is null.
         /// </summary>
-        public void remove_ScriptDragDropBlock(_DSpreadEvents_ScriptDragDropBlockEventHandler c)
+        public void remove_ScriptDragDropBlock(_DSpreadEvents_ScriptDragDropBlockEventHandler handler)
         {
             System.Threading.Monitor.Enter(this);
             try
@@ -1190,14 +1189,14 @@ namespace FPSpread
                 if (m_aEventSinkHelpers != null)
                 {
                     int             cEventSinkHelpers = m_aEventSinkHelpers.Count;
-                    _DSpreadEvents_SinkHelper  sh;
+                    _DSpreadEvents_SinkHelper  helper;
                     for (int i = 0; i < cEventSinkHelpers; i++)
                     {
-                        sh = (_DSpreadEvents_SinkHelper)m_aEventSinkHelpers[i];
-                        if (sh.m_ScriptDragDropBlockDelegate != null && sh.m_ScriptDragDropBlockDelegate.Equals(c))
+                        helper = (_DSpreadEvents_SinkHelper)m_aEventSinkHelpers[i];
+                        if (helper.m_ScriptDragDropBlockDelegate != null && helper.m_ScriptDragDropBlockDelegate.Equals(handler))
                         {
                             m_aEventSinkHelpers.RemoveAt(i);
-                            m_ConnectionPoint.Unadvise(sh.m_dwCookie);
+                            m_ConnectionPoint.Unadvise(helper.m_dwCookie);
                             if (cEventSinkHelpers == 1)
                             {
                                 Marshal.ReleaseComObject(m_ConnectionPoint);
@@ -1218,7 +1217,7 @@ namespace FPSpread
         /// <summary>
         /// Adds a ScriptLeaveCell handler. If Advise throws, the list stays as it was.
         /// </summary>
-        public void add_ScriptLeaveCell(_DSpreadEvents_ScriptLeaveCellEventHandler c)
+        public void add_ScriptLeaveCell(_DSpreadEvents_ScriptLeaveCellEventHandler handler)
         {
             System.Threading.Monitor.Enter(this);
             try
@@ -1228,12 +1227,12 @@ namespace FPSpread
                     Init();
                 }
 
-                _DSpreadEvents_SinkHelper sh = new _DSpreadEvents_SinkHelper();
-                int fc = 0;
-                m_ConnectionPoint.Advise(sh, out fc);
-                sh.m_dwCookie = fc;
-                sh.m_ScriptLeaveCellDelegate = c;
-                m_aEventSinkHelpers.Add(sh);
+                _DSpreadEvents_SinkHelper helper = new _DSpreadEvents_SinkHelper();
+                int cookie = 0;
+                m_ConnectionPoint.Advise(helper, out cookie);
+                helper.m_dwCookie = cookie;
+                helper.m_ScriptLeaveCellDelegate = handler;
+                m_aEventSinkHelpers.Add(helper);
 
             }
             finally
@@ -1242,9 +1241,9 @@ namespace FPSpread
             }
         }
         /// <summary>
-        /// Removes the first ScriptLeaveCell sink matching c, then stops the search.
+        /// Removes the first ScriptLeaveCell sink matching handler, then stops the search.
         /// </summary>
-        public void remove_ScriptLeaveCell(_DSpreadEvents_ScriptLeaveCellEventHandler c)
+        public void remove_ScriptLeaveCell(_DSpreadEvents_ScriptLeaveCellEventHandler handler)
         {
             System.Threading.Monitor.Enter(this);
             try
@@ -1252,14 +1251,14 @@ namespace FPSpread
                 if (m_aEventSinkHelpers != null)
                 {
                     int             cEventSinkHelpers = m_aEventSinkHelpers.Count;
-                    _DSpreadEvents_SinkHelper  sh;
+                    _DSpreadEvents_SinkHelper  helper;
                     for (int i = 0; i < cEventSinkHelpers; i++)
                     {
-                        sh = (_DSpreadEvents_SinkHelper)m_aEventSinkHelpers[i];
-                        if (sh.m_ScriptLeaveCellDelegate != null && sh.m_ScriptLeaveCellDelegate.Equals(c))
+                        helper = (_DSpreadEvents_SinkHelper)m_aEventSinkHelpers[i];
+                        if (helper.m_ScriptLeaveCellDelegate != null && helper.m_ScriptLeaveCellDelegate.Equals(handler))
                         {
                             m_aEventSinkHelpers.RemoveAt(i);
-                            m_ConnectionPoint.Unadvise(sh.m_dwCookie);
+                            m_ConnectionPoint.Unadvise(helper.m_dwCookie);
                             if (cEventSinkHelpers == 1)
                             {
                                 Marshal.ReleaseComObject(m_ConnectionPoint);
@@ -1280,7 +1279,7 @@ namespace FPSpread
         /// <summary>
         /// Adds a ScriptLeaveRow handler on a new sink.
         /// </summary>
-        public void add_ScriptLeaveRow(_DSpreadEvents_ScriptLeaveRowEventHandler c)
+        public void add_ScriptLeaveRow(_DSpreadEvents_ScriptLeaveRowEventHandler handler)
         {
             System.Threading.Monitor.Enter(this);
             try
@@ -1290,12 +1289,12 @@ namespace FPSpread
                     Init();
                 }
 
-                _DSpreadEvents_SinkHelper sh = new _DSpreadEvents_SinkHelper();
-                int fc = 0;
-                m_ConnectionPoint.Advise(sh, out fc);
-                sh.m_dwCookie = fc;
-                sh.m_ScriptLeaveRowDelegate = c;
-                m_aEventSinkHelpers.Add(sh);
+                _DSpreadEvents_SinkHelper helper = new _DSpreadEvents_SinkHelper();
+                int cookie = 0;
+                m_ConnectionPoint.Advise(helper, out cookie);
+                helper.m_dwCookie = cookie;
+                helper.m_ScriptLeaveRowDelegate = handler;
+                m_aEventSinkHelpers.Add(helper);
 
             }
             finally
@@ -1304,10 +1303,10 @@ namespace FPSpread
             }
         }
         /// <summary>
-        /// Removes one ScriptLeaveRow subscription for c. When the list had one entry, the
+        /// Removes one ScriptLeaveRow subscription for handler. When the list had one entry, the
         /// connection point is released and both fields are set to null.
         /// </summary>
-        public void remove_ScriptLeaveRow(_DSpreadEvents_ScriptLeaveRowEventHandler c)
+        public void remove_ScriptLeaveRow(_DSpreadEvents_ScriptLeaveRowEventHandler handler)
         {
             System.Threading.Monitor.Enter(this);
             try
@@ -1315,14 +1314,14 @@ namespace FPSpread
                 if (m_aEventSinkHelpers != null)
                 {
                     int             cEventSinkHelpers = m_aEventSinkHelpers.Count;
-                    _DSpreadEvents_SinkHelper  sh;
+                    _DSpreadEvents_SinkHelper  helper;
                     for (int i = 0; i < cEventSinkHelpers; i++)
                     {
-                        sh = (_DSpreadEvents_SinkHelper)m_aEventSinkHelpers[i];
-                        if (sh.m_ScriptLeaveRowDelegate != null && sh.m_ScriptLeaveRowDelegate.Equals(c))
+                        helper = (_DSpreadEvents_SinkHelper)m_aEventSinkHelpers[i];
+                        if (helper.m_ScriptLeaveRowDelegate != null && helper.m_ScriptLeaveRowDelegate.Equals(handler))
                         {
                             m_aEventSinkHelpers.RemoveAt(i);
-                            m_ConnectionPoint.Unadvise(sh.m_dwCookie);
+                            m_ConnectionPoint.Unadvise(helper.m_dwCookie);
                             if (cEventSinkHelpers == 1)
                             {
                                 Marshal.ReleaseComObject(m_ConnectionPoint);
@@ -1344,7 +1343,7 @@ namespace FPSpread
         /// Adds a ScriptPrintAbort handler. Each call advises separately, so the control may hold
         /// several sinks for one delegate.
         /// </summary>
-        public void add_ScriptPrintAbort(_DSpreadEvents_ScriptPrintAbortEventHandler c)
+        public void add_ScriptPrintAbort(_DSpreadEvents_ScriptPrintAbortEventHandler handler)
         {
             System.Threading.Monitor.Enter(this);
             try
@@ -1354,12 +1353,12 @@ namespace FPSpread
                     Init();
                 }
 
-                _DSpreadEvents_SinkHelper sh = new _DSpreadEvents_SinkHelper();
-                int fc = 0;
-                m_ConnectionPoint.Advise(sh, out fc);
-                sh.m_dwCookie = fc;
-                sh.m_ScriptPrintAbortDelegate = c;
-                m_aEventSinkHelpers.Add(sh);
+                _DSpreadEvents_SinkHelper helper = new _DSpreadEvents_SinkHelper();
+                int cookie = 0;
+                m_ConnectionPoint.Advise(helper, out cookie);
+                helper.m_dwCookie = cookie;
+                helper.m_ScriptPrintAbortDelegate = handler;
+                m_aEventSinkHelpers.Add(helper);
 
             }
             finally
@@ -1368,10 +1367,10 @@ namespace FPSpread
             }
         }
         /// <summary>
-        /// Removes the first ScriptPrintAbort sink whose delegate equals c. Unknown handlers leave
+        /// Removes the first ScriptPrintAbort sink whose delegate equals handler. Unknown handlers leave
         /// the list unchanged.
         /// </summary>
-        public void remove_ScriptPrintAbort(_DSpreadEvents_ScriptPrintAbortEventHandler c)
+        public void remove_ScriptPrintAbort(_DSpreadEvents_ScriptPrintAbortEventHandler handler)
         {
             System.Threading.Monitor.Enter(this);
             try
@@ -1379,14 +1378,14 @@ namespace FPSpread
                 if (m_aEventSinkHelpers != null)
                 {
                     int             cEventSinkHelpers = m_aEventSinkHelpers.Count;
-                    _DSpreadEvents_SinkHelper  sh;
+                    _DSpreadEvents_SinkHelper  helper;
                     for (int i = 0; i < cEventSinkHelpers; i++)
                     {
-                        sh = (_DSpreadEvents_SinkHelper)m_aEventSinkHelpers[i];
-                        if (sh.m_ScriptPrintAbortDelegate != null && sh.m_ScriptPrintAbortDelegate.Equals(c))
+                        helper = (_DSpreadEvents_SinkHelper)m_aEventSinkHelpers[i];
+                        if (helper.m_ScriptPrintAbortDelegate != null && helper.m_ScriptPrintAbortDelegate.Equals(handler))
                         {
                             m_aEventSinkHelpers.RemoveAt(i);
-                            m_ConnectionPoint.Unadvise(sh.m_dwCookie);
+                            m_ConnectionPoint.Unadvise(helper.m_dwCookie);
                             if (cEventSinkHelpers == 1)
                             {
                                 Marshal.ReleaseComObject(m_ConnectionPoint);
@@ -1408,7 +1407,7 @@ namespace FPSpread
         /// Adds a ScriptQueryAdvance handler on its own sink. Init runs first when the connection
         /// point is null.
         /// </summary>
-        public void add_ScriptQueryAdvance(_DSpreadEvents_ScriptQueryAdvanceEventHandler c)
+        public void add_ScriptQueryAdvance(_DSpreadEvents_ScriptQueryAdvanceEventHandler handler)
         {
             System.Threading.Monitor.Enter(this);
             try
@@ -1418,12 +1417,12 @@ namespace FPSpread
                     Init();
                 }
 
-                _DSpreadEvents_SinkHelper sh = new _DSpreadEvents_SinkHelper();
-                int fc = 0;
-                m_ConnectionPoint.Advise(sh, out fc);
-                sh.m_dwCookie = fc;
-                sh.m_ScriptQueryAdvanceDelegate = c;
-                m_aEventSinkHelpers.Add(sh);
+                _DSpreadEvents_SinkHelper helper = new _DSpreadEvents_SinkHelper();
+                int cookie = 0;
+                m_ConnectionPoint.Advise(helper, out cookie);
+                helper.m_dwCookie = cookie;
+                helper.m_ScriptQueryAdvanceDelegate = handler;
+                m_aEventSinkHelpers.Add(helper);
 
             }
             finally
@@ -1432,10 +1431,10 @@ namespace FPSpread
             }
         }
         /// <summary>
-        /// Removes one ScriptQueryAdvance subscription for c. The list is null when nothing is
+        /// Removes one ScriptQueryAdvance subscription for handler. The list is null when nothing is
         /// subscribed, and the call then does nothing.
         /// </summary>
-        public void remove_ScriptQueryAdvance(_DSpreadEvents_ScriptQueryAdvanceEventHandler c)
+        public void remove_ScriptQueryAdvance(_DSpreadEvents_ScriptQueryAdvanceEventHandler handler)
         {
             System.Threading.Monitor.Enter(this);
             try
@@ -1443,14 +1442,14 @@ namespace FPSpread
                 if (m_aEventSinkHelpers != null)
                 {
                     int             cEventSinkHelpers = m_aEventSinkHelpers.Count;
-                    _DSpreadEvents_SinkHelper  sh;
+                    _DSpreadEvents_SinkHelper  helper;
                     for (int i = 0; i < cEventSinkHelpers; i++)
                     {
-                        sh = (_DSpreadEvents_SinkHelper)m_aEventSinkHelpers[i];
-                        if (sh.m_ScriptQueryAdvanceDelegate != null && sh.m_ScriptQueryAdvanceDelegate.Equals(c))
+                        helper = (_DSpreadEvents_SinkHelper)m_aEventSinkHelpers[i];
+                        if (helper.m_ScriptQueryAdvanceDelegate != null && helper.m_ScriptQueryAdvanceDelegate.Equals(handler))
                         {
                             m_aEventSinkHelpers.RemoveAt(i);
-                            m_ConnectionPoint.Unadvise(sh.m_dwCookie);
+                            m_ConnectionPoint.Unadvise(helper.m_dwCookie);
                             if (cEventSinkHelpers == 1)
                             {
                                 Marshal.ReleaseComObject(m_ConnectionPoint);
@@ -1471,7 +1470,7 @@ namespace FPSpread
         /// <summary>
         /// Adds a ScriptQueryData handler with a new sink and cookie.
         /// </summary>
-        public void add_ScriptQueryData(_DSpreadEvents_ScriptQueryDataEventHandler c)
+        public void add_ScriptQueryData(_DSpreadEvents_ScriptQueryDataEventHandler handler)
         {
             System.Threading.Monitor.Enter(this);
             try
@@ -1481,12 +1480,12 @@ namespace FPSpread
                     Init();
                 }
 
-                _DSpreadEvents_SinkHelper sh = new _DSpreadEvents_SinkHelper();
-                int fc = 0;
-                m_ConnectionPoint.Advise(sh, out fc);
-                sh.m_dwCookie = fc;
-                sh.m_ScriptQueryDataDelegate = c;
-                m_aEventSinkHelpers.Add(sh);
+                _DSpreadEvents_SinkHelper helper = new _DSpreadEvents_SinkHelper();
+                int cookie = 0;
+                m_ConnectionPoint.Advise(helper, out cookie);
+                helper.m_dwCookie = cookie;
+                helper.m_ScriptQueryDataDelegate = handler;
+                m_aEventSinkHelpers.Add(helper);
 
             }
             finally
@@ -1495,10 +1494,10 @@ namespace FPSpread
             }
         }
         /// <summary>
-        /// Removes the first ScriptQueryData sink matching c. The connection point is kept while
+        /// Removes the first ScriptQueryData sink matching handler. The connection point is kept while
         /// any other helper remains.
         /// </summary>
-        public void remove_ScriptQueryData(_DSpreadEvents_ScriptQueryDataEventHandler c)
+        public void remove_ScriptQueryData(_DSpreadEvents_ScriptQueryDataEventHandler handler)
         {
             System.Threading.Monitor.Enter(this);
             try
@@ -1506,14 +1505,14 @@ namespace FPSpread
                 if (m_aEventSinkHelpers != null)
                 {
                     int             cEventSinkHelpers = m_aEventSinkHelpers.Count;
-                    _DSpreadEvents_SinkHelper  sh;
+                    _DSpreadEvents_SinkHelper  helper;
                     for (int i = 0; i < cEventSinkHelpers; i++)
                     {
-                        sh = (_DSpreadEvents_SinkHelper)m_aEventSinkHelpers[i];
-                        if (sh.m_ScriptQueryDataDelegate != null && sh.m_ScriptQueryDataDelegate.Equals(c))
+                        helper = (_DSpreadEvents_SinkHelper)m_aEventSinkHelpers[i];
+                        if (helper.m_ScriptQueryDataDelegate != null && helper.m_ScriptQueryDataDelegate.Equals(handler))
                         {
                             m_aEventSinkHelpers.RemoveAt(i);
-                            m_ConnectionPoint.Unadvise(sh.m_dwCookie);
+                            m_ConnectionPoint.Unadvise(helper.m_dwCookie);
                             if (cEventSinkHelpers == 1)
                             {
                                 Marshal.ReleaseComObject(m_ConnectionPoint);
@@ -1535,7 +1534,7 @@ namespace FPSpread
         /// Adds a ScriptPrintMsgBox handler. It runs under the same lock as every other
         /// subscription change.
         /// </summary>
-        public void add_ScriptPrintMsgBox(_DSpreadEvents_ScriptPrintMsgBoxEventHandler c)
+        public void add_ScriptPrintMsgBox(_DSpreadEvents_ScriptPrintMsgBoxEventHandler handler)
         {
             System.Threading.Monitor.Enter(this);
             try
@@ -1545,12 +1544,12 @@ namespace FPSpread
                     Init();
                 }
 
-                _DSpreadEvents_SinkHelper sh = new _DSpreadEvents_SinkHelper();
-                int fc = 0;
-                m_ConnectionPoint.Advise(sh, out fc);
-                sh.m_dwCookie = fc;
-                sh.m_ScriptPrintMsgBoxDelegate = c;
-                m_aEventSinkHelpers.Add(sh);
+                _DSpreadEvents_SinkHelper helper = new _DSpreadEvents_SinkHelper();
+                int cookie = 0;
+                m_ConnectionPoint.Advise(helper, out cookie);
+                helper.m_dwCookie = cookie;
+                helper.m_ScriptPrintMsgBoxDelegate = handler;
+                m_aEventSinkHelpers.Add(helper);
 
             }
             finally
@@ -1559,9 +1558,9 @@ namespace FPSpread
             }
         }
         /// <summary>
-        /// Removes one ScriptPrintMsgBox subscription for c, matched with Delegate.Equals.
+        /// Removes one ScriptPrintMsgBox subscription for handler, matched with Delegate.Equals.
         /// </summary>
-        public void remove_ScriptPrintMsgBox(_DSpreadEvents_ScriptPrintMsgBoxEventHandler c)
+        public void remove_ScriptPrintMsgBox(_DSpreadEvents_ScriptPrintMsgBoxEventHandler handler)
         {
             System.Threading.Monitor.Enter(this);
             try
@@ -1569,14 +1568,14 @@ namespace FPSpread
                 if (m_aEventSinkHelpers != null)
                 {
                     int             cEventSinkHelpers = m_aEventSinkHelpers.Count;
-                    _DSpreadEvents_SinkHelper  sh;
+                    _DSpreadEvents_SinkHelper  helper;
                     for (int i = 0; i < cEventSinkHelpers; i++)
                     {
-                        sh = (_DSpreadEvents_SinkHelper)m_aEventSinkHelpers[i];
-                        if (sh.m_ScriptPrintMsgBoxDelegate != null && sh.m_ScriptPrintMsgBoxDelegate.Equals(c))
+                        helper = (_DSpreadEvents_SinkHelper)m_aEventSinkHelpers[i];
+                        if (helper.m_ScriptPrintMsgBoxDelegate != null && helper.m_ScriptPrintMsgBoxDelegate.Equals(handler))
                         {
                             m_aEventSinkHelpers.RemoveAt(i);
-                            m_ConnectionPoint.Unadvise(sh.m_dwCookie);
+                            m_ConnectionPoint.Unadvise(helper.m_dwCookie);
                             if (cEventSinkHelpers == 1)
                             {
                                 Marshal.ReleaseComObject(m_ConnectionPoint);
@@ -1597,7 +1596,7 @@ namespace FPSpread
         /// <summary>
         /// Adds a ScriptTextTipFetch handler on a separate sink.
         /// </summary>
-        public void add_ScriptTextTipFetch(_DSpreadEvents_ScriptTextTipFetchEventHandler c)
+        public void add_ScriptTextTipFetch(_DSpreadEvents_ScriptTextTipFetchEventHandler handler)
         {
             System.Threading.Monitor.Enter(this);
             try
@@ -1607,12 +1606,12 @@ namespace FPSpread
                     Init();
                 }
 
-                _DSpreadEvents_SinkHelper sh = new _DSpreadEvents_SinkHelper();
-                int fc = 0;
-                m_ConnectionPoint.Advise(sh, out fc);
-                sh.m_dwCookie = fc;
-                sh.m_ScriptTextTipFetchDelegate = c;
-                m_aEventSinkHelpers.Add(sh);
+                _DSpreadEvents_SinkHelper helper = new _DSpreadEvents_SinkHelper();
+                int cookie = 0;
+                m_ConnectionPoint.Advise(helper, out cookie);
+                helper.m_dwCookie = cookie;
+                helper.m_ScriptTextTipFetchDelegate = handler;
+                m_aEventSinkHelpers.Add(helper);
 
             }
             finally
@@ -1621,10 +1620,10 @@ namespace FPSpread
             }
         }
         /// <summary>
-        /// Removes the first ScriptTextTipFetch sink matching c. A duplicate added earlier needs
+        /// Removes the first ScriptTextTipFetch sink matching handler. A duplicate added earlier needs
         /// another call.
         /// </summary>
-        public void remove_ScriptTextTipFetch(_DSpreadEvents_ScriptTextTipFetchEventHandler c)
+        public void remove_ScriptTextTipFetch(_DSpreadEvents_ScriptTextTipFetchEventHandler handler)
         {
             System.Threading.Monitor.Enter(this);
             try
@@ -1632,14 +1631,14 @@ namespace FPSpread
                 if (m_aEventSinkHelpers != null)
                 {
                     int             cEventSinkHelpers = m_aEventSinkHelpers.Count;
-                    _DSpreadEvents_SinkHelper  sh;
+                    _DSpreadEvents_SinkHelper  helper;
                     for (int i = 0; i < cEventSinkHelpers; i++)
                     {
-                        sh = (_DSpreadEvents_SinkHelper)m_aEventSinkHelpers[i];
-                        if (sh.m_ScriptTextTipFetchDelegate != null && sh.m_ScriptTextTipFetchDelegate.Equals(c))
+                        helper = (_DSpreadEvents_SinkHelper)m_aEventSinkHelpers[i];
+                        if (helper.m_ScriptTextTipFetchDelegate != null && helper.m_ScriptTextTipFetchDelegate.Equals(handler))
                         {
                             m_aEventSinkHelpers.RemoveAt(i);
-                            m_ConnectionPoint.Unadvise(sh.m_dwCookie);
+                            m_ConnectionPoint.Unadvise(helper.m_dwCookie);
                             if (cEventSinkHelpers == 1)
                             {
                                 Marshal.ReleaseComObject(m_ConnectionPoint);
@@ -1661,7 +1660,7 @@ namespace FPSpread
         /// Adds a ScriptOLECompleteDrag handler. The connection point is looked up lazily when none
         /// is held.
         /// </summary>
-        public void add_ScriptOLECompleteDrag(_DSpreadEvents_ScriptOLECompleteDragEventHandler c)
+        public void add_ScriptOLECompleteDrag(_DSpreadEvents_ScriptOLECompleteDragEventHandler handler)
         {
             System.Threading.Monitor.Enter(this);
             try
@@ -1671,12 +1670,12 @@ namespace FPSpread
                     Init();
                 }
 
-                _DSpreadEvents_SinkHelper sh = new _DSpreadEvents_SinkHelper();
-                int fc = 0;
-                m_ConnectionPoint.Advise(sh, out fc);
-                sh.m_dwCookie = fc;
-                sh.m_ScriptOLECompleteDragDelegate = c;
-                m_aEventSinkHelpers.Add(sh);
+                _DSpreadEvents_SinkHelper helper = new _DSpreadEvents_SinkHelper();
+                int cookie = 0;
+                m_ConnectionPoint.Advise(helper, out cookie);
+                helper.m_dwCookie = cookie;
+                helper.m_ScriptOLECompleteDragDelegate = handler;
+                m_aEventSinkHelpers.Add(helper);
 
             }
             finally
@@ -1685,10 +1684,10 @@ namespace FPSpread
             }
         }
         /// <summary>
-        /// Removes one ScriptOLECompleteDrag subscription for c. When it was the last helper, the
+        /// Removes one ScriptOLECompleteDrag subscription for handler. When it was the last helper, the
         /// next add fetches the connection point again.
         /// </summary>
-        public void remove_ScriptOLECompleteDrag(_DSpreadEvents_ScriptOLECompleteDragEventHandler c)
+        public void remove_ScriptOLECompleteDrag(_DSpreadEvents_ScriptOLECompleteDragEventHandler handler)
         {
             System.Threading.Monitor.Enter(this);
             try
@@ -1696,14 +1695,14 @@ namespace FPSpread
                 if (m_aEventSinkHelpers != null)
                 {
                     int             cEventSinkHelpers = m_aEventSinkHelpers.Count;
-                    _DSpreadEvents_SinkHelper  sh;
+                    _DSpreadEvents_SinkHelper  helper;
                     for (int i = 0; i < cEventSinkHelpers; i++)
                     {
-                        sh = (_DSpreadEvents_SinkHelper)m_aEventSinkHelpers[i];
-                        if (sh.m_ScriptOLECompleteDragDelegate != null && sh.m_ScriptOLECompleteDragDelegate.Equals(c))
+                        helper = (_DSpreadEvents_SinkHelper)m_aEventSinkHelpers[i];
+                        if (helper.m_ScriptOLECompleteDragDelegate != null && helper.m_ScriptOLECompleteDragDelegate.Equals(handler))
                         {
                             m_aEventSinkHelpers.RemoveAt(i);
-                            m_ConnectionPoint.Unadvise(sh.m_dwCookie);
+                            m_ConnectionPoint.Unadvise(helper.m_dwCookie);
                             if (cEventSinkHelpers == 1)
                             {
                                 Marshal.ReleaseComObject(m_ConnectionPoint);
@@ -1724,7 +1723,7 @@ namespace FPSpread
         /// <summary>
         /// Adds a ScriptOLEDragDrop handler on its own sink and cookie.
         /// </summary>
-        public void add_ScriptOLEDragDrop(_DSpreadEvents_ScriptOLEDragDropEventHandler c)
+        public void add_ScriptOLEDragDrop(_DSpreadEvents_ScriptOLEDragDropEventHandler handler)
         {
             System.Threading.Monitor.Enter(this);
             try
@@ -1734,12 +1733,12 @@ namespace FPSpread
                     Init();
                 }
 
-                _DSpreadEvents_SinkHelper sh = new _DSpreadEvents_SinkHelper();
-                int fc = 0;
-                m_ConnectionPoint.Advise(sh, out fc);
-                sh.m_dwCookie = fc;
-                sh.m_ScriptOLEDragDropDelegate = c;
-                m_aEventSinkHelpers.Add(sh);
+                _DSpreadEvents_SinkHelper helper = new _DSpreadEvents_SinkHelper();
+                int cookie = 0;
+                m_ConnectionPoint.Advise(helper, out cookie);
+                helper.m_dwCookie = cookie;
+                helper.m_ScriptOLEDragDropDelegate = handler;
+                m_aEventSinkHelpers.Add(helper);
 
             }
             finally
@@ -1748,9 +1747,9 @@ namespace FPSpread
             }
         }
         /// <summary>
-        /// Removes the first ScriptOLEDragDrop sink equal to c. A null c matches nothing.
+        /// Removes the first ScriptOLEDragDrop sink equal to handler. A null handler matches nothing.
         /// </summary>
-        public void remove_ScriptOLEDragDrop(_DSpreadEvents_ScriptOLEDragDropEventHandler c)
+        public void remove_ScriptOLEDragDrop(_DSpreadEvents_ScriptOLEDragDropEventHandler handler)
         {
             System.Threading.Monitor.Enter(this);
             try
@@ -1758,14 +1757,14 @@ namespace FPSpread
                 if (m_aEventSinkHelpers != null)
                 {
                     int             cEventSinkHelpers = m_aEventSinkHelpers.Count;
-                    _DSpreadEvents_SinkHelper  sh;
+                    _DSpreadEvents_SinkHelper  helper;
                     for (int i = 0; i < cEventSinkHelpers; i++)
                     {
-                        sh = (_DSpreadEvents_SinkHelper)m_aEventSinkHelpers[i];
-                        if (sh.m_ScriptOLEDragDropDelegate != null && sh.m_ScriptOLEDragDropDelegate.Equals(c))
+                        helper = (_DSpreadEvents_SinkHelper)m_aEventSinkHelpers[i];
+                        if (helper.m_ScriptOLEDragDropDelegate != null && helper.m_ScriptOLEDragDropDelegate.Equals(handler))
                         {
                             m_aEventSinkHelpers.RemoveAt(i);
-                            m_ConnectionPoint.Unadvise(sh.m_dwCookie);
+                            m_ConnectionPoint.Unadvise(helper.m_dwCookie);
                             if (cEventSinkHelpers == 1)
                             {
                                 Marshal.ReleaseComObject(m_ConnectionPoint);
@@ -1787,7 +1786,7 @@ namespace FPSpread
         /// Adds a ScriptOLEDragOver handler. Advise comes before the list update, so a failure adds
         /// nothing.
         /// </summary>
-        public void add_ScriptOLEDragOver(_DSpreadEvents_ScriptOLEDragOverEventHandler c)
+        public void add_ScriptOLEDragOver(_DSpreadEvents_ScriptOLEDragOverEventHandler handler)
         {
             System.Threading.Monitor.Enter(this);
             try
@@ -1797,12 +1796,12 @@ namespace FPSpread
                     Init();
                 }
 
-                _DSpreadEvents_SinkHelper sh = new _DSpreadEvents_SinkHelper();
-                int fc = 0;
-                m_ConnectionPoint.Advise(sh, out fc);
-                sh.m_dwCookie = fc;
-                sh.m_ScriptOLEDragOverDelegate = c;
-                m_aEventSinkHelpers.Add(sh);
+                _DSpreadEvents_SinkHelper helper = new _DSpreadEvents_SinkHelper();
+                int cookie = 0;
+                m_ConnectionPoint.Advise(helper, out cookie);
+                helper.m_dwCookie = cookie;
+                helper.m_ScriptOLEDragOverDelegate = handler;
+                m_aEventSinkHelpers.Add(helper);
 
             }
             finally
@@ -1811,9 +1810,9 @@ namespace FPSpread
             }
         }
         /// <summary>
-        /// Removes one ScriptOLEDragOver subscription for c and unadvises its cookie.
+        /// Removes one ScriptOLEDragOver subscription for handler and unadvises its cookie.
         /// </summary>
-        public void remove_ScriptOLEDragOver(_DSpreadEvents_ScriptOLEDragOverEventHandler c)
+        public void remove_ScriptOLEDragOver(_DSpreadEvents_ScriptOLEDragOverEventHandler handler)
         {
             System.Threading.Monitor.Enter(this);
             try
@@ -1821,14 +1820,14 @@ namespace FPSpread
                 if (m_aEventSinkHelpers != null)
                 {
                     int             cEventSinkHelpers = m_aEventSinkHelpers.Count;
-                    _DSpreadEvents_SinkHelper  sh;
+                    _DSpreadEvents_SinkHelper  helper;
                     for (int i = 0; i < cEventSinkHelpers; i++)
                     {
-                        sh = (_DSpreadEvents_SinkHelper)m_aEventSinkHelpers[i];
-                        if (sh.m_ScriptOLEDragOverDelegate != null && sh.m_ScriptOLEDragOverDelegate.Equals(c))
+                        helper = (_DSpreadEvents_SinkHelper)m_aEventSinkHelpers[i];
+                        if (helper.m_ScriptOLEDragOverDelegate != null && helper.m_ScriptOLEDragOverDelegate.Equals(handler))
                         {
                             m_aEventSinkHelpers.RemoveAt(i);
-                            m_ConnectionPoint.Unadvise(sh.m_dwCookie);
+                            m_ConnectionPoint.Unadvise(helper.m_dwCookie);
                             if (cEventSinkHelpers == 1)
                             {
                                 Marshal.ReleaseComObject(m_ConnectionPoint);
@@ -1849,7 +1848,7 @@ namespace FPSpread
         /// <summary>
         /// Adds a ScriptOLEGiveFeedback handler with a fresh sink.
         /// </summary>
-        public void add_ScriptOLEGiveFeedback(_DSpreadEvents_ScriptOLEGiveFeedbackEventHandler c)
+        public void add_ScriptOLEGiveFeedback(_DSpreadEvents_ScriptOLEGiveFeedbackEventHandler handler)
         {
             System.Threading.Monitor.Enter(this);
             try
@@ -1859,12 +1858,12 @@ namespace FPSpread
                     Init();
                 }
 
-                _DSpreadEvents_SinkHelper sh = new _DSpreadEvents_SinkHelper();
-                int fc = 0;
-                m_ConnectionPoint.Advise(sh, out fc);
-                sh.m_dwCookie = fc;
-                sh.m_ScriptOLEGiveFeedbackDelegate = c;
-                m_aEventSinkHelpers.Add(sh);
+                _DSpreadEvents_SinkHelper helper = new _DSpreadEvents_SinkHelper();
+                int cookie = 0;
+                m_ConnectionPoint.Advise(helper, out cookie);
+                helper.m_dwCookie = cookie;
+                helper.m_ScriptOLEGiveFeedbackDelegate = handler;
+                m_aEventSinkHelpers.Add(helper);
 
             }
             finally
@@ -1873,10 +1872,10 @@ namespace FPSpread
             }
         }
         /// <summary>
-        /// Removes the first ScriptOLEGiveFeedback sink matching c. Release follows only when no
+        /// Removes the first ScriptOLEGiveFeedback sink matching handler. Release follows only when no
         /// helper of any event is left.
         /// </summary>
-        public void remove_ScriptOLEGiveFeedback(_DSpreadEvents_ScriptOLEGiveFeedbackEventHandler c)
+        public void remove_ScriptOLEGiveFeedback(_DSpreadEvents_ScriptOLEGiveFeedbackEventHandler handler)
         {
             System.Threading.Monitor.Enter(this);
             try
@@ -1884,14 +1883,14 @@ namespace FPSpread
                 if (m_aEventSinkHelpers != null)
                 {
                     int             cEventSinkHelpers = m_aEventSinkHelpers.Count;
-                    _DSpreadEvents_SinkHelper  sh;
+                    _DSpreadEvents_SinkHelper  helper;
                     for (int i = 0; i < cEventSinkHelpers; i++)
                     {
-                        sh = (_DSpreadEvents_SinkHelper)m_aEventSinkHelpers[i];
-                        if (sh.m_ScriptOLEGiveFeedbackDelegate != null && sh.m_ScriptOLEGiveFeedbackDelegate.Equals(c))
+                        helper = (_DSpreadEvents_SinkHelper)m_aEventSinkHelpers[i];
+                        if (helper.m_ScriptOLEGiveFeedbackDelegate != null && helper.m_ScriptOLEGiveFeedbackDelegate.Equals(handler))
                         {
                             m_aEventSinkHelpers.RemoveAt(i);
-                            m_ConnectionPoint.Unadvise(sh.m_dwCookie);
+                            m_ConnectionPoint.Unadvise(helper.m_dwCookie);
                             if (cEventSinkHelpers == 1)
                             {
                                 Marshal.ReleaseComObject(m_ConnectionPoint);
@@ -1912,7 +1911,7 @@ namespace FPSpread
         /// <summary>
         /// Adds a ScriptOLEStartDrag handler. Duplicate adds are kept as separate subscriptions.
         /// </summary>
-        public void add_ScriptOLEStartDrag(_DSpreadEvents_ScriptOLEStartDragEventHandler c)
+        public void add_ScriptOLEStartDrag(_DSpreadEvents_ScriptOLEStartDragEventHandler handler)
         {
             System.Threading.Monitor.Enter(this);
             try
@@ -1922,12 +1921,12 @@ namespace FPSpread
                     Init();
                 }
 
-                _DSpreadEvents_SinkHelper sh = new _DSpreadEvents_SinkHelper();
-                int fc = 0;
-                m_ConnectionPoint.Advise(sh, out fc);
-                sh.m_dwCookie = fc;
-                sh.m_ScriptOLEStartDragDelegate = c;
-                m_aEventSinkHelpers.Add(sh);
+                _DSpreadEvents_SinkHelper helper = new _DSpreadEvents_SinkHelper();
+                int cookie = 0;
+                m_ConnectionPoint.Advise(helper, out cookie);
+                helper.m_dwCookie = cookie;
+                helper.m_ScriptOLEStartDragDelegate = handler;
+                m_aEventSinkHelpers.Add(helper);
 
             }
             finally
@@ -1936,10 +1935,10 @@ namespace FPSpread
             }
         }
         /// <summary>
-        /// Removes one ScriptOLEStartDrag subscription for c. With nothing subscribed, the call
+        /// Removes one ScriptOLEStartDrag subscription for handler. With nothing subscribed, the call
         /// does nothing.
         /// </summary>
-        public void remove_ScriptOLEStartDrag(_DSpreadEvents_ScriptOLEStartDragEventHandler c)
+        public void remove_ScriptOLEStartDrag(_DSpreadEvents_ScriptOLEStartDragEventHandler handler)
         {
             System.Threading.Monitor.Enter(this);
             try
@@ -1947,14 +1946,14 @@ namespace FPSpread
                 if (m_aEventSinkHelpers != null)
                 {
                     int             cEventSinkHelpers = m_aEventSinkHelpers.Count;
-                    _DSpreadEvents_SinkHelper  sh;
+                    _DSpreadEvents_SinkHelper  helper;
                     for (int i = 0; i < cEventSinkHelpers; i++)
                     {
-                        sh = (_DSpreadEvents_SinkHelper)m_aEventSinkHelpers[i];
-                        if (sh.m_ScriptOLEStartDragDelegate != null && sh.m_ScriptOLEStartDragDelegate.Equals(c))
+                        helper = (_DSpreadEvents_SinkHelper)m_aEventSinkHelpers[i];
+                        if (helper.m_ScriptOLEStartDragDelegate != null && helper.m_ScriptOLEStartDragDelegate.Equals(handler))
                         {
                             m_aEventSinkHelpers.RemoveAt(i);
-                            m_ConnectionPoint.Unadvise(sh.m_dwCookie);
+                            m_ConnectionPoint.Unadvise(helper.m_dwCookie);
                             if (cEventSinkHelpers == 1)
                             {
                                 Marshal.ReleaseComObject(m_ConnectionPoint);
@@ -1975,7 +1974,7 @@ namespace FPSpread
         /// <summary>
         /// Adds a ScriptBeforeUserSort handler on its own sink. Init runs first if needed.
         /// </summary>
-        public void add_ScriptBeforeUserSort(_DSpreadEvents_ScriptBeforeUserSortEventHandler c)
+        public void add_ScriptBeforeUserSort(_DSpreadEvents_ScriptBeforeUserSortEventHandler handler)
         {
             System.Threading.Monitor.Enter(this);
             try
@@ -1985,12 +1984,12 @@ namespace FPSpread
                     Init();
                 }
 
-                _DSpreadEvents_SinkHelper sh = new _DSpreadEvents_SinkHelper();
-                int fc = 0;
-                m_ConnectionPoint.Advise(sh, out fc);
-                sh.m_dwCookie = fc;
-                sh.m_ScriptBeforeUserSortDelegate = c;
-                m_aEventSinkHelpers.Add(sh);
+                _DSpreadEvents_SinkHelper helper = new _DSpreadEvents_SinkHelper();
+                int cookie = 0;
+                m_ConnectionPoint.Advise(helper, out cookie);
+                helper.m_dwCookie = cookie;
+                helper.m_ScriptBeforeUserSortDelegate = handler;
+                m_aEventSinkHelpers.Add(helper);
 
             }
             finally
@@ -1999,9 +1998,9 @@ namespace FPSpread
             }
         }
         /// <summary>
-        /// Removes the first ScriptBeforeUserSort sink equal to c, then stops.
+        /// Removes the first ScriptBeforeUserSort sink equal to handler, then stops.
         /// </summary>
-        public void remove_ScriptBeforeUserSort(_DSpreadEvents_ScriptBeforeUserSortEventHandler c)
+        public void remove_ScriptBeforeUserSort(_DSpreadEvents_ScriptBeforeUserSortEventHandler handler)
         {
             System.Threading.Monitor.Enter(this);
             try
@@ -2009,14 +2008,14 @@ namespace FPSpread
                 if (m_aEventSinkHelpers != null)
                 {
                     int             cEventSinkHelpers = m_aEventSinkHelpers.Count;
-                    _DSpreadEvents_SinkHelper  sh;
+                    _DSpreadEvents_SinkHelper  helper;
                     for (int i = 0; i < cEventSinkHelpers; i++)
                     {
-                        sh = (_DSpreadEvents_SinkHelper)m_aEventSinkHelpers[i];
-                        if (sh.m_ScriptBeforeUserSortDelegate != null && sh.m_ScriptBeforeUserSortDelegate.Equals(c))
+                        helper = (_DSpreadEvents_SinkHelper)m_aEventSinkHelpers[i];
+                        if (helper.m_ScriptBeforeUserSortDelegate != null && helper.m_ScriptBeforeUserSortDelegate.Equals(handler))
                         {
                             m_aEventSinkHelpers.RemoveAt(i);
-                            m_ConnectionPoint.Unadvise(sh.m_dwCookie);
+                            m_ConnectionPoint.Unadvise(helper.m_dwCookie);
                             if (cEventSinkHelpers == 1)
                             {
                                 Marshal.ReleaseComObject(m_ConnectionPoint);
@@ -2037,7 +2036,7 @@ namespace FPSpread
         /// <summary>
         /// Adds a ScriptKeyDown handler with a new cookie.
         /// </summary>
-        public void add_ScriptKeyDown(_DSpreadEvents_ScriptKeyDownEventHandler c)
+        public void add_ScriptKeyDown(_DSpreadEvents_ScriptKeyDownEventHandler handler)
         {
             System.Threading.Monitor.Enter(this);
             try
@@ -2047,12 +2046,12 @@ namespace FPSpread
                     Init();
                 }
 
-                _DSpreadEvents_SinkHelper sh = new _DSpreadEvents_SinkHelper();
-                int fc = 0;
-                m_ConnectionPoint.Advise(sh, out fc);
-                sh.m_dwCookie = fc;
-                sh.m_ScriptKeyDownDelegate = c;
-                m_aEventSinkHelpers.Add(sh);
+                _DSpreadEvents_SinkHelper helper = new _DSpreadEvents_SinkHelper();
+                int cookie = 0;
+                m_ConnectionPoint.Advise(helper, out cookie);
+                helper.m_dwCookie = cookie;
+                helper.m_ScriptKeyDownDelegate = handler;
+                m_aEventSinkHelpers.Add(helper);
 
             }
             finally
@@ -2061,10 +2060,10 @@ namespace FPSpread
             }
         }
         /// <summary>
-        /// Removes one ScriptKeyDown subscription for c. The connection point stays while other
+        /// Removes one ScriptKeyDown subscription for handler. The connection point stays while other
         /// helpers remain.
         /// </summary>
-        public void remove_ScriptKeyDown(_DSpreadEvents_ScriptKeyDownEventHandler c)
+        public void remove_ScriptKeyDown(_DSpreadEvents_ScriptKeyDownEventHandler handler)
         {
             System.Threading.Monitor.Enter(this);
             try
@@ -2072,14 +2071,14 @@ namespace FPSpread
                 if (m_aEventSinkHelpers != null)
                 {
                     int             cEventSinkHelpers = m_aEventSinkHelpers.Count;
-                    _DSpreadEvents_SinkHelper  sh;
+                    _DSpreadEvents_SinkHelper  helper;
                     for (int i = 0; i < cEventSinkHelpers; i++)
                     {
-                        sh = (_DSpreadEvents_SinkHelper)m_aEventSinkHelpers[i];
-                        if (sh.m_ScriptKeyDownDelegate != null && sh.m_ScriptKeyDownDelegate.Equals(c))
+                        helper = (_DSpreadEvents_SinkHelper)m_aEventSinkHelpers[i];
+                        if (helper.m_ScriptKeyDownDelegate != null && helper.m_ScriptKeyDownDelegate.Equals(handler))
                         {
                             m_aEventSinkHelpers.RemoveAt(i);
-                            m_ConnectionPoint.Unadvise(sh.m_dwCookie);
+                            m_ConnectionPoint.Unadvise(helper.m_dwCookie);
                             if (cEventSinkHelpers == 1)
                             {
                                 Marshal.ReleaseComObject(m_ConnectionPoint);
@@ -2100,7 +2099,7 @@ namespace FPSpread
         /// <summary>
         /// Adds a ScriptKeyPress handler on a separate sink.
         /// </summary>
-        public void add_ScriptKeyPress(_DSpreadEvents_ScriptKeyPressEventHandler c)
+        public void add_ScriptKeyPress(_DSpreadEvents_ScriptKeyPressEventHandler handler)
         {
             System.Threading.Monitor.Enter(this);
             try
@@ -2110,12 +2109,12 @@ namespace FPSpread
                     Init();
                 }
 
-                _DSpreadEvents_SinkHelper sh = new _DSpreadEvents_SinkHelper();
-                int fc = 0;
-                m_ConnectionPoint.Advise(sh, out fc);
-                sh.m_dwCookie = fc;
-                sh.m_ScriptKeyPressDelegate = c;
-                m_aEventSinkHelpers.Add(sh);
+                _DSpreadEvents_SinkHelper helper = new _DSpreadEvents_SinkHelper();
+                int cookie = 0;
+                m_ConnectionPoint.Advise(helper, out cookie);
+                helper.m_dwCookie = cookie;
+                helper.m_ScriptKeyPressDelegate = handler;
+                m_aEventSinkHelpers.Add(helper);
 
             }
             finally
@@ -2124,10 +2123,10 @@ namespace FPSpread
             }
         }
         /// <summary>
-        /// Removes the first ScriptKeyPress sink matching c. Unknown or null handlers have no
+        /// Removes the first ScriptKeyPress sink matching handler. Unknown or null handlers have no
         /// effect.
         /// </summary>
-        public void remove_ScriptKeyPress(_DSpreadEvents_ScriptKeyPressEventHandler c)
+        public void remove_ScriptKeyPress(_DSpreadEvents_ScriptKeyPressEventHandler handler)
         {
             System.Threading.Monitor.Enter(this);
             try
@@ -2135,14 +2134,14 @@ namespace FPSpread
                 if (m_aEventSinkHelpers != null)
                 {
                     int             cEventSinkHelpers = m_aEventSinkHelpers.Count;
-                    _DSpreadEvents_SinkHelper  sh;
+                    _DSpreadEvents_SinkHelper  helper;
                     for (int i = 0; i < cEventSinkHelpers; i++)
                     {
-                        sh = (_DSpreadEvents_SinkHelper)m_aEventSinkHelpers[i];
-                        if (sh.m_ScriptKeyPressDelegate != null && sh.m_ScriptKeyPressDelegate.Equals(c))
+                        helper = (_DSpreadEvents_SinkHelper)m_aEventSinkHelpers[i];
+                        if (helper.m_ScriptKeyPressDelegate != null && helper.m_ScriptKeyPressDelegate.Equals(handler))
                         {
                             m_aEventSinkHelpers.RemoveAt(i);
-                            m_ConnectionPoint.Unadvise(sh.m_dwCookie);
+                            m_ConnectionPoint.Unadvise(helper.m_dwCookie);
                             if (cEventSinkHelpers == 1)
                             {
                                 Marshal.ReleaseComObject(m_ConnectionPoint);
@@ -2163,7 +2162,7 @@ namespace FPSpread
         /// <summary>
         /// Adds an Advance handler. The connection point is fetched lazily when none is held.
         /// </summary>
-        public void add_Advance(_DSpreadEvents_AdvanceEventHandler c)
+        public void add_Advance(_DSpreadEvents_AdvanceEventHandler handler)
         {
             System.Threading.Monitor.Enter(this);
             try
@@ -2173,12 +2172,12 @@ namespace FPSpread
                     Init();
                 }
 
-                _DSpreadEvents_SinkHelper sh = new _DSpreadEvents_SinkHelper();
-                int fc = 0;
-                m_ConnectionPoint.Advise(sh, out fc);
-                sh.m_dwCookie = fc;
-                sh.m_AdvanceDelegate = c;
-                m_aEventSinkHelpers.Add(sh);
+                _DSpreadEvents_SinkHelper helper = new _DSpreadEvents_SinkHelper();
+                int cookie = 0;
+                m_ConnectionPoint.Advise(helper, out cookie);
+                helper.m_dwCookie = cookie;
+                helper.m_AdvanceDelegate = handler;
+                m_aEventSinkHelpers.Add(helper);
 
             }
             finally
@@ -2187,10 +2186,10 @@ namespace FPSpread
             }
         }
         /// <summary>
-        /// Removes one Advance subscription for c. If it was the only helper overall, the
+        /// Removes one Advance subscription for handler. If it was the only helper overall, the
         /// connection point is released.
         /// </summary>
-        public void remove_Advance(_DSpreadEvents_AdvanceEventHandler c)
+        public void remove_Advance(_DSpreadEvents_AdvanceEventHandler handler)
         {
             System.Threading.Monitor.Enter(this);
             try
@@ -2198,14 +2197,14 @@ namespace FPSpread
                 if (m_aEventSinkHelpers != null)
                 {
                     int             cEventSinkHelpers = m_aEventSinkHelpers.Count;
-                    _DSpreadEvents_SinkHelper  sh;
+                    _DSpreadEvents_SinkHelper  helper;
                     for (int i = 0; i < cEventSinkHelpers; i++)
                     {
-                        sh = (_DSpreadEvents_SinkHelper)m_aEventSinkHelpers[i];
-                        if (sh.m_AdvanceDelegate != null && sh.m_AdvanceDelegate.Equals(c))
+                        helper = (_DSpreadEvents_SinkHelper)m_aEventSinkHelpers[i];
+                        if (helper.m_AdvanceDelegate != null && helper.m_AdvanceDelegate.Equals(handler))
                         {
                             m_aEventSinkHelpers.RemoveAt(i);
-                            m_ConnectionPoint.Unadvise(sh.m_dwCookie);
+                            m_ConnectionPoint.Unadvise(helper.m_dwCookie);
                             if (cEventSinkHelpers == 1)
                             {
                                 Marshal.ReleaseComObject(m_ConnectionPoint);
@@ -2226,7 +2225,7 @@ namespace FPSpread
         /// <summary>
         /// Adds a BlockSelected handler on its own sink and cookie.
         /// </summary>
-        public void add_BlockSelected(_DSpreadEvents_BlockSelectedEventHandler c)
+        public void add_BlockSelected(_DSpreadEvents_BlockSelectedEventHandler handler)
         {
             System.Threading.Monitor.Enter(this);
             try
@@ -2236,12 +2235,12 @@ namespace FPSpread
                     Init();
                 }
 
-                _DSpreadEvents_SinkHelper sh = new _DSpreadEvents_SinkHelper();
-                int fc = 0;
-                m_ConnectionPoint.Advise(sh, out fc);
-                sh.m_dwCookie = fc;
-                sh.m_BlockSelectedDelegate = c;
-                m_aEventSinkHelpers.Add(sh);
+                _DSpreadEvents_SinkHelper helper = new _DSpreadEvents_SinkHelper();
+                int cookie = 0;
+                m_ConnectionPoint.Advise(helper, out cookie);
+                helper.m_dwCookie = cookie;
+                helper.m_BlockSelectedDelegate = handler;
+                m_aEventSinkHelpers.Add(helper);
 
             }
             finally
@@ -2250,10 +2249,10 @@ namespace FPSpread
             }
         }
         /// <summary>
-        /// Removes the first BlockSelected sink equal to c. Each duplicate add needs its own
+        /// Removes the first BlockSelected sink equal to handler. Each duplicate add needs its own
         /// removal.
         /// </summary>
-        public void remove_BlockSelected(_DSpreadEvents_BlockSelectedEventHandler c)
+        public void remove_BlockSelected(_DSpreadEvents_BlockSelectedEventHandler handler)
         {
             System.Threading.Monitor.Enter(this);
             try
@@ -2261,14 +2260,14 @@ namespace FPSpread
                 if (m_aEventSinkHelpers != null)
                 {
                     int             cEventSinkHelpers = m_aEventSinkHelpers.Count;
-                    _DSpreadEvents_SinkHelper  sh;
+                    _DSpreadEvents_SinkHelper  helper;
                     for (int i = 0; i < cEventSinkHelpers; i++)
                     {
-                        sh = (_DSpreadEvents_SinkHelper)m_aEventSinkHelpers[i];
-                        if (sh.m_BlockSelectedDelegate != null && sh.m_BlockSelectedDelegate.Equals(c))
+                        helper = (_DSpreadEvents_SinkHelper)m_aEventSinkHelpers[i];
+                        if (helper.m_BlockSelectedDelegate != null && helper.m_BlockSelectedDelegate.Equals(handler))
                         {
                             m_aEventSinkHelpers.RemoveAt(i);
-                            m_ConnectionPoint.Unadvise(sh.m_dwCookie);
+                            m_ConnectionPoint.Unadvise(helper.m_dwCookie);
                             if (cEventSinkHelpers == 1)
                             {
                                 Marshal.ReleaseComObject(m_ConnectionPoint);
@@ -2290,7 +2289,7 @@ namespace FPSpread
         /// Adds a ButtonClicked handler. It uses the instance lock shared by all subscription
         /// changes.
         /// </summary>
-        public void add_ButtonClicked(_DSpreadEvents_ButtonClickedEventHandler c)
+        public void add_ButtonClicked(_DSpreadEvents_ButtonClickedEventHandler handler)
         {
             System.Threading.Monitor.Enter(this);
             try
@@ -2300,12 +2299,12 @@ namespace FPSpread
                     Init();
                 }
 
-                _DSpreadEvents_SinkHelper sh = new _DSpreadEvents_SinkHelper();
-                int fc = 0;
-                m_ConnectionPoint.Advise(sh, out fc);
-                sh.m_dwCookie = fc;
-                sh.m_ButtonClickedDelegate = c;
-                m_aEventSinkHelpers.Add(sh);
+                _DSpreadEvents_SinkHelper helper = new _DSpreadEvents_SinkHelper();
+                int cookie = 0;
+                m_ConnectionPoint.Advise(helper, out cookie);
+                helper.m_dwCookie = cookie;
+                helper.m_ButtonClickedDelegate = handler;
+                m_aEventSinkHelpers.Add(helper);
 
             }
             finally
@@ -2314,9 +2313,9 @@ namespace FPSpread
             }
         }
         /// <summary>
-        /// Removes one ButtonClicked subscription for c, matched by target and method.
+        /// Removes one ButtonClicked subscription for handler, matched by target and method.
         /// </summary>
-        public void remove_ButtonClicked(_DSpreadEvents_ButtonClickedEventHandler c)
+        public void remove_ButtonClicked(_DSpreadEvents_ButtonClickedEventHandler handler)
         {
             System.Threading.Monitor.Enter(this);
             try
@@ -2324,14 +2323,14 @@ namespace FPSpread
                 if (m_aEventSinkHelpers != null)
                 {
                     int             cEventSinkHelpers = m_aEventSinkHelpers.Count;
-                    _DSpreadEvents_SinkHelper  sh;
+                    _DSpreadEvents_SinkHelper  helper;
                     for (int i = 0; i < cEventSinkHelpers; i++)
                     {
-                        sh = (_DSpreadEvents_SinkHelper)m_aEventSinkHelpers[i];
-                        if (sh.m_ButtonClickedDelegate != null && sh.m_ButtonClickedDelegate.Equals(c))
+                        helper = (_DSpreadEvents_SinkHelper)m_aEventSinkHelpers[i];
+                        if (helper.m_ButtonClickedDelegate != null && helper.m_ButtonClickedDelegate.Equals(handler))
                         {
                             m_aEventSinkHelpers.RemoveAt(i);
-                            m_ConnectionPoint.Unadvise(sh.m_dwCookie);
+                            m_ConnectionPoint.Unadvise(helper.m_dwCookie);
                             if (cEventSinkHelpers == 1)
                             {
                                 Marshal.ReleaseComObject(m_ConnectionPoint);
@@ -2352,7 +2351,7 @@ namespace FPSpread
         /// <summary>
         /// Adds a Change handler with a separate sink.
         /// </summary>
-        public void add_Change(_DSpreadEvents_ChangeEventHandler c)
+        public void add_Change(_DSpreadEvents_ChangeEventHandler handler)
         {
             System.Threading.Monitor.Enter(this);
             try
@@ -2362,12 +2361,12 @@ namespace FPSpread
                     Init();
                 }
 
-                _DSpreadEvents_SinkHelper sh = new _DSpreadEvents_SinkHelper();
-                int fc = 0;
-                m_ConnectionPoint.Advise(sh, out fc);
-                sh.m_dwCookie = fc;
-                sh.m_ChangeDelegate = c;
-                m_aEventSinkHelpers.Add(sh);
+                _DSpreadEvents_SinkHelper helper = new _DSpreadEvents_SinkHelper();
+                int cookie = 0;
+                m_ConnectionPoint.Advise(helper, out cookie);
+                helper.m_dwCookie = cookie;
+                helper.m_ChangeDelegate = handler;
+                m_aEventSinkHelpers.Add(helper);
 
             }
             finally
@@ -2376,10 +2375,10 @@ namespace FPSpread
             }
         }
         /// <summary>
-        /// Removes the first Change sink matching c. Removing with nothing subscribed returns at
+        /// Removes the first Change sink matching handler. Removing with nothing subscribed returns at
         /// once.
         /// </summary>
-        public void remove_Change(_DSpreadEvents_ChangeEventHandler c)
+        public void remove_Change(_DSpreadEvents_ChangeEventHandler handler)
         {
             System.Threading.Monitor.Enter(this);
             try
@@ -2387,14 +2386,14 @@ namespace FPSpread
                 if (m_aEventSinkHelpers != null)
                 {
                     int             cEventSinkHelpers = m_aEventSinkHelpers.Count;
-                    _DSpreadEvents_SinkHelper  sh;
+                    _DSpreadEvents_SinkHelper  helper;
                     for (int i = 0; i < cEventSinkHelpers; i++)
                     {
-                        sh = (_DSpreadEvents_SinkHelper)m_aEventSinkHelpers[i];
-                        if (sh.m_ChangeDelegate != null && sh.m_ChangeDelegate.Equals(c))
+                        helper = (_DSpreadEvents_SinkHelper)m_aEventSinkHelpers[i];
+                        if (helper.m_ChangeDelegate != null && helper.m_ChangeDelegate.Equals(handler))
                         {
                             m_aEventSinkHelpers.RemoveAt(i);
-                            m_ConnectionPoint.Unadvise(sh.m_dwCookie);
+                            m_ConnectionPoint.Unadvise(helper.m_dwCookie);
                             if (cEventSinkHelpers == 1)
                             {
                                 Marshal.ReleaseComObject(m_ConnectionPoint);
@@ -2415,7 +2414,7 @@ namespace FPSpread
         /// <summary>
         /// Adds a Click handler. Init runs first if the connection point is null.
         /// </summary>
-        public void add_Click(_DSpreadEvents_ClickEventHandler c)
+        public void add_Click(_DSpreadEvents_ClickEventHandler handler)
         {
             System.Threading.Monitor.Enter(this);
             try
@@ -2425,12 +2424,12 @@ namespace FPSpread
                     Init();
                 }
 
-                _DSpreadEvents_SinkHelper sh = new _DSpreadEvents_SinkHelper();
-                int fc = 0;
-                m_ConnectionPoint.Advise(sh, out fc);
-                sh.m_dwCookie = fc;
-                sh.m_ClickDelegate = c;
-                m_aEventSinkHelpers.Add(sh);
+                _DSpreadEvents_SinkHelper helper = new _DSpreadEvents_SinkHelper();
+                int cookie = 0;
+                m_ConnectionPoint.Advise(helper, out cookie);
+                helper.m_dwCookie = cookie;
+                helper.m_ClickDelegate = handler;
+                m_aEventSinkHelpers.Add(helper);
 
             }
             finally
@@ -2439,10 +2438,10 @@ namespace FPSpread
             }
         }
         /// <summary>
-        /// Removes one Click subscription for c. The connection point goes only with the last
+        /// Removes one Click subscription for handler. The connection point goes only with the last
         /// helper of any event.
         /// </summary>
-        public void remove_Click(_DSpreadEvents_ClickEventHandler c)
+        public void remove_Click(_DSpreadEvents_ClickEventHandler handler)
         {
             System.Threading.Monitor.Enter(this);
             try
@@ -2450,14 +2449,14 @@ namespace FPSpread
                 if (m_aEventSinkHelpers != null)
                 {
                     int             cEventSinkHelpers = m_aEventSinkHelpers.Count;
-                    _DSpreadEvents_SinkHelper  sh;
+                    _DSpreadEvents_SinkHelper  helper;
                     for (int i = 0; i < cEventSinkHelpers; i++)
                     {
-                        sh = (_DSpreadEvents_SinkHelper)m_aEventSinkHelpers[i];
-                        if (sh.m_ClickDelegate != null && sh.m_ClickDelegate.Equals(c))
+                        helper = (_DSpreadEvents_SinkHelper)m_aEventSinkHelpers[i];
+                        if (helper.m_ClickDelegate != null && helper.m_ClickDelegate.Equals(handler))
                         {
                             m_aEventSinkHelpers.RemoveAt(i);
-                            m_ConnectionPoint.Unadvise(sh.m_dwCookie);
+                            m_ConnectionPoint.Unadvise(helper.m_dwCookie);
                             if (cEventSinkHelpers == 1)
                             {
                                 Marshal.ReleaseComObject(m_ConnectionPoint);
@@ -2478,7 +2477,7 @@ namespace FPSpread
         /// <summary>
         /// Adds a ColWidthChange handler on its own sink.
         /// </summary>
-        public void add_ColWidthChange(_DSpreadEvents_ColWidthChangeEventHandler c)
+        public void add_ColWidthChange(_DSpreadEvents_ColWidthChangeEventHandler handler)
         {
             System.Threading.Monitor.Enter(this);
             try
@@ -2488,12 +2487,12 @@ namespace FPSpread
                     Init();
                 }
 
-                _DSpreadEvents_SinkHelper sh = new _DSpreadEvents_SinkHelper();
-                int fc = 0;
-                m_ConnectionPoint.Advise(sh, out fc);
-                sh.m_dwCookie = fc;
-                sh.m_ColWidthChangeDelegate = c;
-                m_aEventSinkHelpers.Add(sh);
+                _DSpreadEvents_SinkHelper helper = new _DSpreadEvents_SinkHelper();
+                int cookie = 0;
+                m_ConnectionPoint.Advise(helper, out cookie);
+                helper.m_dwCookie = cookie;
+                helper.m_ColWidthChangeDelegate = handler;
+                m_aEventSinkHelpers.Add(helper);
 
             }
             finally
@@ -2502,9 +2501,9 @@ namespace FPSpread
             }
         }
         /// <summary>
-        /// Removes the first ColWidthChange sink equal to c, then stops the search.
+        /// Removes the first ColWidthChange sink equal to handler, then stops the search.
         /// </summary>
-        public void remove_ColWidthChange(_DSpreadEvents_ColWidthChangeEventHandler c)
+        public void remove_ColWidthChange(_DSpreadEvents_ColWidthChangeEventHandler handler)
         {
             System.Threading.Monitor.Enter(this);
             try
@@ -2512,14 +2511,14 @@ namespace FPSpread
                 if (m_aEventSinkHelpers != null)
                 {
                     int             cEventSinkHelpers = m_aEventSinkHelpers.Count;
-                    _DSpreadEvents_SinkHelper  sh;
+                    _DSpreadEvents_SinkHelper  helper;
                     for (int i = 0; i < cEventSinkHelpers; i++)
                     {
-                        sh = (_DSpreadEvents_SinkHelper)m_aEventSinkHelpers[i];
-                        if (sh.m_ColWidthChangeDelegate != null && sh.m_ColWidthChangeDelegate.Equals(c))
+                        helper = (_DSpreadEvents_SinkHelper)m_aEventSinkHelpers[i];
+                        if (helper.m_ColWidthChangeDelegate != null && helper.m_ColWidthChangeDelegate.Equals(handler))
                         {
                             m_aEventSinkHelpers.RemoveAt(i);
-                            m_ConnectionPoint.Unadvise(sh.m_dwCookie);
+                            m_ConnectionPoint.Unadvise(helper.m_dwCookie);
                             if (cEventSinkHelpers == 1)
                             {
                                 Marshal.ReleaseComObject(m_ConnectionPoint);
@@ -2540,7 +2539,7 @@ namespace FPSpread
         /// <summary>
         /// Adds a CustomFunction handler. A failed Advise leaves the list untouched.
         /// </summary>
-        public void add_CustomFunction(_DSpreadEvents_CustomFunctionEventHandler c)
+        public void add_CustomFunction(_DSpreadEvents_CustomFunctionEventHandler handler)
         {
             System.Threading.Monitor.Enter(this);
             try
@@ -2550,12 +2549,12 @@ namespace FPSpread
                     Init();
                 }
 
-                _DSpreadEvents_SinkHelper sh = new _DSpreadEvents_SinkHelper();
-                int fc = 0;
-                m_ConnectionPoint.Advise(sh, out fc);
-                sh.m_dwCookie = fc;
-                sh.m_CustomFunctionDelegate = c;
-                m_aEventSinkHelpers.Add(sh);
+                _DSpreadEvents_SinkHelper helper = new _DSpreadEvents_SinkHelper();
+                int cookie = 0;
+                m_ConnectionPoint.Advise(helper, out cookie);
+                helper.m_dwCookie = cookie;
+                helper.m_CustomFunctionDelegate = handler;
+                m_aEventSinkHelpers.Add(helper);
 
             }
             finally
@@ -2564,9 +2563,9 @@ namespace FPSpread
             }
         }
         /// <summary>
-        /// Removes one CustomFunction subscription for c. A null c never matches.
+        /// Removes one CustomFunction subscription for handler. A null handler never matches.
         /// </summary>
-        public void remove_CustomFunction(_DSpreadEvents_CustomFunctionEventHandler c)
+        public void remove_CustomFunction(_DSpreadEvents_CustomFunctionEventHandler handler)
         {
             System.Threading.Monitor.Enter(this);
             try
@@ -2574,14 +2573,14 @@ namespace FPSpread
                 if (m_aEventSinkHelpers != null)
                 {
                     int             cEventSinkHelpers = m_aEventSinkHelpers.Count;
-                    _DSpreadEvents_SinkHelper  sh;
+                    _DSpreadEvents_SinkHelper  helper;
                     for (int i = 0; i < cEventSinkHelpers; i++)
                     {
-                        sh = (_DSpreadEvents_SinkHelper)m_aEventSinkHelpers[i];
-                        if (sh.m_CustomFunctionDelegate != null && sh.m_CustomFunctionDelegate.Equals(c))
+                        helper = (_DSpreadEvents_SinkHelper)m_aEventSinkHelpers[i];
+                        if (helper.m_CustomFunctionDelegate != null && helper.m_CustomFunctionDelegate.Equals(handler))
                         {
                             m_aEventSinkHelpers.RemoveAt(i);
-                            m_ConnectionPoint.Unadvise(sh.m_dwCookie);
+                            m_ConnectionPoint.Unadvise(helper.m_dwCookie);
                             if (cEventSinkHelpers == 1)
                             {
                                 Marshal.ReleaseComObject(m_ConnectionPoint);
@@ -2602,7 +2601,7 @@ namespace FPSpread
         /// <summary>
         /// Adds a DataColConfig handler with a fresh cookie.
         /// </summary>
-        public void add_DataColConfig(_DSpreadEvents_DataColConfigEventHandler c)
+        public void add_DataColConfig(_DSpreadEvents_DataColConfigEventHandler handler)
         {
             System.Threading.Monitor.Enter(this);
             try
@@ -2612,12 +2611,12 @@ namespace FPSpread
                     Init();
                 }
 
-                _DSpreadEvents_SinkHelper sh = new _DSpreadEvents_SinkHelper();
-                int fc = 0;
-                m_ConnectionPoint.Advise(sh, out fc);
-                sh.m_dwCookie = fc;
-                sh.m_DataColConfigDelegate = c;
-                m_aEventSinkHelpers.Add(sh);
+                _DSpreadEvents_SinkHelper helper = new _DSpreadEvents_SinkHelper();
+                int cookie = 0;
+                m_ConnectionPoint.Advise(helper, out cookie);
+                helper.m_dwCookie = cookie;
+                helper.m_DataColConfigDelegate = handler;
+                m_aEventSinkHelpers.Add(helper);
 
             }
             finally
@@ -2626,10 +2625,10 @@ namespace FPSpread
             }
         }
         /// <summary>
-        /// Removes the first DataColConfig sink matching c, and releases the connection point if
+        /// Removes the first DataColConfig sink matching handler, and releases the connection point if
         /// the list held only that one.
         /// </summary>
-        public void remove_DataColConfig(_DSpreadEvents_DataColConfigEventHandler c)
+        public void remove_DataColConfig(_DSpreadEvents_DataColConfigEventHandler handler)
         {
             System.Threading.Monitor.Enter(this);
             try
@@ -2637,14 +2636,14 @@ namespace FPSpread
                 if (m_aEventSinkHelpers != null)
                 {
                     int             cEventSinkHelpers = m_aEventSinkHelpers.Count;
-                    _DSpreadEvents_SinkHelper  sh;
+                    _DSpreadEvents_SinkHelper  helper;
                     for (int i = 0; i < cEventSinkHelpers; i++)
                     {
-                        sh = (_DSpreadEvents_SinkHelper)m_aEventSinkHelpers[i];
-                        if (sh.m_DataColConfigDelegate != null && sh.m_DataColConfigDelegate.Equals(c))
+                        helper = (_DSpreadEvents_SinkHelper)m_aEventSinkHelpers[i];
+                        if (helper.m_DataColConfigDelegate != null && helper.m_DataColConfigDelegate.Equals(handler))
                         {
                             m_aEventSinkHelpers.RemoveAt(i);
-                            m_ConnectionPoint.Unadvise(sh.m_dwCookie);
+                            m_ConnectionPoint.Unadvise(helper.m_dwCookie);
                             if (cEventSinkHelpers == 1)
                             {
                                 Marshal.ReleaseComObject(m_ConnectionPoint);
@@ -2665,7 +2664,7 @@ namespace FPSpread
         /// <summary>
         /// Adds a DataFill handler. Duplicate adds advise duplicate sinks.
         /// </summary>
-        public void add_DataFill(_DSpreadEvents_DataFillEventHandler c)
+        public void add_DataFill(_DSpreadEvents_DataFillEventHandler handler)
         {
             System.Threading.Monitor.Enter(this);
             try
@@ -2675,12 +2674,12 @@ namespace FPSpread
                     Init();
                 }
 
-                _DSpreadEvents_SinkHelper sh = new _DSpreadEvents_SinkHelper();
-                int fc = 0;
-                m_ConnectionPoint.Advise(sh, out fc);
-                sh.m_dwCookie = fc;
-                sh.m_DataFillDelegate = c;
-                m_aEventSinkHelpers.Add(sh);
+                _DSpreadEvents_SinkHelper helper = new _DSpreadEvents_SinkHelper();
+                int cookie = 0;
+                m_ConnectionPoint.Advise(helper, out cookie);
+                helper.m_dwCookie = cookie;
+                helper.m_DataFillDelegate = handler;
+                m_aEventSinkHelpers.Add(helper);
 
             }
             finally
@@ -2689,10 +2688,10 @@ namespace FPSpread
             }
         }
         /// <summary>
-        /// Removes one DataFill subscription for c. Other events' helpers are skipped by the null
+        /// Removes one DataFill subscription for handler. Other events' helpers are skipped by the null
         /// test.
         /// </summary>
-        public void remove_DataFill(_DSpreadEvents_DataFillEventHandler c)
+        public void remove_DataFill(_DSpreadEvents_DataFillEventHandler handler)
         {
             System.Threading.Monitor.Enter(this);
             try
@@ -2700,14 +2699,14 @@ namespace FPSpread
                 if (m_aEventSinkHelpers != null)
                 {
                     int             cEventSinkHelpers = m_aEventSinkHelpers.Count;
-                    _DSpreadEvents_SinkHelper  sh;
+                    _DSpreadEvents_SinkHelper  helper;
                     for (int i = 0; i < cEventSinkHelpers; i++)
                     {
-                        sh = (_DSpreadEvents_SinkHelper)m_aEventSinkHelpers[i];
-                        if (sh.m_DataFillDelegate != null && sh.m_DataFillDelegate.Equals(c))
+                        helper = (_DSpreadEvents_SinkHelper)m_aEventSinkHelpers[i];
+                        if (helper.m_DataFillDelegate != null && helper.m_DataFillDelegate.Equals(handler))
                         {
                             m_aEventSinkHelpers.RemoveAt(i);
-                            m_ConnectionPoint.Unadvise(sh.m_dwCookie);
+                            m_ConnectionPoint.Unadvise(helper.m_dwCookie);
                             if (cEventSinkHelpers == 1)
                             {
                                 Marshal.ReleaseComObject(m_ConnectionPoint);
@@ -2729,7 +2728,7 @@ namespace FPSpread
         /// Adds a DblClick handler on its own sink. The connection point is looked up when none is
         /// held.
         /// </summary>
-        public void add_DblClick(_DSpreadEvents_DblClickEventHandler c)
+        public void add_DblClick(_DSpreadEvents_DblClickEventHandler handler)
         {
             System.Threading.Monitor.Enter(this);
             try
@@ -2739,12 +2738,12 @@ namespace FPSpread
                     Init();
                 }
 
-                _DSpreadEvents_SinkHelper sh = new _DSpreadEvents_SinkHelper();
-                int fc = 0;
-                m_ConnectionPoint.Advise(sh, out fc);
-                sh.m_dwCookie = fc;
-                sh.m_DblClickDelegate = c;
-                m_aEventSinkHelpers.Add(sh);
+                _DSpreadEvents_SinkHelper helper = new _DSpreadEvents_SinkHelper();
+                int cookie = 0;
+                m_ConnectionPoint.Advise(helper, out cookie);
+                helper.m_dwCookie = cookie;
+                helper.m_DblClickDelegate = handler;
+                m_aEventSinkHelpers.Add(helper);
 
             }
             finally
@@ -2753,9 +2752,9 @@ namespace FPSpread
             }
         }
         /// <summary>
-        /// Removes the first DblClick sink equal to c. Unknown handlers leave everything as it was.
+        /// Removes the first DblClick sink equal to handler. Unknown handlers leave everything as it was.
         /// </summary>
-        public void remove_DblClick(_DSpreadEvents_DblClickEventHandler c)
+        public void remove_DblClick(_DSpreadEvents_DblClickEventHandler handler)
         {
             System.Threading.Monitor.Enter(this);
             try
@@ -2763,14 +2762,14 @@ namespace FPSpread
                 if (m_aEventSinkHelpers != null)
                 {
                     int             cEventSinkHelpers = m_aEventSinkHelpers.Count;
-                    _DSpreadEvents_SinkHelper  sh;
+                    _DSpreadEvents_SinkHelper  helper;
                     for (int i = 0; i < cEventSinkHelpers; i++)
                     {
-                        sh = (_DSpreadEvents_SinkHelper)m_aEventSinkHelpers[i];
-                        if (sh.m_DblClickDelegate != null && sh.m_DblClickDelegate.Equals(c))
+                        helper = (_DSpreadEvents_SinkHelper)m_aEventSinkHelpers[i];
+                        if (helper.m_DblClickDelegate != null && helper.m_DblClickDelegate.Equals(handler))
                         {
                             m_aEventSinkHelpers.RemoveAt(i);
-                            m_ConnectionPoint.Unadvise(sh.m_dwCookie);
+                            m_ConnectionPoint.Unadvise(helper.m_dwCookie);
                             if (cEventSinkHelpers == 1)
                             {
                                 Marshal.ReleaseComObject(m_ConnectionPoint);
@@ -2791,7 +2790,7 @@ namespace FPSpread
         /// <summary>
         /// Adds a DragDropBlock handler with a separate sink and cookie.
         /// </summary>
-        public void add_DragDropBlock(_DSpreadEvents_DragDropBlockEventHandler c)
+        public void add_DragDropBlock(_DSpreadEvents_DragDropBlockEventHandler handler)
         {
             System.Threading.Monitor.Enter(this);
             try
@@ -2801,12 +2800,12 @@ namespace FPSpread
                     Init();
                 }
 
-                _DSpreadEvents_SinkHelper sh = new _DSpreadEvents_SinkHelper();
-                int fc = 0;
-                m_ConnectionPoint.Advise(sh, out fc);
-                sh.m_dwCookie = fc;
-                sh.m_DragDropBlockDelegate = c;
-                m_aEventSinkHelpers.Add(sh);
+                _DSpreadEvents_SinkHelper helper = new _DSpreadEvents_SinkHelper();
+                int cookie = 0;
+                m_ConnectionPoint.Advise(helper, out cookie);
+                helper.m_dwCookie = cookie;
+                helper.m_DragDropBlockDelegate = handler;
+                m_aEventSinkHelpers.Add(helper);
 
             }
             finally
@@ -2815,10 +2814,10 @@ namespace FPSpread
             }
         }
         /// <summary>
-        /// Removes one DragDropBlock subscription for c. With nothing subscribed, the call does
+        /// Removes one DragDropBlock subscription for handler. With nothing subscribed, the call does
         /// nothing.
         /// </summary>
-        public void remove_DragDropBlock(_DSpreadEvents_DragDropBlockEventHandler c)
+        public void remove_DragDropBlock(_DSpreadEvents_DragDropBlockEventHandler handler)
         {
             System.Threading.Monitor.Enter(this);
             try
@@ -2826,14 +2825,14 @@ namespace FPSpread
                 if (m_aEventSinkHelpers != null)
                 {
                     int             cEventSinkHelpers = m_aEventSinkHelpers.Count;
-                    _DSpreadEvents_SinkHelper  sh;
+                    _DSpreadEvents_SinkHelper  helper;
                     for (int i = 0; i < cEventSinkHelpers; i++)
                     {
-                        sh = (_DSpreadEvents_SinkHelper)m_aEventSinkHelpers[i];
-                        if (sh.m_DragDropBlockDelegate != null && sh.m_DragDropBlockDelegate.Equals(c))
+                        helper = (_DSpreadEvents_SinkHelper)m_aEventSinkHelpers[i];
+                        if (helper.m_DragDropBlockDelegate != null && helper.m_DragDropBlockDelegate.Equals(handler))
                         {
                             m_aEventSinkHelpers.RemoveAt(i);
-                            m_ConnectionPoint.Unadvise(sh.m_dwCookie);
+                            m_ConnectionPoint.Unadvise(helper.m_dwCookie);
                             if (cEventSinkHelpers == 1)
                             {
                                 Marshal.ReleaseComObject(m_ConnectionPoint);
@@ -2854,7 +2853,7 @@ namespace FPSpread
         /// <summary>
         /// Adds a DrawItem handler under the shared instance lock.
         /// </summary>
-        public void add_DrawItem(_DSpreadEvents_DrawItemEventHandler c)
+        public void add_DrawItem(_DSpreadEvents_DrawItemEventHandler handler)
         {
             System.Threading.Monitor.Enter(this);
             try
@@ -2864,12 +2863,12 @@ namespace FPSpread
                     Init();
                 }
 
-                _DSpreadEvents_SinkHelper sh = new _DSpreadEvents_SinkHelper();
-                int fc = 0;
-                m_ConnectionPoint.Advise(sh, out fc);
-                sh.m_dwCookie = fc;
-                sh.m_DrawItemDelegate = c;
-                m_aEventSinkHelpers.Add(sh);
+                _DSpreadEvents_SinkHelper helper = new _DSpreadEvents_SinkHelper();
+                int cookie = 0;
+                m_ConnectionPoint.Advise(helper, out cookie);
+                helper.m_dwCookie = cookie;
+                helper.m_DrawItemDelegate = handler;
+                m_aEventSinkHelpers.Add(helper);
 
             }
             finally
@@ -2878,10 +2877,10 @@ namespace FPSpread
             }
         }
         /// <summary>
-        /// Removes the first DrawItem sink matching c. The connection point stays while other
+        /// Removes the first DrawItem sink matching handler. The connection point stays while other
         /// helpers exist.
         /// </summary>
-        public void remove_DrawItem(_DSpreadEvents_DrawItemEventHandler c)
+        public void remove_DrawItem(_DSpreadEvents_DrawItemEventHandler handler)
         {
             System.Threading.Monitor.Enter(this);
             try
@@ -2889,14 +2888,14 @@ namespace FPSpread
                 if (m_aEventSinkHelpers != null)
                 {
                     int             cEventSinkHelpers = m_aEventSinkHelpers.Count;
-                    _DSpreadEvents_SinkHelper  sh;
+                    _DSpreadEvents_SinkHelper  helper;
                     for (int i = 0; i < cEventSinkHelpers; i++)
                     {
-                        sh = (_DSpreadEvents_SinkHelper)m_aEventSinkHelpers[i];
-                        if (sh.m_DrawItemDelegate != null && sh.m_DrawItemDelegate.Equals(c))
+                        helper = (_DSpreadEvents_SinkHelper)m_aEventSinkHelpers[i];
+                        if (helper.m_DrawItemDelegate != null && helper.m_DrawItemDelegate.Equals(handler))
                         {
                             m_aEventSinkHelpers.RemoveAt(i);
-                            m_ConnectionPoint.Unadvise(sh.m_dwCookie);
+                            m_ConnectionPoint.Unadvise(helper.m_dwCookie);
                             if (cEventSinkHelpers == 1)
                             {
                                 Marshal.ReleaseComObject(m_ConnectionPoint);
@@ -2917,7 +2916,7 @@ namespace FPSpread
         /// <summary>
         /// Adds an EditError handler. Init runs lazily if needed.
         /// </summary>
-        public void add_EditError(_DSpreadEvents_EditErrorEventHandler c)
+        public void add_EditError(_DSpreadEvents_EditErrorEventHandler handler)
         {
             System.Threading.Monitor.Enter(this);
             try
@@ -2927,12 +2926,12 @@ namespace FPSpread
                     Init();
                 }
 
-                _DSpreadEvents_SinkHelper sh = new _DSpreadEvents_SinkHelper();
-                int fc = 0;
-                m_ConnectionPoint.Advise(sh, out fc);
-                sh.m_dwCookie = fc;
-                sh.m_EditErrorDelegate = c;
-                m_aEventSinkHelpers.Add(sh);
+                _DSpreadEvents_SinkHelper helper = new _DSpreadEvents_SinkHelper();
+                int cookie = 0;
+                m_ConnectionPoint.Advise(helper, out cookie);
+                helper.m_dwCookie = cookie;
+                helper.m_EditErrorDelegate = handler;
+                m_aEventSinkHelpers.Add(helper);
 
             }
             finally
@@ -2941,10 +2940,10 @@ namespace FPSpread
             }
         }
         /// <summary>
-        /// Removes one EditError subscription for c. A second identical add stays until removed
+        /// Removes one EditError subscription for handler. A second identical add stays until removed
         /// again.
         /// </summary>
-        public void remove_EditError(_DSpreadEvents_EditErrorEventHandler c)
+        public void remove_EditError(_DSpreadEvents_EditErrorEventHandler handler)
         {
             System.Threading.Monitor.Enter(this);
             try
@@ -2952,14 +2951,14 @@ namespace FPSpread
                 if (m_aEventSinkHelpers != null)
                 {
                     int             cEventSinkHelpers = m_aEventSinkHelpers.Count;
-                    _DSpreadEvents_SinkHelper  sh;
+                    _DSpreadEvents_SinkHelper  helper;
                     for (int i = 0; i < cEventSinkHelpers; i++)
                     {
-                        sh = (_DSpreadEvents_SinkHelper)m_aEventSinkHelpers[i];
-                        if (sh.m_EditErrorDelegate != null && sh.m_EditErrorDelegate.Equals(c))
+                        helper = (_DSpreadEvents_SinkHelper)m_aEventSinkHelpers[i];
+                        if (helper.m_EditErrorDelegate != null && helper.m_EditErrorDelegate.Equals(handler))
                         {
                             m_aEventSinkHelpers.RemoveAt(i);
-                            m_ConnectionPoint.Unadvise(sh.m_dwCookie);
+                            m_ConnectionPoint.Unadvise(helper.m_dwCookie);
                             if (cEventSinkHelpers == 1)
                             {
                                 Marshal.ReleaseComObject(m_ConnectionPoint);
@@ -2980,7 +2979,7 @@ namespace FPSpread
         /// <summary>
         /// Adds an EditMode handler on its own sink.
         /// </summary>
-        public void add_EditMode(_DSpreadEvents_EditModeEventHandler c)
+        public void add_EditMode(_DSpreadEvents_EditModeEventHandler handler)
         {
             System.Threading.Monitor.Enter(this);
             try
@@ -2990,12 +2989,12 @@ namespace FPSpread
                     Init();
                 }
 
-                _DSpreadEvents_SinkHelper sh = new _DSpreadEvents_SinkHelper();
-                int fc = 0;
-                m_ConnectionPoint.Advise(sh, out fc);
-                sh.m_dwCookie = fc;
-                sh.m_EditModeDelegate = c;
-                m_aEventSinkHelpers.Add(sh);
+                _DSpreadEvents_SinkHelper helper = new _DSpreadEvents_SinkHelper();
+                int cookie = 0;
+                m_ConnectionPoint.Advise(helper, out cookie);
+                helper.m_dwCookie = cookie;
+                helper.m_EditModeDelegate = handler;
+                m_aEventSinkHelpers.Add(helper);
 
             }
             finally
@@ -3004,10 +3003,10 @@ namespace FPSpread
             }
         }
         /// <summary>
-        /// Removes the first EditMode sink equal to c. Release follows only when it was the last
+        /// Removes the first EditMode sink equal to handler. Release follows only when it was the last
         /// helper of any event.
         /// </summary>
-        public void remove_EditMode(_DSpreadEvents_EditModeEventHandler c)
+        public void remove_EditMode(_DSpreadEvents_EditModeEventHandler handler)
         {
             System.Threading.Monitor.Enter(this);
             try
@@ -3015,14 +3014,14 @@ namespace FPSpread
                 if (m_aEventSinkHelpers != null)
                 {
                     int             cEventSinkHelpers = m_aEventSinkHelpers.Count;
-                    _DSpreadEvents_SinkHelper  sh;
+                    _DSpreadEvents_SinkHelper  helper;
                     for (int i = 0; i < cEventSinkHelpers; i++)
                     {
-                        sh = (_DSpreadEvents_SinkHelper)m_aEventSinkHelpers[i];
-                        if (sh.m_EditModeDelegate != null && sh.m_EditModeDelegate.Equals(c))
+                        helper = (_DSpreadEvents_SinkHelper)m_aEventSinkHelpers[i];
+                        if (helper.m_EditModeDelegate != null && helper.m_EditModeDelegate.Equals(handler))
                         {
                             m_aEventSinkHelpers.RemoveAt(i);
-                            m_ConnectionPoint.Unadvise(sh.m_dwCookie);
+                            m_ConnectionPoint.Unadvise(helper.m_dwCookie);
                             if (cEventSinkHelpers == 1)
                             {
                                 Marshal.ReleaseComObject(m_ConnectionPoint);
@@ -3043,7 +3042,7 @@ namespace FPSpread
         /// <summary>
         /// Adds an EnterRow handler with a new cookie.
         /// </summary>
-        public void add_EnterRow(_DSpreadEvents_EnterRowEventHandler c)
+        public void add_EnterRow(_DSpreadEvents_EnterRowEventHandler handler)
         {
             System.Threading.Monitor.Enter(this);
             try
@@ -3053,12 +3052,12 @@ namespace FPSpread
                     Init();
                 }
 
-                _DSpreadEvents_SinkHelper sh = new _DSpreadEvents_SinkHelper();
-                int fc = 0;
-                m_ConnectionPoint.Advise(sh, out fc);
-                sh.m_dwCookie = fc;
-                sh.m_EnterRowDelegate = c;
-                m_aEventSinkHelpers.Add(sh);
+                _DSpreadEvents_SinkHelper helper = new _DSpreadEvents_SinkHelper();
+                int cookie = 0;
+                m_ConnectionPoint.Advise(helper, out cookie);
+                helper.m_dwCookie = cookie;
+                helper.m_EnterRowDelegate = handler;
+                m_aEventSinkHelpers.Add(helper);
 
             }
             finally
@@ -3067,9 +3066,9 @@ namespace FPSpread
             }
         }
         /// <summary>
-        /// Removes one EnterRow subscription for c. A null c matches nothing.
+        /// Removes one EnterRow subscription for handler. A null handler matches nothing.
         /// </summary>
-        public void remove_EnterRow(_DSpreadEvents_EnterRowEventHandler c)
+        public void remove_EnterRow(_DSpreadEvents_EnterRowEventHandler handler)
         {
             System.Threading.Monitor.Enter(this);
             try
@@ -3077,14 +3076,14 @@ namespace FPSpread
                 if (m_aEventSinkHelpers != null)
                 {
                     int             cEventSinkHelpers = m_aEventSinkHelpers.Count;
-                    _DSpreadEvents_SinkHelper  sh;
+                    _DSpreadEvents_SinkHelper  helper;
                     for (int i = 0; i < cEventSinkHelpers; i++)
                     {
-                        sh = (_DSpreadEvents_SinkHelper)m_aEventSinkHelpers[i];
-                        if (sh.m_EnterRowDelegate != null && sh.m_EnterRowDelegate.Equals(c))
+                        helper = (_DSpreadEvents_SinkHelper)m_aEventSinkHelpers[i];
+                        if (helper.m_EnterRowDelegate != null && helper.m_EnterRowDelegate.Equals(handler))
                         {
                             m_aEventSinkHelpers.RemoveAt(i);
-                            m_ConnectionPoint.Unadvise(sh.m_dwCookie);
+                            m_ConnectionPoint.Unadvise(helper.m_dwCookie);
                             if (cEventSinkHelpers == 1)
                             {
                                 Marshal.ReleaseComObject(m_ConnectionPoint);
@@ -3105,7 +3104,7 @@ namespace FPSpread
         /// <summary>
         /// Adds a LeaveCell handler. Advise precedes the list update.
         /// </summary>
-        public void add_LeaveCell(_DSpreadEvents_LeaveCellEventHandler c)
+        public void add_LeaveCell(_DSpreadEvents_LeaveCellEventHandler handler)
         {
             System.Threading.Monitor.Enter(this);
             try
@@ -3115,12 +3114,12 @@ namespace FPSpread
                     Init();
                 }
 
-                _DSpreadEvents_SinkHelper sh = new _DSpreadEvents_SinkHelper();
-                int fc = 0;
-                m_ConnectionPoint.Advise(sh, out fc);
-                sh.m_dwCookie = fc;
-                sh.m_LeaveCellDelegate = c;
-                m_aEventSinkHelpers.Add(sh);
+                _DSpreadEvents_SinkHelper helper = new _DSpreadEvents_SinkHelper();
+                int cookie = 0;
+                m_ConnectionPoint.Advise(helper, out cookie);
+                helper.m_dwCookie = cookie;
+                helper.m_LeaveCellDelegate = handler;
+                m_aEventSinkHelpers.Add(helper);
 
             }
             finally
@@ -3129,9 +3128,9 @@ namespace FPSpread
             }
         }
         /// <summary>
-        /// Removes the first LeaveCell sink matching c, then stops.
+        /// Removes the first LeaveCell sink matching handler, then stops.
         /// </summary>
-        public void remove_LeaveCell(_DSpreadEvents_LeaveCellEventHandler c)
+        public void remove_LeaveCell(_DSpreadEvents_LeaveCellEventHandler handler)
         {
             System.Threading.Monitor.Enter(this);
             try
@@ -3139,14 +3138,14 @@ namespace FPSpread
                 if (m_aEventSinkHelpers != null)
                 {
                     int             cEventSinkHelpers = m_aEventSinkHelpers.Count;
-                    _DSpreadEvents_SinkHelper  sh;
+                    _DSpreadEvents_SinkHelper  helper;
                     for (int i = 0; i < cEventSinkHelpers; i++)
                     {
-                        sh = (_DSpreadEvents_SinkHelper)m_aEventSinkHelpers[i];
-                        if (sh.m_LeaveCellDelegate != null && sh.m_LeaveCellDelegate.Equals(c))
+                        helper = (_DSpreadEvents_SinkHelper)m_aEventSinkHelpers[i];
+                        if (helper.m_LeaveCellDelegate != null && helper.m_LeaveCellDelegate.Equals(handler))
                         {
                             m_aEventSinkHelpers.RemoveAt(i);
-                            m_ConnectionPoint.Unadvise(sh.m_dwCookie);
+                            m_ConnectionPoint.Unadvise(helper.m_dwCookie);
                             if (cEventSinkHelpers == 1)
                             {
                                 Marshal.ReleaseComObject(m_ConnectionPoint);
@@ -3167,7 +3166,7 @@ namespace FPSpread
         /// <summary>
         /// Adds a LeaveRow handler on a separate sink.
         /// </summary>
-        public void add_LeaveRow(_DSpreadEvents_LeaveRowEventHandler c)
+        public void add_LeaveRow(_DSpreadEvents_LeaveRowEventHandler handler)
         {
             System.Threading.Monitor.Enter(this);
             try
@@ -3177,12 +3176,12 @@ namespace FPSpread
                     Init();
                 }
 
-                _DSpreadEvents_SinkHelper sh = new _DSpreadEvents_SinkHelper();
-                int fc = 0;
-                m_ConnectionPoint.Advise(sh, out fc);
-                sh.m_dwCookie = fc;
-                sh.m_LeaveRowDelegate = c;
-                m_aEventSinkHelpers.Add(sh);
+                _DSpreadEvents_SinkHelper helper = new _DSpreadEvents_SinkHelper();
+                int cookie = 0;
+                m_ConnectionPoint.Advise(helper, out cookie);
+                helper.m_dwCookie = cookie;
+                helper.m_LeaveRowDelegate = handler;
+                m_aEventSinkHelpers.Add(helper);
 
             }
             finally
@@ -3191,10 +3190,10 @@ namespace FPSpread
             }
         }
         /// <summary>
-        /// Removes one LeaveRow subscription for c. If the list had one entry, both fields become
+        /// Removes one LeaveRow subscription for handler. If the list had one entry, both fields become
         /// null afterwards.
         /// </summary>
-        public void remove_LeaveRow(_DSpreadEvents_LeaveRowEventHandler c)
+        public void remove_LeaveRow(_DSpreadEvents_LeaveRowEventHandler handler)
         {
             System.Threading.Monitor.Enter(this);
             try
@@ -3202,14 +3201,14 @@ namespace FPSpread
                 if (m_aEventSinkHelpers != null)
                 {
                     int             cEventSinkHelpers = m_aEventSinkHelpers.Count;
-                    _DSpreadEvents_SinkHelper  sh;
+                    _DSpreadEvents_SinkHelper  helper;
                     for (int i = 0; i < cEventSinkHelpers; i++)
                     {
-                        sh = (_DSpreadEvents_SinkHelper)m_aEventSinkHelpers[i];
-                        if (sh.m_LeaveRowDelegate != null && sh.m_LeaveRowDelegate.Equals(c))
+                        helper = (_DSpreadEvents_SinkHelper)m_aEventSinkHelpers[i];
+                        if (helper.m_LeaveRowDelegate != null && helper.m_LeaveRowDelegate.Equals(handler))
                         {
                             m_aEventSinkHelpers.RemoveAt(i);
-                            m_ConnectionPoint.Unadvise(sh.m_dwCookie);
+                            m_ConnectionPoint.Unadvise(helper.m_dwCookie);
                             if (cEventSinkHelpers == 1)
                             {
                                 Marshal.ReleaseComObject(m_ConnectionPoint);
@@ -3230,7 +3229,7 @@ namespace FPSpread
         /// <summary>
         /// Adds a PrintAbort handler. The connection point is fetched first when none is held.
         /// </summary>
-        public void add_PrintAbort(_DSpreadEvents_PrintAbortEventHandler c)
+        public void add_PrintAbort(_DSpreadEvents_PrintAbortEventHandler handler)
         {
             System.Threading.Monitor.Enter(this);
             try
@@ -3240,12 +3239,12 @@ namespace FPSpread
                     Init();
                 }
 
-                _DSpreadEvents_SinkHelper sh = new _DSpreadEvents_SinkHelper();
-                int fc = 0;
-                m_ConnectionPoint.Advise(sh, out fc);
-                sh.m_dwCookie = fc;
-                sh.m_PrintAbortDelegate = c;
-                m_aEventSinkHelpers.Add(sh);
+                _DSpreadEvents_SinkHelper helper = new _DSpreadEvents_SinkHelper();
+                int cookie = 0;
+                m_ConnectionPoint.Advise(helper, out cookie);
+                helper.m_dwCookie = cookie;
+                helper.m_PrintAbortDelegate = handler;
+                m_aEventSinkHelpers.Add(helper);
 
             }
             finally
@@ -3254,10 +3253,10 @@ namespace FPSpread
             }
         }
         /// <summary>
-        /// Removes the first PrintAbort sink equal to c. Removing with nothing subscribed has no
+        /// Removes the first PrintAbort sink equal to handler. Removing with nothing subscribed has no
         /// effect.
         /// </summary>
-        public void remove_PrintAbort(_DSpreadEvents_PrintAbortEventHandler c)
+        public void remove_PrintAbort(_DSpreadEvents_PrintAbortEventHandler handler)
         {
             System.Threading.Monitor.Enter(this);
             try
@@ -3265,14 +3264,14 @@ namespace FPSpread
                 if (m_aEventSinkHelpers != null)
                 {
                     int             cEventSinkHelpers = m_aEventSinkHelpers.Count;
-                    _DSpreadEvents_SinkHelper  sh;
+                    _DSpreadEvents_SinkHelper  helper;
                     for (int i = 0; i < cEventSinkHelpers; i++)
                     {
-                        sh = (_DSpreadEvents_SinkHelper)m_aEventSinkHelpers[i];
-                        if (sh.m_PrintAbortDelegate != null && sh.m_PrintAbortDelegate.Equals(c))
+                        helper = (_DSpreadEvents_SinkHelper)m_aEventSinkHelpers[i];
+                        if (helper.m_PrintAbortDelegate != null && helper.m_PrintAbortDelegate.Equals(handler))
                         {
                             m_aEventSinkHelpers.RemoveAt(i);
-                            m_ConnectionPoint.Unadvise(sh.m_dwCookie);
+                            m_ConnectionPoint.Unadvise(helper.m_dwCookie);
                             if (cEventSinkHelpers == 1)
                             {
                                 Marshal.ReleaseComObject(m_ConnectionPoint);
@@ -3293,7 +3292,7 @@ namespace FPSpread
         /// <summary>
         /// Adds a QueryAdvance handler with its own sink and cookie.
         /// </summary>
-        public void add_QueryAdvance(_DSpreadEvents_QueryAdvanceEventHandler c)
+        public void add_QueryAdvance(_DSpreadEvents_QueryAdvanceEventHandler handler)
         {
             System.Threading.Monitor.Enter(this);
             try
@@ -3303,12 +3302,12 @@ namespace FPSpread
                     Init();
                 }
 
-                _DSpreadEvents_SinkHelper sh = new _DSpreadEvents_SinkHelper();
-                int fc = 0;
-                m_ConnectionPoint.Advise(sh, out fc);
-                sh.m_dwCookie = fc;
-                sh.m_QueryAdvanceDelegate = c;
-                m_aEventSinkHelpers.Add(sh);
+                _DSpreadEvents_SinkHelper helper = new _DSpreadEvents_SinkHelper();
+                int cookie = 0;
+                m_ConnectionPoint.Advise(helper, out cookie);
+                helper.m_dwCookie = cookie;
+                helper.m_QueryAdvanceDelegate = handler;
+                m_aEventSinkHelpers.Add(helper);
 
             }
             finally
@@ -3317,10 +3316,10 @@ namespace FPSpread
             }
         }
         /// <summary>
-        /// Removes one QueryAdvance subscription for c. The connection point is kept while other
+        /// Removes one QueryAdvance subscription for handler. The connection point is kept while other
         /// helpers remain.
         /// </summary>
-        public void remove_QueryAdvance(_DSpreadEvents_QueryAdvanceEventHandler c)
+        public void remove_QueryAdvance(_DSpreadEvents_QueryAdvanceEventHandler handler)
         {
             System.Threading.Monitor.Enter(this);
             try
@@ -3328,14 +3327,14 @@ namespace FPSpread
                 if (m_aEventSinkHelpers != null)
                 {
                     int             cEventSinkHelpers = m_aEventSinkHelpers.Count;
-                    _DSpreadEvents_SinkHelper  sh;
+                    _DSpreadEvents_SinkHelper  helper;
                     for (int i = 0; i < cEventSinkHelpers; i++)
                     {
-                        sh = (_DSpreadEvents_SinkHelper)m_aEventSinkHelpers[i];
-                        if (sh.m_QueryAdvanceDelegate != null && sh.m_QueryAdvanceDelegate.Equals(c))
+                        helper = (_DSpreadEvents_SinkHelper)m_aEventSinkHelpers[i];
+                        if (helper.m_QueryAdvanceDelegate != null && helper.m_QueryAdvanceDelegate.Equals(handler))
                         {
                             m_aEventSinkHelpers.RemoveAt(i);
-                            m_ConnectionPoint.Unadvise(sh.m_dwCookie);
+                            m_ConnectionPoint.Unadvise(helper.m_dwCookie);
                             if (cEventSinkHelpers == 1)
                             {
                                 Marshal.ReleaseComObject(m_ConnectionPoint);
@@ -3356,7 +3355,7 @@ namespace FPSpread
         /// <summary>
         /// Adds a QueryData handler. Duplicate adds remain separate subscriptions.
         /// </summary>
-        public void add_QueryData(_DSpreadEvents_QueryDataEventHandler c)
+        public void add_QueryData(_DSpreadEvents_QueryDataEventHandler handler)
         {
             System.Threading.Monitor.Enter(this);
             try
@@ -3366,12 +3365,12 @@ namespace FPSpread
                     Init();
                 }
 
-                _DSpreadEvents_SinkHelper sh = new _DSpreadEvents_SinkHelper();
-                int fc = 0;
-                m_ConnectionPoint.Advise(sh, out fc);
-                sh.m_dwCookie = fc;
-                sh.m_QueryDataDelegate = c;
-                m_aEventSinkHelpers.Add(sh);
+                _DSpreadEvents_SinkHelper helper = new _DSpreadEvents_SinkHelper();
+                int cookie = 0;
+                m_ConnectionPoint.Advise(helper, out cookie);
+                helper.m_dwCookie = cookie;
+                helper.m_QueryDataDelegate = handler;
+                m_aEventSinkHelpers.Add(helper);
 
             }
             finally
@@ -3380,9 +3379,9 @@ namespace FPSpread
             }
         }
         /// <summary>
-        /// Removes the first QueryData sink matching c. Unknown handlers change nothing.
+        /// Removes the first QueryData sink matching handler. Unknown handlers change nothing.
         /// </summary>
-        public void remove_QueryData(_DSpreadEvents_QueryDataEventHandler c)
+        public void remove_QueryData(_DSpreadEvents_QueryDataEventHandler handler)
         {
             System.Threading.Monitor.Enter(this);
             try
@@ -3390,14 +3389,14 @@ namespace FPSpread
                 if (m_aEventSinkHelpers != null)
                 {
                     int             cEventSinkHelpers = m_aEventSinkHelpers.Count;
-                    _DSpreadEvents_SinkHelper  sh;
+                    _DSpreadEvents_SinkHelper  helper;
                     for (int i = 0; i < cEventSinkHelpers; i++)
                     {
-                        sh = (_DSpreadEvents_SinkHelper)m_aEventSinkHelpers[i];
-                        if (sh.m_QueryDataDelegate != null && sh.m_QueryDataDelegate.Equals(c))
+                        helper = (_DSpreadEvents_SinkHelper)m_aEventSinkHelpers[i];
+                        if (helper.m_QueryDataDelegate != null && helper.m_QueryDataDelegate.Equals(handler))
                         {
                             m_aEventSinkHelpers.RemoveAt(i);
-                            m_ConnectionPoint.Unadvise(sh.m_dwCookie);
+                            m_ConnectionPoint.Unadvise(helper.m_dwCookie);
                             if (cEventSinkHelpers == 1)
                             {
                                 Marshal.ReleaseComObject(m_ConnectionPoint);
@@ -3418,7 +3417,7 @@ namespace FPSpread
         /// <summary>
         /// Adds a RightClick handler under the shared lock.
         /// </summary>
-        public void add_RightClick(_DSpreadEvents_RightClickEventHandler c)
+        public void add_RightClick(_DSpreadEvents_RightClickEventHandler handler)
         {
             System.Threading.Monitor.Enter(this);
             try
@@ -3428,12 +3427,12 @@ namespace FPSpread
                     Init();
                 }
 
-                _DSpreadEvents_SinkHelper sh = new _DSpreadEvents_SinkHelper();
-                int fc = 0;
-                m_ConnectionPoint.Advise(sh, out fc);
-                sh.m_dwCookie = fc;
-                sh.m_RightClickDelegate = c;
-                m_aEventSinkHelpers.Add(sh);
+                _DSpreadEvents_SinkHelper helper = new _DSpreadEvents_SinkHelper();
+                int cookie = 0;
+                m_ConnectionPoint.Advise(helper, out cookie);
+                helper.m_dwCookie = cookie;
+                helper.m_RightClickDelegate = handler;
+                m_aEventSinkHelpers.Add(helper);
 
             }
             finally
@@ -3442,9 +3441,9 @@ namespace FPSpread
             }
         }
         /// <summary>
-        /// Removes one RightClick subscription for c, compared with Delegate.Equals.
+        /// Removes one RightClick subscription for handler, compared with Delegate.Equals.
         /// </summary>
-        public void remove_RightClick(_DSpreadEvents_RightClickEventHandler c)
+        public void remove_RightClick(_DSpreadEvents_RightClickEventHandler handler)
         {
             System.Threading.Monitor.Enter(this);
             try
@@ -3452,14 +3451,14 @@ namespace FPSpread
                 if (m_aEventSinkHelpers != null)
                 {
                     int             cEventSinkHelpers = m_aEventSinkHelpers.Count;
-                    _DSpreadEvents_SinkHelper  sh;
+                    _DSpreadEvents_SinkHelper  helper;
                     for (int i = 0; i < cEventSinkHelpers; i++)
                     {
-                        sh = (_DSpreadEvents_SinkHelper)m_aEventSinkHelpers[i];
-                        if (sh.m_RightClickDelegate != null && sh.m_RightClickDelegate.Equals(c))
+                        helper = (_DSpreadEvents_SinkHelper)m_aEventSinkHelpers[i];
+                        if (helper.m_RightClickDelegate != null && helper.m_RightClickDelegate.Equals(handler))
                         {
                             m_aEventSinkHelpers.RemoveAt(i);
-                            m_ConnectionPoint.Unadvise(sh.m_dwCookie);
+                            m_ConnectionPoint.Unadvise(helper.m_dwCookie);
                             if (cEventSinkHelpers == 1)
                             {
                                 Marshal.ReleaseComObject(m_ConnectionPoint);
@@ -3480,7 +3479,7 @@ namespace FPSpread
         /// <summary>
         /// Adds a RowHeightChange handler on a new sink.
         /// </summary>
-        public void add_RowHeightChange(_DSpreadEvents_RowHeightChangeEventHandler c)
+        public void add_RowHeightChange(_DSpreadEvents_RowHeightChangeEventHandler handler)
         {
             System.Threading.Monitor.Enter(this);
             try
@@ -3490,12 +3489,12 @@ namespace FPSpread
                     Init();
                 }
 
-                _DSpreadEvents_SinkHelper sh = new _DSpreadEvents_SinkHelper();
-                int fc = 0;
-                m_ConnectionPoint.Advise(sh, out fc);
-                sh.m_dwCookie = fc;
-                sh.m_RowHeightChangeDelegate = c;
-                m_aEventSinkHelpers.Add(sh);
+                _DSpreadEvents_SinkHelper helper = new _DSpreadEvents_SinkHelper();
+                int cookie = 0;
+                m_ConnectionPoint.Advise(helper, out cookie);
+                helper.m_dwCookie = cookie;
+                helper.m_RowHeightChangeDelegate = handler;
+                m_aEventSinkHelpers.Add(helper);
 
             }
             finally
@@ -3504,10 +3503,10 @@ namespace FPSpread
             }
         }
         /// <summary>
-        /// Removes the first RowHeightChange sink equal to c. The last helper overall takes the
+        /// Removes the first RowHeightChange sink equal to handler. The last helper overall takes the
         /// connection point with it.
         /// </summary>
-        public void remove_RowHeightChange(_DSpreadEvents_RowHeightChangeEventHandler c)
+        public void remove_RowHeightChange(_DSpreadEvents_RowHeightChangeEventHandler handler)
         {
             System.Threading.Monitor.Enter(this);
             try
@@ -3515,14 +3514,14 @@ namespace FPSpread
                 if (m_aEventSinkHelpers != null)
                 {
                     int             cEventSinkHelpers = m_aEventSinkHelpers.Count;
-                    _DSpreadEvents_SinkHelper  sh;
+                    _DSpreadEvents_SinkHelper  helper;
                     for (int i = 0; i < cEventSinkHelpers; i++)
                     {
-                        sh = (_DSpreadEvents_SinkHelper)m_aEventSinkHelpers[i];
-                        if (sh.m_RowHeightChangeDelegate != null && sh.m_RowHeightChangeDelegate.Equals(c))
+                        helper = (_DSpreadEvents_SinkHelper)m_aEventSinkHelpers[i];
+                        if (helper.m_RowHeightChangeDelegate != null && helper.m_RowHeightChangeDelegate.Equals(handler))
                         {
                             m_aEventSinkHelpers.RemoveAt(i);
-                            m_ConnectionPoint.Unadvise(sh.m_dwCookie);
+                            m_ConnectionPoint.Unadvise(helper.m_dwCookie);
                             if (cEventSinkHelpers == 1)
                             {
                                 Marshal.ReleaseComObject(m_ConnectionPoint);
@@ -3543,7 +3542,7 @@ namespace FPSpread
         /// <summary>
         /// Adds a SelChange handler. Init runs lazily when needed.
         /// </summary>
-        public void add_SelChange(_DSpreadEvents_SelChangeEventHandler c)
+        public void add_SelChange(_DSpreadEvents_SelChangeEventHandler handler)
         {
             System.Threading.Monitor.Enter(this);
             try
@@ -3553,12 +3552,12 @@ namespace FPSpread
                     Init();
                 }
 
-                _DSpreadEvents_SinkHelper sh = new _DSpreadEvents_SinkHelper();
-                int fc = 0;
-                m_ConnectionPoint.Advise(sh, out fc);
-                sh.m_dwCookie = fc;
-                sh.m_SelChangeDelegate = c;
-                m_aEventSinkHelpers.Add(sh);
+                _DSpreadEvents_SinkHelper helper = new _DSpreadEvents_SinkHelper();
+                int cookie = 0;
+                m_ConnectionPoint.Advise(helper, out cookie);
+                helper.m_dwCookie = cookie;
+                helper.m_SelChangeDelegate = handler;
+                m_aEventSinkHelpers.Add(helper);
 
             }
             finally
@@ -3567,9 +3566,9 @@ namespace FPSpread
             }
         }
         /// <summary>
-        /// Removes one SelChange subscription for c. A null c never matches.
+        /// Removes one SelChange subscription for handler. A null handler never matches.
         /// </summary>
-        public void remove_SelChange(_DSpreadEvents_SelChangeEventHandler c)
+        public void remove_SelChange(_DSpreadEvents_SelChangeEventHandler handler)
         {
             System.Threading.Monitor.Enter(this);
             try
@@ -3577,14 +3576,14 @@ namespace FPSpread
                 if (m_aEventSinkHelpers != null)
                 {
                     int             cEventSinkHelpers = m_aEventSinkHelpers.Count;
-                    _DSpreadEvents_SinkHelper  sh;
+                    _DSpreadEvents_SinkHelper  helper;
                     for (int i = 0; i < cEventSinkHelpers; i++)
                     {
-                        sh = (_DSpreadEvents_SinkHelper)m_aEventSinkHelpers[i];
-                        if (sh.m_SelChangeDelegate != null && sh.m_SelChangeDelegate.Equals(c))
+                        helper = (_DSpreadEvents_SinkHelper)m_aEventSinkHelpers[i];
+                        if (helper.m_SelChangeDelegate != null && helper.m_SelChangeDelegate.Equals(handler))
                         {
                             m_aEventSinkHelpers.RemoveAt(i);
-                            m_ConnectionPoint.Unadvise(sh.m_dwCookie);
+                            m_ConnectionPoint.Unadvise(helper.m_dwCookie);
                             if (cEventSinkHelpers == 1)
                             {
                                 Marshal.ReleaseComObject(m_ConnectionPoint);
@@ -3605,7 +3604,7 @@ namespace FPSpread
         /// <summary>
         /// Adds a TopLeftChange handler with its own cookie.
         /// </summary>
-        public void add_TopLeftChange(_DSpreadEvents_TopLeftChangeEventHandler c)
+        public void add_TopLeftChange(_DSpreadEvents_TopLeftChangeEventHandler handler)
         {
             System.Threading.Monitor.Enter(this);
             try
@@ -3615,12 +3614,12 @@ namespace FPSpread
                     Init();
                 }
 
-                _DSpreadEvents_SinkHelper sh = new _DSpreadEvents_SinkHelper();
-                int fc = 0;
-                m_ConnectionPoint.Advise(sh, out fc);
-                sh.m_dwCookie = fc;
-                sh.m_TopLeftChangeDelegate = c;
-                m_aEventSinkHelpers.Add(sh);
+                _DSpreadEvents_SinkHelper helper = new _DSpreadEvents_SinkHelper();
+                int cookie = 0;
+                m_ConnectionPoint.Advise(helper, out cookie);
+                helper.m_dwCookie = cookie;
+                helper.m_TopLeftChangeDelegate = handler;
+                m_aEventSinkHelpers.Add(helper);
 
             }
             finally
@@ -3629,9 +3628,9 @@ namespace FPSpread
             }
         }
         /// <summary>
-        /// Removes the first TopLeftChange sink matching c, then stops.
+        /// Removes the first TopLeftChange sink matching handler, then stops.
         /// </summary>
-        public void remove_TopLeftChange(_DSpreadEvents_TopLeftChangeEventHandler c)
+        public void remove_TopLeftChange(_DSpreadEvents_TopLeftChangeEventHandler handler)
         {
             System.Threading.Monitor.Enter(this);
             try
@@ -3639,14 +3638,14 @@ namespace FPSpread
                 if (m_aEventSinkHelpers != null)
                 {
                     int             cEventSinkHelpers = m_aEventSinkHelpers.Count;
-                    _DSpreadEvents_SinkHelper  sh;
+                    _DSpreadEvents_SinkHelper  helper;
                     for (int i = 0; i < cEventSinkHelpers; i++)
                     {
-                        sh = (_DSpreadEvents_SinkHelper)m_aEventSinkHelpers[i];
-                        if (sh.m_TopLeftChangeDelegate != null && sh.m_TopLeftChangeDelegate.Equals(c))
+                        helper = (_DSpreadEvents_SinkHelper)m_aEventSinkHelpers[i];
+                        if (helper.m_TopLeftChangeDelegate != null && helper.m_TopLeftChangeDelegate.Equals(handler))
                         {
                             m_aEventSinkHelpers.RemoveAt(i);
-                            m_ConnectionPoint.Unadvise(sh.m_dwCookie);
+                            m_ConnectionPoint.Unadvise(helper.m_dwCookie);
                             if (cEventSinkHelpers == 1)
                             {
                                 Marshal.ReleaseComObject(m_ConnectionPoint);
@@ -3667,7 +3666,7 @@ namespace FPSpread
         /// <summary>
         /// Adds a UserFormulaEntered handler on a separate sink.
         /// </summary>
-        public void add_UserFormulaEntered(_DSpreadEvents_UserFormulaEnteredEventHandler c)
+        public void add_UserFormulaEntered(_DSpreadEvents_UserFormulaEnteredEventHandler handler)
         {
             System.Threading.Monitor.Enter(this);
             try
@@ -3677,12 +3676,12 @@ namespace FPSpread
                     Init();
                 }
 
-                _DSpreadEvents_SinkHelper sh = new _DSpreadEvents_SinkHelper();
-                int fc = 0;
-                m_ConnectionPoint.Advise(sh, out fc);
-                sh.m_dwCookie = fc;
-                sh.m_UserFormulaEnteredDelegate = c;
-                m_aEventSinkHelpers.Add(sh);
+                _DSpreadEvents_SinkHelper helper = new _DSpreadEvents_SinkHelper();
+                int cookie = 0;
+                m_ConnectionPoint.Advise(helper, out cookie);
+                helper.m_dwCookie = cookie;
+                helper.m_UserFormulaEnteredDelegate = handler;
+                m_aEventSinkHelpers.Add(helper);
 
             }
             finally
@@ -3691,10 +3690,10 @@ namespace FPSpread
             }
         }
         /// <summary>
-        /// Removes one UserFormulaEntered subscription for c. With nothing subscribed, the call
+        /// Removes one UserFormulaEntered subscription for handler. With nothing subscribed, the call
         /// returns at once.
         /// </summary>
-        public void remove_UserFormulaEntered(_DSpreadEvents_UserFormulaEnteredEventHandler c)
+        public void remove_UserFormulaEntered(_DSpreadEvents_UserFormulaEnteredEventHandler handler)
         {
             System.Threading.Monitor.Enter(this);
             try
@@ -3702,14 +3701,14 @@ namespace FPSpread
                 if (m_aEventSinkHelpers != null)
                 {
                     int             cEventSinkHelpers = m_aEventSinkHelpers.Count;
-                    _DSpreadEvents_SinkHelper  sh;
+                    _DSpreadEvents_SinkHelper  helper;
                     for (int i = 0; i < cEventSinkHelpers; i++)
                     {
-                        sh = (_DSpreadEvents_SinkHelper)m_aEventSinkHelpers[i];
-                        if (sh.m_UserFormulaEnteredDelegate != null && sh.m_UserFormulaEnteredDelegate.Equals(c))
+                        helper = (_DSpreadEvents_SinkHelper)m_aEventSinkHelpers[i];
+                        if (helper.m_UserFormulaEnteredDelegate != null && helper.m_UserFormulaEnteredDelegate.Equals(handler))
                         {
                             m_aEventSinkHelpers.RemoveAt(i);
-                            m_ConnectionPoint.Unadvise(sh.m_dwCookie);
+                            m_ConnectionPoint.Unadvise(helper.m_dwCookie);
                             if (cEventSinkHelpers == 1)
                             {
                                 Marshal.ReleaseComObject(m_ConnectionPoint);
@@ -3730,7 +3729,7 @@ namespace FPSpread
         /// <summary>
         /// Adds a VirtualClearData handler. Each add advises its own sink.
         /// </summary>
-        public void add_VirtualClearData(_DSpreadEvents_VirtualClearDataEventHandler c)
+        public void add_VirtualClearData(_DSpreadEvents_VirtualClearDataEventHandler handler)
         {
             System.Threading.Monitor.Enter(this);
             try
@@ -3740,12 +3739,12 @@ namespace FPSpread
                     Init();
                 }
 
-                _DSpreadEvents_SinkHelper sh = new _DSpreadEvents_SinkHelper();
-                int fc = 0;
-                m_ConnectionPoint.Advise(sh, out fc);
-                sh.m_dwCookie = fc;
-                sh.m_VirtualClearDataDelegate = c;
-                m_aEventSinkHelpers.Add(sh);
+                _DSpreadEvents_SinkHelper helper = new _DSpreadEvents_SinkHelper();
+                int cookie = 0;
+                m_ConnectionPoint.Advise(helper, out cookie);
+                helper.m_dwCookie = cookie;
+                helper.m_VirtualClearDataDelegate = handler;
+                m_aEventSinkHelpers.Add(helper);
 
             }
             finally
@@ -3754,10 +3753,10 @@ namespace FPSpread
             }
         }
         /// <summary>
-        /// Removes the first VirtualClearData sink equal to c. The connection point is released
+        /// Removes the first VirtualClearData sink equal to handler. The connection point is released
         /// only if no other helper remains.
         /// </summary>
-        public void remove_VirtualClearData(_DSpreadEvents_VirtualClearDataEventHandler c)
+        public void remove_VirtualClearData(_DSpreadEvents_VirtualClearDataEventHandler handler)
         {
             System.Threading.Monitor.Enter(this);
             try
@@ -3765,14 +3764,14 @@ namespace FPSpread
                 if (m_aEventSinkHelpers != null)
                 {
                     int             cEventSinkHelpers = m_aEventSinkHelpers.Count;
-                    _DSpreadEvents_SinkHelper  sh;
+                    _DSpreadEvents_SinkHelper  helper;
                     for (int i = 0; i < cEventSinkHelpers; i++)
                     {
-                        sh = (_DSpreadEvents_SinkHelper)m_aEventSinkHelpers[i];
-                        if (sh.m_VirtualClearDataDelegate != null && sh.m_VirtualClearDataDelegate.Equals(c))
+                        helper = (_DSpreadEvents_SinkHelper)m_aEventSinkHelpers[i];
+                        if (helper.m_VirtualClearDataDelegate != null && helper.m_VirtualClearDataDelegate.Equals(handler))
                         {
                             m_aEventSinkHelpers.RemoveAt(i);
-                            m_ConnectionPoint.Unadvise(sh.m_dwCookie);
+                            m_ConnectionPoint.Unadvise(helper.m_dwCookie);
                             if (cEventSinkHelpers == 1)
                             {
                                 Marshal.ReleaseComObject(m_ConnectionPoint);
@@ -3793,7 +3792,7 @@ namespace FPSpread
         /// <summary>
         /// Adds a PrintMsgBox handler. The connection point is fetched when none is held.
         /// </summary>
-        public void add_PrintMsgBox(_DSpreadEvents_PrintMsgBoxEventHandler c)
+        public void add_PrintMsgBox(_DSpreadEvents_PrintMsgBoxEventHandler handler)
         {
             System.Threading.Monitor.Enter(this);
             try
@@ -3803,12 +3802,12 @@ namespace FPSpread
                     Init();
                 }
 
-                _DSpreadEvents_SinkHelper sh = new _DSpreadEvents_SinkHelper();
-                int fc = 0;
-                m_ConnectionPoint.Advise(sh, out fc);
-                sh.m_dwCookie = fc;
-                sh.m_PrintMsgBoxDelegate = c;
-                m_aEventSinkHelpers.Add(sh);
+                _DSpreadEvents_SinkHelper helper = new _DSpreadEvents_SinkHelper();
+                int cookie = 0;
+                m_ConnectionPoint.Advise(helper, out cookie);
+                helper.m_dwCookie = cookie;
+                helper.m_PrintMsgBoxDelegate = handler;
+                m_aEventSinkHelpers.Add(helper);
 
             }
             finally
@@ -3817,9 +3816,9 @@ namespace FPSpread
             }
         }
         /// <summary>
-        /// Removes one PrintMsgBox subscription for c. Unknown handlers have no effect.
+        /// Removes one PrintMsgBox subscription for handler. Unknown handlers have no effect.
         /// </summary>
-        public void remove_PrintMsgBox(_DSpreadEvents_PrintMsgBoxEventHandler c)
+        public void remove_PrintMsgBox(_DSpreadEvents_PrintMsgBoxEventHandler handler)
         {
             System.Threading.Monitor.Enter(this);
             try
@@ -3827,14 +3826,14 @@ namespace FPSpread
                 if (m_aEventSinkHelpers != null)
                 {
                     int             cEventSinkHelpers = m_aEventSinkHelpers.Count;
-                    _DSpreadEvents_SinkHelper  sh;
+                    _DSpreadEvents_SinkHelper  helper;
                     for (int i = 0; i < cEventSinkHelpers; i++)
                     {
-                        sh = (_DSpreadEvents_SinkHelper)m_aEventSinkHelpers[i];
-                        if (sh.m_PrintMsgBoxDelegate != null && sh.m_PrintMsgBoxDelegate.Equals(c))
+                        helper = (_DSpreadEvents_SinkHelper)m_aEventSinkHelpers[i];
+                        if (helper.m_PrintMsgBoxDelegate != null && helper.m_PrintMsgBoxDelegate.Equals(handler))
                         {
                             m_aEventSinkHelpers.RemoveAt(i);
-                            m_ConnectionPoint.Unadvise(sh.m_dwCookie);
+                            m_ConnectionPoint.Unadvise(helper.m_dwCookie);
                             if (cEventSinkHelpers == 1)
                             {
                                 Marshal.ReleaseComObject(m_ConnectionPoint);
@@ -3855,7 +3854,7 @@ namespace FPSpread
         /// <summary>
         /// Adds a ComboCloseUp handler with a new sink and cookie.
         /// </summary>
-        public void add_ComboCloseUp(_DSpreadEvents_ComboCloseUpEventHandler c)
+        public void add_ComboCloseUp(_DSpreadEvents_ComboCloseUpEventHandler handler)
         {
             System.Threading.Monitor.Enter(this);
             try
@@ -3865,12 +3864,12 @@ namespace FPSpread
                     Init();
                 }
 
-                _DSpreadEvents_SinkHelper sh = new _DSpreadEvents_SinkHelper();
-                int fc = 0;
-                m_ConnectionPoint.Advise(sh, out fc);
-                sh.m_dwCookie = fc;
-                sh.m_ComboCloseUpDelegate = c;
-                m_aEventSinkHelpers.Add(sh);
+                _DSpreadEvents_SinkHelper helper = new _DSpreadEvents_SinkHelper();
+                int cookie = 0;
+                m_ConnectionPoint.Advise(helper, out cookie);
+                helper.m_dwCookie = cookie;
+                helper.m_ComboCloseUpDelegate = handler;
+                m_aEventSinkHelpers.Add(helper);
 
             }
             finally
@@ -3879,9 +3878,9 @@ namespace FPSpread
             }
         }
         /// <summary>
-        /// Removes the first ComboCloseUp sink matching c. A duplicate needs its own call.
+        /// Removes the first ComboCloseUp sink matching handler. A duplicate needs its own call.
         /// </summary>
-        public void remove_ComboCloseUp(_DSpreadEvents_ComboCloseUpEventHandler c)
+        public void remove_ComboCloseUp(_DSpreadEvents_ComboCloseUpEventHandler handler)
         {
             System.Threading.Monitor.Enter(this);
             try
@@ -3889,14 +3888,14 @@ namespace FPSpread
                 if (m_aEventSinkHelpers != null)
                 {
                     int             cEventSinkHelpers = m_aEventSinkHelpers.Count;
-                    _DSpreadEvents_SinkHelper  sh;
+                    _DSpreadEvents_SinkHelper  helper;
                     for (int i = 0; i < cEventSinkHelpers; i++)
                     {
-                        sh = (_DSpreadEvents_SinkHelper)m_aEventSinkHelpers[i];
-                        if (sh.m_ComboCloseUpDelegate != null && sh.m_ComboCloseUpDelegate.Equals(c))
+                        helper = (_DSpreadEvents_SinkHelper)m_aEventSinkHelpers[i];
+                        if (helper.m_ComboCloseUpDelegate != null && helper.m_ComboCloseUpDelegate.Equals(handler))
                         {
                             m_aEventSinkHelpers.RemoveAt(i);
-                            m_ConnectionPoint.Unadvise(sh.m_dwCookie);
+                            m_ConnectionPoint.Unadvise(helper.m_dwCookie);
                             if (cEventSinkHelpers == 1)
                             {
                                 Marshal.ReleaseComObject(m_ConnectionPoint);
@@ -3917,7 +3916,7 @@ namespace FPSpread
         /// <summary>
         /// Adds a ComboDropDown handler under the shared lock.
         /// </summary>
-        public void add_ComboDropDown(_DSpreadEvents_ComboDropDownEventHandler c)
+        public void add_ComboDropDown(_DSpreadEvents_ComboDropDownEventHandler handler)
         {
             System.Threading.Monitor.Enter(this);
             try
@@ -3927,12 +3926,12 @@ namespace FPSpread
                     Init();
                 }
 
-                _DSpreadEvents_SinkHelper sh = new _DSpreadEvents_SinkHelper();
-                int fc = 0;
-                m_ConnectionPoint.Advise(sh, out fc);
-                sh.m_dwCookie = fc;
-                sh.m_ComboDropDownDelegate = c;
-                m_aEventSinkHelpers.Add(sh);
+                _DSpreadEvents_SinkHelper helper = new _DSpreadEvents_SinkHelper();
+                int cookie = 0;
+                m_ConnectionPoint.Advise(helper, out cookie);
+                helper.m_dwCookie = cookie;
+                helper.m_ComboDropDownDelegate = handler;
+                m_aEventSinkHelpers.Add(helper);
 
             }
             finally
@@ -3941,10 +3940,10 @@ namespace FPSpread
             }
         }
         /// <summary>
-        /// Removes one ComboDropDown subscription for c. The last helper of any event releases the
+        /// Removes one ComboDropDown subscription for handler. The last helper of any event releases the
         /// connection point.
         /// </summary>
-        public void remove_ComboDropDown(_DSpreadEvents_ComboDropDownEventHandler c)
+        public void remove_ComboDropDown(_DSpreadEvents_ComboDropDownEventHandler handler)
         {
             System.Threading.Monitor.Enter(this);
             try
@@ -3952,14 +3951,14 @@ namespace FPSpread
                 if (m_aEventSinkHelpers != null)
                 {
                     int             cEventSinkHelpers = m_aEventSinkHelpers.Count;
-                    _DSpreadEvents_SinkHelper  sh;
+                    _DSpreadEvents_SinkHelper  helper;
                     for (int i = 0; i < cEventSinkHelpers; i++)
                     {
-                        sh = (_DSpreadEvents_SinkHelper)m_aEventSinkHelpers[i];
-                        if (sh.m_ComboDropDownDelegate != null && sh.m_ComboDropDownDelegate.Equals(c))
+                        helper = (_DSpreadEvents_SinkHelper)m_aEventSinkHelpers[i];
+                        if (helper.m_ComboDropDownDelegate != null && helper.m_ComboDropDownDelegate.Equals(handler))
                         {
                             m_aEventSinkHelpers.RemoveAt(i);
-                            m_ConnectionPoint.Unadvise(sh.m_dwCookie);
+                            m_ConnectionPoint.Unadvise(helper.m_dwCookie);
                             if (cEventSinkHelpers == 1)
                             {
                                 Marshal.ReleaseComObject(m_ConnectionPoint);
@@ -3980,7 +3979,7 @@ namespace FPSpread
         /// <summary>
         /// Adds a ComboSelChange handler on its own sink.
         /// </summary>
-        public void add_ComboSelChange(_DSpreadEvents_ComboSelChangeEventHandler c)
+        public void add_ComboSelChange(_DSpreadEvents_ComboSelChangeEventHandler handler)
         {
             System.Threading.Monitor.Enter(this);
             try
@@ -3990,12 +3989,12 @@ namespace FPSpread
                     Init();
                 }
 
-                _DSpreadEvents_SinkHelper sh = new _DSpreadEvents_SinkHelper();
-                int fc = 0;
-                m_ConnectionPoint.Advise(sh, out fc);
-                sh.m_dwCookie = fc;
-                sh.m_ComboSelChangeDelegate = c;
-                m_aEventSinkHelpers.Add(sh);
+                _DSpreadEvents_SinkHelper helper = new _DSpreadEvents_SinkHelper();
+                int cookie = 0;
+                m_ConnectionPoint.Advise(helper, out cookie);
+                helper.m_dwCookie = cookie;
+                helper.m_ComboSelChangeDelegate = handler;
+                m_aEventSinkHelpers.Add(helper);
 
             }
             finally
@@ -4004,9 +4003,9 @@ namespace FPSpread
             }
         }
         /// <summary>
-        /// Removes the first ComboSelChange sink equal to c. A null c matches nothing.
+        /// Removes the first ComboSelChange sink equal to handler. A null handler matches nothing.
         /// </summary>
-        public void remove_ComboSelChange(_DSpreadEvents_ComboSelChangeEventHandler c)
+        public void remove_ComboSelChange(_DSpreadEvents_ComboSelChangeEventHandler handler)
         {
             System.Threading.Monitor.Enter(this);
             try
@@ -4014,14 +4013,14 @@ namespace FPSpread
                 if (m_aEventSinkHelpers != null)
                 {
                     int             cEventSinkHelpers = m_aEventSinkHelpers.Count;
-                    _DSpreadEvents_SinkHelper  sh;
+                    _DSpreadEvents_SinkHelper  helper;
                     for (int i = 0; i < cEventSinkHelpers; i++)
                     {
-                        sh = (_DSpreadEvents_SinkHelper)m_aEventSinkHelpers[i];
-                        if (sh.m_ComboSelChangeDelegate != null && sh.m_ComboSelChangeDelegate.Equals(c))
+                        helper = (_DSpreadEvents_SinkHelper)m_aEventSinkHelpers[i];
+                        if (helper.m_ComboSelChangeDelegate != null && helper.m_ComboSelChangeDelegate.Equals(handler))
                         {
                             m_aEventSinkHelpers.RemoveAt(i);
-                            m_ConnectionPoint.Unadvise(sh.m_dwCookie);
+                            m_ConnectionPoint.Unadvise(helper.m_dwCookie);
                             if (cEventSinkHelpers == 1)
                             {
                                 Marshal.ReleaseComObject(m_ConnectionPoint);
@@ -4042,7 +4041,7 @@ namespace FPSpread
         /// <summary>
         /// Adds a TextTipFetch handler. A failed Advise adds no entry.
         /// </summary>
-        public void add_TextTipFetch(_DSpreadEvents_TextTipFetchEventHandler c)
+        public void add_TextTipFetch(_DSpreadEvents_TextTipFetchEventHandler handler)
         {
             System.Threading.Monitor.Enter(this);
             try
@@ -4052,12 +4051,12 @@ namespace FPSpread
                     Init();
                 }
 
-                _DSpreadEvents_SinkHelper sh = new _DSpreadEvents_SinkHelper();
-                int fc = 0;
-                m_ConnectionPoint.Advise(sh, out fc);
-                sh.m_dwCookie = fc;
-                sh.m_TextTipFetchDelegate = c;
-                m_aEventSinkHelpers.Add(sh);
+                _DSpreadEvents_SinkHelper helper = new _DSpreadEvents_SinkHelper();
+                int cookie = 0;
+                m_ConnectionPoint.Advise(helper, out cookie);
+                helper.m_dwCookie = cookie;
+                helper.m_TextTipFetchDelegate = handler;
+                m_aEventSinkHelpers.Add(helper);
 
             }
             finally
@@ -4066,9 +4065,9 @@ namespace FPSpread
             }
         }
         /// <summary>
-        /// Removes one TextTipFetch subscription for c, then stops the search.
+        /// Removes one TextTipFetch subscription for handler, then stops the search.
         /// </summary>
-        public void remove_TextTipFetch(_DSpreadEvents_TextTipFetchEventHandler c)
+        public void remove_TextTipFetch(_DSpreadEvents_TextTipFetchEventHandler handler)
         {
             System.Threading.Monitor.Enter(this);
             try
@@ -4076,14 +4075,14 @@ namespace FPSpread
                 if (m_aEventSinkHelpers != null)
                 {
                     int             cEventSinkHelpers = m_aEventSinkHelpers.Count;
-                    _DSpreadEvents_SinkHelper  sh;
+                    _DSpreadEvents_SinkHelper  helper;
                     for (int i = 0; i < cEventSinkHelpers; i++)
                     {
-                        sh = (_DSpreadEvents_SinkHelper)m_aEventSinkHelpers[i];
-                        if (sh.m_TextTipFetchDelegate != null && sh.m_TextTipFetchDelegate.Equals(c))
+                        helper = (_DSpreadEvents_SinkHelper)m_aEventSinkHelpers[i];
+                        if (helper.m_TextTipFetchDelegate != null && helper.m_TextTipFetchDelegate.Equals(handler))
                         {
                             m_aEventSinkHelpers.RemoveAt(i);
-                            m_ConnectionPoint.Unadvise(sh.m_dwCookie);
+                            m_ConnectionPoint.Unadvise(helper.m_dwCookie);
                             if (cEventSinkHelpers == 1)
                             {
                                 Marshal.ReleaseComObject(m_ConnectionPoint);
@@ -4104,7 +4103,7 @@ namespace FPSpread
         /// <summary>
         /// Adds an EditChange handler with a separate sink and cookie. Init runs first when needed.
         /// </summary>
-        public void add_EditChange(_DSpreadEvents_EditChangeEventHandler c)
+        public void add_EditChange(_DSpreadEvents_EditChangeEventHandler handler)
         {
             System.Threading.Monitor.Enter(this);
             try
@@ -4114,12 +4113,12 @@ namespace FPSpread
                     Init();
                 }
 
-                _DSpreadEvents_SinkHelper sh = new _DSpreadEvents_SinkHelper();
-                int fc = 0;
-                m_ConnectionPoint.Advise(sh, out fc);
-                sh.m_dwCookie = fc;
-                sh.m_EditChangeDelegate = c;
-                m_aEventSinkHelpers.Add(sh);
+                _DSpreadEvents_SinkHelper helper = new _DSpreadEvents_SinkHelper();
+                int cookie = 0;
+                m_ConnectionPoint.Advise(helper, out cookie);
+                helper.m_dwCookie = cookie;
+                helper.m_EditChangeDelegate = handler;
+                m_aEventSinkHelpers.Add(helper);
 
             }
             finally
@@ -4128,10 +4127,10 @@ namespace FPSpread
             }
         }
         /// <summary>
-        /// Removes the first EditChange sink matching c. If the list held only that helper, the
+        /// Removes the first EditChange sink matching handler. If the list held only that helper, the
         /// connection point is released and the next add looks it up again.
         /// </summary>
-        public void remove_EditChange(_DSpreadEvents_EditChangeEventHandler c)
+        public void remove_EditChange(_DSpreadEvents_EditChangeEventHandler handler)
         {
             System.Threading.Monitor.Enter(this);
             try
@@ -4139,14 +4138,14 @@ namespace FPSpread
                 if (m_aEventSinkHelpers != null)
                 {
                     int             cEventSinkHelpers = m_aEventSinkHelpers.Count;
-                    _DSpreadEvents_SinkHelper  sh;
+                    _DSpreadEvents_SinkHelper  helper;
                     for (int i = 0; i < cEventSinkHelpers; i++)
                     {
-                        sh = (_DSpreadEvents_SinkHelper)m_aEventSinkHelpers[i];
-                        if (sh.m_EditChangeDelegate != null && sh.m_EditChangeDelegate.Equals(c))
+                        helper = (_DSpreadEvents_SinkHelper)m_aEventSinkHelpers[i];
+                        if (helper.m_EditChangeDelegate != null && helper.m_EditChangeDelegate.Equals(handler))
                         {
                             m_aEventSinkHelpers.RemoveAt(i);
-                            m_ConnectionPoint.Unadvise(sh.m_dwCookie);
+                            m_ConnectionPoint.Unadvise(helper.m_dwCookie);
                             if (cEventSinkHelpers == 1)
                             {
                                 Marshal.ReleaseComObject(m_ConnectionPoint);

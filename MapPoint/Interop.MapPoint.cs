@@ -185,7 +185,7 @@ namespace MapPoint
             // tries Init again.
             m_ConnectionPointContainer.FindConnectionPoint(
                  ref riid, out tmp);
-            m_ConnectionPoint = (IConnectionPoint) tmp;
+            m_ConnectionPoint = tmp;
             // 
             // Create the sink helper array
             // 

@@ -103,7 +103,7 @@ namespace VIDEOEDITLib
             buffer = new byte[] { 0xb5, 0xde, 0x50, 0xe0, 0x9a, 0x63 ,0x30, 0x47, 0x80, 0xbc, 0xa2, 0x5a, 0xe6, 0x02, 0x25, 0x9d };
             guid = new Guid(buffer);
             this.m_ConnectionPointContainer.FindConnectionPoint(ref guid, out pp);
-            this.m_ConnectionPoint = (System.Runtime.InteropServices.ComTypes.IConnectionPoint)pp;
+            this.m_ConnectionPoint = pp;
             // A fresh list is created here because the last remove_ call sets the list to null.
             this.m_aEventSinkHelpers = new System.Collections.ArrayList();
         }
@@ -125,7 +125,7 @@ namespace VIDEOEDITLib
                 int dwCookie = 0;
                 // Advise comes before Add. If Advise throws, the helper never enters the list, and
                 // the finally block still releases the lock.
-                this.m_ConnectionPoint.Advise((object)helper, out dwCookie);
+                this.m_ConnectionPoint.Advise(helper, out dwCookie);
                 helper.m_dwCookie = dwCookie;
                 // One helper and one cookie per handler, so the same delegate added twice is
                 // advised twice and must be removed twice.
@@ -195,7 +195,7 @@ namespace VIDEOEDITLib
                 }
                 _DVideoEditEvents_SinkHelper helper = new _DVideoEditEvents_SinkHelper();
                 int dwCookie = 0;
-                this.m_ConnectionPoint.Advise((object)helper, out dwCookie);
+                this.m_ConnectionPoint.Advise(helper, out dwCookie);
                 helper.m_dwCookie = dwCookie;
                 helper.m_ProcessingDelegate = value;
                 this.m_aEventSinkHelpers.Add(helper);
@@ -255,7 +255,7 @@ namespace VIDEOEDITLib
                 }
                 _DVideoEditEvents_SinkHelper helper = new _DVideoEditEvents_SinkHelper();
                 int dwCookie = 0;
-                this.m_ConnectionPoint.Advise((object)helper, out dwCookie);
+                this.m_ConnectionPoint.Advise(helper, out dwCookie);
                 helper.m_dwCookie = dwCookie;
                 helper.m_OnPlayingDelegate = value;
                 this.m_aEventSinkHelpers.Add(helper);
@@ -315,7 +315,7 @@ namespace VIDEOEDITLib
                 }
                 _DVideoEditEvents_SinkHelper helper = new _DVideoEditEvents_SinkHelper();
                 int dwCookie = 0;
-                this.m_ConnectionPoint.Advise((object)helper, out dwCookie);
+                this.m_ConnectionPoint.Advise(helper, out dwCookie);
                 helper.m_dwCookie = dwCookie;
                 helper.m_ClickDelegate = value;
                 this.m_aEventSinkHelpers.Add(helper);
@@ -375,7 +375,7 @@ namespace VIDEOEDITLib
                 }
                 _DVideoEditEvents_SinkHelper helper = new _DVideoEditEvents_SinkHelper();
                 int dwCookie = 0;
-                this.m_ConnectionPoint.Advise((object)helper, out dwCookie);
+                this.m_ConnectionPoint.Advise(helper, out dwCookie);
                 helper.m_dwCookie = dwCookie;
                 helper.m_DblClickDelegate = value;
                 this.m_aEventSinkHelpers.Add(helper);

@@ -13,14 +13,14 @@ internal sealed partial class _DSpreadPreviewEvents_EventProvider
     /// </summary>
     private void Init()
     {
-        System.Runtime.InteropServices.ComTypes.IConnectionPoint tmp = null;
+        System.Runtime.InteropServices.ComTypes.IConnectionPoint connectionPoint = null;
         // These bytes form the interface ID that FindConnectionPoint is keyed by.
-        System.Guid tmpGuid = new System.Guid(new byte[] {
+        System.Guid eventsIid = new System.Guid(new byte[] {
          203, 65, 248, 65, 22, 174, 213, 17, 136, 23, 0, 80, 218, 110, 245, 229});
         // If the container does not expose this interface, the call throws. Both fields then stay
         // null, so the next add tries again.
-        m_ConnectionPointContainer.FindConnectionPoint(ref tmpGuid, out tmp);
-        m_ConnectionPoint = (System.Runtime.InteropServices.ComTypes.IConnectionPoint) tmp;
+        m_ConnectionPointContainer.FindConnectionPoint(ref eventsIid, out connectionPoint);
+        m_ConnectionPoint = connectionPoint;
         // One sink per subscribed handler. A null list means no connection is open.
         m_aEventSinkHelpers = new System.Collections.ArrayList();
     }
@@ -76,17 +76,17 @@ internal sealed partial class _DSpreadPreviewEvents_EventProvider
             {
                 Init();
             }
-            _DSpreadPreviewEvents_SinkHelper tmp = new _DSpreadPreviewEvents_SinkHelper();
+            _DSpreadPreviewEvents_SinkHelper helper = new _DSpreadPreviewEvents_SinkHelper();
             int cookie;
             // Advise runs before the sink is stored. If it throws, the list is unchanged, but the
             // connection point found by Init stays held.
-            m_ConnectionPoint.Advise(tmp, out cookie);
+            m_ConnectionPoint.Advise(helper, out cookie);
             // The cookie is what Unadvise needs later to detach this one sink and no other.
-            tmp.m_dwCookie = cookie;
+            helper.m_dwCookie = cookie;
             // Only this delegate field is set. remove_PageChange can find the sink, and every
             // other remove method passes over it.
-            tmp.m_PageChangeDelegate = PageChangeEventDelegate;
-            m_aEventSinkHelpers.Add(tmp);
+            helper.m_PageChangeDelegate = PageChangeEventDelegate;
+            m_aEventSinkHelpers.Add(helper);
         }
         finally
         {
@@ -164,12 +164,12 @@ internal sealed partial class _DSpreadPreviewEvents_EventProvider
             {
                 Init();
             }
-            _DSpreadPreviewEvents_SinkHelper tmp = new _DSpreadPreviewEvents_SinkHelper();
+            _DSpreadPreviewEvents_SinkHelper helper = new _DSpreadPreviewEvents_SinkHelper();
             int cookie;
-            m_ConnectionPoint.Advise(tmp, out cookie);
-            tmp.m_dwCookie = cookie;
-            tmp.m_ZoomDelegate = ZoomEventDelegate;
-            m_aEventSinkHelpers.Add(tmp);
+            m_ConnectionPoint.Advise(helper, out cookie);
+            helper.m_dwCookie = cookie;
+            helper.m_ZoomDelegate = ZoomEventDelegate;
+            m_aEventSinkHelpers.Add(helper);
         }
         finally
         {
@@ -232,12 +232,12 @@ internal sealed partial class _DSpreadPreviewEvents_EventProvider
             {
                 Init();
             }
-            _DSpreadPreviewEvents_SinkHelper tmp = new _DSpreadPreviewEvents_SinkHelper();
+            _DSpreadPreviewEvents_SinkHelper helper = new _DSpreadPreviewEvents_SinkHelper();
             int cookie;
-            m_ConnectionPoint.Advise(tmp, out cookie);
-            tmp.m_dwCookie = cookie;
-            tmp.m_OLECompleteDragDelegate = OLECompleteDragEventDelegate;
-            m_aEventSinkHelpers.Add(tmp);
+            m_ConnectionPoint.Advise(helper, out cookie);
+            helper.m_dwCookie = cookie;
+            helper.m_OLECompleteDragDelegate = OLECompleteDragEventDelegate;
+            m_aEventSinkHelpers.Add(helper);
         }
         finally
         {
@@ -299,12 +299,12 @@ internal sealed partial class _DSpreadPreviewEvents_EventProvider
             {
                 Init();
             }
-            _DSpreadPreviewEvents_SinkHelper tmp = new _DSpreadPreviewEvents_SinkHelper();
+            _DSpreadPreviewEvents_SinkHelper helper = new _DSpreadPreviewEvents_SinkHelper();
             int cookie;
-            m_ConnectionPoint.Advise(tmp, out cookie);
-            tmp.m_dwCookie = cookie;
-            tmp.m_OLEDragDropDelegate = OLEDragDropEventDelegate;
-            m_aEventSinkHelpers.Add(tmp);
+            m_ConnectionPoint.Advise(helper, out cookie);
+            helper.m_dwCookie = cookie;
+            helper.m_OLEDragDropDelegate = OLEDragDropEventDelegate;
+            m_aEventSinkHelpers.Add(helper);
         }
         finally
         {
@@ -366,12 +366,12 @@ internal sealed partial class _DSpreadPreviewEvents_EventProvider
             {
                 Init();
             }
-            _DSpreadPreviewEvents_SinkHelper tmp = new _DSpreadPreviewEvents_SinkHelper();
+            _DSpreadPreviewEvents_SinkHelper helper = new _DSpreadPreviewEvents_SinkHelper();
             int cookie;
-            m_ConnectionPoint.Advise(tmp, out cookie);
-            tmp.m_dwCookie = cookie;
-            tmp.m_OLEDragOverDelegate = OLEDragOverEventDelegate;
-            m_aEventSinkHelpers.Add(tmp);
+            m_ConnectionPoint.Advise(helper, out cookie);
+            helper.m_dwCookie = cookie;
+            helper.m_OLEDragOverDelegate = OLEDragOverEventDelegate;
+            m_aEventSinkHelpers.Add(helper);
         }
         finally
         {
@@ -433,12 +433,12 @@ internal sealed partial class _DSpreadPreviewEvents_EventProvider
             {
                 Init();
             }
-            _DSpreadPreviewEvents_SinkHelper tmp = new _DSpreadPreviewEvents_SinkHelper();
+            _DSpreadPreviewEvents_SinkHelper helper = new _DSpreadPreviewEvents_SinkHelper();
             int cookie;
-            m_ConnectionPoint.Advise(tmp, out cookie);
-            tmp.m_dwCookie = cookie;
-            tmp.m_OLEGiveFeedbackDelegate = OLEGiveFeedbackEventDelegate;
-            m_aEventSinkHelpers.Add(tmp);
+            m_ConnectionPoint.Advise(helper, out cookie);
+            helper.m_dwCookie = cookie;
+            helper.m_OLEGiveFeedbackDelegate = OLEGiveFeedbackEventDelegate;
+            m_aEventSinkHelpers.Add(helper);
         }
         finally
         {
@@ -500,12 +500,12 @@ internal sealed partial class _DSpreadPreviewEvents_EventProvider
             {
                 Init();
             }
-            _DSpreadPreviewEvents_SinkHelper tmp = new _DSpreadPreviewEvents_SinkHelper();
+            _DSpreadPreviewEvents_SinkHelper helper = new _DSpreadPreviewEvents_SinkHelper();
             int cookie;
-            m_ConnectionPoint.Advise(tmp, out cookie);
-            tmp.m_dwCookie = cookie;
-            tmp.m_OLESetDataDelegate = OLESetDataEventDelegate;
-            m_aEventSinkHelpers.Add(tmp);
+            m_ConnectionPoint.Advise(helper, out cookie);
+            helper.m_dwCookie = cookie;
+            helper.m_OLESetDataDelegate = OLESetDataEventDelegate;
+            m_aEventSinkHelpers.Add(helper);
         }
         finally
         {
@@ -567,12 +567,12 @@ internal sealed partial class _DSpreadPreviewEvents_EventProvider
             {
                 Init();
             }
-            _DSpreadPreviewEvents_SinkHelper tmp = new _DSpreadPreviewEvents_SinkHelper();
+            _DSpreadPreviewEvents_SinkHelper helper = new _DSpreadPreviewEvents_SinkHelper();
             int cookie;
-            m_ConnectionPoint.Advise(tmp, out cookie);
-            tmp.m_dwCookie = cookie;
-            tmp.m_OLEStartDragDelegate = OLEStartDragEventDelegate;
-            m_aEventSinkHelpers.Add(tmp);
+            m_ConnectionPoint.Advise(helper, out cookie);
+            helper.m_dwCookie = cookie;
+            helper.m_OLEStartDragDelegate = OLEStartDragEventDelegate;
+            m_aEventSinkHelpers.Add(helper);
         }
         finally
         {
@@ -634,12 +634,12 @@ internal sealed partial class _DSpreadPreviewEvents_EventProvider
             {
                 Init();
             }
-            _DSpreadPreviewEvents_SinkHelper tmp = new _DSpreadPreviewEvents_SinkHelper();
+            _DSpreadPreviewEvents_SinkHelper helper = new _DSpreadPreviewEvents_SinkHelper();
             int cookie;
-            m_ConnectionPoint.Advise(tmp, out cookie);
-            tmp.m_dwCookie = cookie;
-            tmp.m_ScriptOLECompleteDragDelegate = ScriptOLECompleteDragEventDelegate;
-            m_aEventSinkHelpers.Add(tmp);
+            m_ConnectionPoint.Advise(helper, out cookie);
+            helper.m_dwCookie = cookie;
+            helper.m_ScriptOLECompleteDragDelegate = ScriptOLECompleteDragEventDelegate;
+            m_aEventSinkHelpers.Add(helper);
         }
         finally
         {
@@ -701,12 +701,12 @@ internal sealed partial class _DSpreadPreviewEvents_EventProvider
             {
                 Init();
             }
-            _DSpreadPreviewEvents_SinkHelper tmp = new _DSpreadPreviewEvents_SinkHelper();
+            _DSpreadPreviewEvents_SinkHelper helper = new _DSpreadPreviewEvents_SinkHelper();
             int cookie;
-            m_ConnectionPoint.Advise(tmp, out cookie);
-            tmp.m_dwCookie = cookie;
-            tmp.m_ScriptOLEDragDropDelegate = ScriptOLEDragDropEventDelegate;
-            m_aEventSinkHelpers.Add(tmp);
+            m_ConnectionPoint.Advise(helper, out cookie);
+            helper.m_dwCookie = cookie;
+            helper.m_ScriptOLEDragDropDelegate = ScriptOLEDragDropEventDelegate;
+            m_aEventSinkHelpers.Add(helper);
         }
         finally
         {
@@ -768,12 +768,12 @@ internal sealed partial class _DSpreadPreviewEvents_EventProvider
             {
                 Init();
             }
-            _DSpreadPreviewEvents_SinkHelper tmp = new _DSpreadPreviewEvents_SinkHelper();
+            _DSpreadPreviewEvents_SinkHelper helper = new _DSpreadPreviewEvents_SinkHelper();
             int cookie;
-            m_ConnectionPoint.Advise(tmp, out cookie);
-            tmp.m_dwCookie = cookie;
-            tmp.m_ScriptOLEDragOverDelegate = ScriptOLEDragOverEventDelegate;
-            m_aEventSinkHelpers.Add(tmp);
+            m_ConnectionPoint.Advise(helper, out cookie);
+            helper.m_dwCookie = cookie;
+            helper.m_ScriptOLEDragOverDelegate = ScriptOLEDragOverEventDelegate;
+            m_aEventSinkHelpers.Add(helper);
         }
         finally
         {
@@ -835,12 +835,12 @@ internal sealed partial class _DSpreadPreviewEvents_EventProvider
             {
                 Init();
             }
-            _DSpreadPreviewEvents_SinkHelper tmp = new _DSpreadPreviewEvents_SinkHelper();
+            _DSpreadPreviewEvents_SinkHelper helper = new _DSpreadPreviewEvents_SinkHelper();
             int cookie;
-            m_ConnectionPoint.Advise(tmp, out cookie);
-            tmp.m_dwCookie = cookie;
-            tmp.m_ScriptOLEGiveFeedbackDelegate = ScriptOLEGiveFeedbackEventDelegate;
-            m_aEventSinkHelpers.Add(tmp);
+            m_ConnectionPoint.Advise(helper, out cookie);
+            helper.m_dwCookie = cookie;
+            helper.m_ScriptOLEGiveFeedbackDelegate = ScriptOLEGiveFeedbackEventDelegate;
+            m_aEventSinkHelpers.Add(helper);
         }
         finally
         {
@@ -902,12 +902,12 @@ internal sealed partial class _DSpreadPreviewEvents_EventProvider
             {
                 Init();
             }
-            _DSpreadPreviewEvents_SinkHelper tmp = new _DSpreadPreviewEvents_SinkHelper();
+            _DSpreadPreviewEvents_SinkHelper helper = new _DSpreadPreviewEvents_SinkHelper();
             int cookie;
-            m_ConnectionPoint.Advise(tmp, out cookie);
-            tmp.m_dwCookie = cookie;
-            tmp.m_ScriptOLEStartDragDelegate = ScriptOLEStartDragEventDelegate;
-            m_aEventSinkHelpers.Add(tmp);
+            m_ConnectionPoint.Advise(helper, out cookie);
+            helper.m_dwCookie = cookie;
+            helper.m_ScriptOLEStartDragDelegate = ScriptOLEStartDragEventDelegate;
+            m_aEventSinkHelpers.Add(helper);
         }
         finally
         {
@@ -970,12 +970,12 @@ internal sealed partial class _DSpreadPreviewEvents_EventProvider
             {
                 Init();
             }
-            _DSpreadPreviewEvents_SinkHelper tmp = new _DSpreadPreviewEvents_SinkHelper();
+            _DSpreadPreviewEvents_SinkHelper helper = new _DSpreadPreviewEvents_SinkHelper();
             int cookie;
-            m_ConnectionPoint.Advise(tmp, out cookie);
-            tmp.m_dwCookie = cookie;
-            tmp.m_ClickDelegate = ClickEventDelegate;
-            m_aEventSinkHelpers.Add(tmp);
+            m_ConnectionPoint.Advise(helper, out cookie);
+            helper.m_dwCookie = cookie;
+            helper.m_ClickDelegate = ClickEventDelegate;
+            m_aEventSinkHelpers.Add(helper);
         }
         finally
         {
@@ -1037,12 +1037,12 @@ internal sealed partial class _DSpreadPreviewEvents_EventProvider
             {
                 Init();
             }
-            _DSpreadPreviewEvents_SinkHelper tmp = new _DSpreadPreviewEvents_SinkHelper();
+            _DSpreadPreviewEvents_SinkHelper helper = new _DSpreadPreviewEvents_SinkHelper();
             int cookie;
-            m_ConnectionPoint.Advise(tmp, out cookie);
-            tmp.m_dwCookie = cookie;
-            tmp.m_DblClickDelegate = DblClickEventDelegate;
-            m_aEventSinkHelpers.Add(tmp);
+            m_ConnectionPoint.Advise(helper, out cookie);
+            helper.m_dwCookie = cookie;
+            helper.m_DblClickDelegate = DblClickEventDelegate;
+            m_aEventSinkHelpers.Add(helper);
         }
         finally
         {
@@ -1104,12 +1104,12 @@ internal sealed partial class _DSpreadPreviewEvents_EventProvider
             {
                 Init();
             }
-            _DSpreadPreviewEvents_SinkHelper tmp = new _DSpreadPreviewEvents_SinkHelper();
+            _DSpreadPreviewEvents_SinkHelper helper = new _DSpreadPreviewEvents_SinkHelper();
             int cookie;
-            m_ConnectionPoint.Advise(tmp, out cookie);
-            tmp.m_dwCookie = cookie;
-            tmp.m_KeyDownDelegate = KeyDownEventDelegate;
-            m_aEventSinkHelpers.Add(tmp);
+            m_ConnectionPoint.Advise(helper, out cookie);
+            helper.m_dwCookie = cookie;
+            helper.m_KeyDownDelegate = KeyDownEventDelegate;
+            m_aEventSinkHelpers.Add(helper);
         }
         finally
         {
@@ -1171,12 +1171,12 @@ internal sealed partial class _DSpreadPreviewEvents_EventProvider
             {
                 Init();
             }
-            _DSpreadPreviewEvents_SinkHelper tmp = new _DSpreadPreviewEvents_SinkHelper();
+            _DSpreadPreviewEvents_SinkHelper helper = new _DSpreadPreviewEvents_SinkHelper();
             int cookie;
-            m_ConnectionPoint.Advise(tmp, out cookie);
-            tmp.m_dwCookie = cookie;
-            tmp.m_KeyPressDelegate = KeyPressEventDelegate;
-            m_aEventSinkHelpers.Add(tmp);
+            m_ConnectionPoint.Advise(helper, out cookie);
+            helper.m_dwCookie = cookie;
+            helper.m_KeyPressDelegate = KeyPressEventDelegate;
+            m_aEventSinkHelpers.Add(helper);
         }
         finally
         {
@@ -1238,12 +1238,12 @@ internal sealed partial class _DSpreadPreviewEvents_EventProvider
             {
                 Init();
             }
-            _DSpreadPreviewEvents_SinkHelper tmp = new _DSpreadPreviewEvents_SinkHelper();
+            _DSpreadPreviewEvents_SinkHelper helper = new _DSpreadPreviewEvents_SinkHelper();
             int cookie;
-            m_ConnectionPoint.Advise(tmp, out cookie);
-            tmp.m_dwCookie = cookie;
-            tmp.m_KeyUpDelegate = KeyUpEventDelegate;
-            m_aEventSinkHelpers.Add(tmp);
+            m_ConnectionPoint.Advise(helper, out cookie);
+            helper.m_dwCookie = cookie;
+            helper.m_KeyUpDelegate = KeyUpEventDelegate;
+            m_aEventSinkHelpers.Add(helper);
         }
         finally
         {
@@ -1305,12 +1305,12 @@ internal sealed partial class _DSpreadPreviewEvents_EventProvider
             {
                 Init();
             }
-            _DSpreadPreviewEvents_SinkHelper tmp = new _DSpreadPreviewEvents_SinkHelper();
+            _DSpreadPreviewEvents_SinkHelper helper = new _DSpreadPreviewEvents_SinkHelper();
             int cookie;
-            m_ConnectionPoint.Advise(tmp, out cookie);
-            tmp.m_dwCookie = cookie;
-            tmp.m_MouseDownDelegate = MouseDownEventDelegate;
-            m_aEventSinkHelpers.Add(tmp);
+            m_ConnectionPoint.Advise(helper, out cookie);
+            helper.m_dwCookie = cookie;
+            helper.m_MouseDownDelegate = MouseDownEventDelegate;
+            m_aEventSinkHelpers.Add(helper);
         }
         finally
         {
@@ -1372,12 +1372,12 @@ internal sealed partial class _DSpreadPreviewEvents_EventProvider
             {
                 Init();
             }
-            _DSpreadPreviewEvents_SinkHelper tmp = new _DSpreadPreviewEvents_SinkHelper();
+            _DSpreadPreviewEvents_SinkHelper helper = new _DSpreadPreviewEvents_SinkHelper();
             int cookie;
-            m_ConnectionPoint.Advise(tmp, out cookie);
-            tmp.m_dwCookie = cookie;
-            tmp.m_MouseMoveDelegate = MouseMoveEventDelegate;
-            m_aEventSinkHelpers.Add(tmp);
+            m_ConnectionPoint.Advise(helper, out cookie);
+            helper.m_dwCookie = cookie;
+            helper.m_MouseMoveDelegate = MouseMoveEventDelegate;
+            m_aEventSinkHelpers.Add(helper);
         }
         finally
         {
@@ -1439,12 +1439,12 @@ internal sealed partial class _DSpreadPreviewEvents_EventProvider
             {
                 Init();
             }
-            _DSpreadPreviewEvents_SinkHelper tmp = new _DSpreadPreviewEvents_SinkHelper();
+            _DSpreadPreviewEvents_SinkHelper helper = new _DSpreadPreviewEvents_SinkHelper();
             int cookie;
-            m_ConnectionPoint.Advise(tmp, out cookie);
-            tmp.m_dwCookie = cookie;
-            tmp.m_MouseUpDelegate = MouseUpEventDelegate;
-            m_aEventSinkHelpers.Add(tmp);
+            m_ConnectionPoint.Advise(helper, out cookie);
+            helper.m_dwCookie = cookie;
+            helper.m_MouseUpDelegate = MouseUpEventDelegate;
+            m_aEventSinkHelpers.Add(helper);
         }
         finally
         {

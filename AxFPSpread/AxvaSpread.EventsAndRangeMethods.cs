@@ -725,20 +725,20 @@ namespace AxFPSpread {
             // must keep exactly seven entries in this order. A shorter array, or one with the
             // arguments reordered, makes Invoke throw a TargetParameterCountException or an
             // ArgumentException before the control is ever reached.
-            object[] tempResults = new object[]{lCol, lRow, lCol2, lRow2, nSortBy, System.Reflection.Missing.Value, System.Reflection.Missing.Value};
+            object[] sortArgs = new object[]{lCol, lRow, lCol2, lRow2, nSortBy, System.Reflection.Missing.Value, System.Reflection.Missing.Value};
             // The call goes through the interface type, not the runtime type of ocx. The ocx
             // object is a COM wrapper, and GetMethod on its concrete type would not reliably find
             // the interface member.
-            Type ctl = typeof(FPSpread._DSpreadSheet);
+            Type sheetInterface = typeof(FPSpread._DSpreadSheet);
             // GetMethod by name alone throws AmbiguousMatchException if the interface ever
             // declares more than one Sort. If a second Sort is added, this lookup must pass the
             // exact parameter types.
-            System.Reflection.MethodInfo methInfo = ctl.GetMethod("Sort");
+            System.Reflection.MethodInfo methInfo = sheetInterface.GetMethod("Sort");
             // Invoke wraps any failure inside the control in a TargetInvocationException, so
             // callers see a different exception type here than from the direct call in the other
             // overload. The cast to bool assumes the method returns a boolean. A null result would
             // throw a NullReferenceException at this cast.
-            bool result = (bool)methInfo.Invoke(this.ocx, tempResults);
+            bool result = (bool)methInfo.Invoke(this.ocx, sortArgs);
             return result;
         }
         

@@ -1007,7 +1007,7 @@ namespace AxFPSpread {
         private _DSpreadEvents_EditChangeEventHandler bq;
         
         /// <summary>
-        /// The events of AxvaSpread.5.cs write these names. Each one reads and writes the handler
+        /// The events of AxvaSpread.EventsAndRangeMethods.cs write these names. Each one reads and writes the handler
         /// field its RaiseOn method reads, so there is a single store per event.
         /// </summary>
         private _DSpreadEvents_KeyDownEventHandler __g_KeyDownEvent { get { return this.k; } set { this.k = value; } }

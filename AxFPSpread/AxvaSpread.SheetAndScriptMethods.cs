@@ -279,8 +279,8 @@ namespace AxFPSpread
                 throw new InvalidActiveXStateException("PrintSheet", AxHost.ActiveXInvokeKind.MethodInvoke);
 
             object[] paramsArray;
-            System.Type classType = typeof(_DSpreadSheet);
-            System.Reflection.MethodInfo m;
+            System.Type sheetInterface = typeof(_DSpreadSheet);
+            System.Reflection.MethodInfo printSheet;
 
             // Missing.Value stands for the omitted optional flags argument, so the control applies
             // its own default instead of receiving an explicit value from this wrapper.
@@ -290,13 +290,13 @@ namespace AxFPSpread
             // with Missing.Value. A direct call must supply a value for the ref parameter, which
             // the overload below does. If more than one public PrintSheet is ever declared on
             // _DSpreadSheet, GetMethod by name alone throws an ambiguity exception.
-            m = classType.GetMethod("PrintSheet");
+            printSheet = sheetInterface.GetMethod("PrintSheet");
 
 
             // The call runs against the live control instance held in ocx. Any exception raised
             // inside the control reaches the caller wrapped in a TargetInvocationException, not in
             // its original form.
-            m.Invoke(this.ocx, paramsArray);
+            printSheet.Invoke(this.ocx, paramsArray);
         }
 
         public virtual void PrintSheet(ref object flags)
