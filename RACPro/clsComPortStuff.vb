@@ -17,9 +17,6 @@ Public Class clsComPortStuff
         allPorts = IO.Ports.SerialPort.GetPortNames.ToList()
         allPorts.Sort()
 
-        allPorts = IO.Ports.SerialPort.GetPortNames.ToList()
-        allPorts.Sort()
-
         ' Mono lists only /dev/tty* devices and opens a port name without a folder, such as COM7,
         ' in the working folder, so there the folder's COMn entries are COM ports too.
         If Environment.OSVersion.Platform = PlatformID.Unix Then
@@ -34,8 +31,7 @@ Public Class clsComPortStuff
         'handle filter
         If Not IsNothing(filter) Then
             For Each filterName As String In filter
-                Dim fName As String = filterName
-                allPorts = allPorts.FindAll(Function(x) Not x.ToUpper.Contains(fName))
+                allPorts = allPorts.FindAll(Function(x) Not x.ToUpper.Contains(filterName))
             Next
         End If
         ' Sorting comes last because it reads the number back out of the labelled text.

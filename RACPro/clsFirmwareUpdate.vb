@@ -90,7 +90,6 @@ Class clsFirmwareUpdate
     End Class
 
     Friend Function getFirmwareInfo() As firmwareInfo
-        Dim allFirmwareInfo As firmwareInfo
         Dim responseStartIndex As Int16
         Dim returnedData As String
         runCommand(Application.StartupPath & "\" & MCUMGR_PATH, "-t " & MCUMGR_TIMEOUT & " -d " & Me.Port & " list")
@@ -105,8 +104,7 @@ Class clsFirmwareUpdate
             getFirmwareInfo = Nothing
             Exit Function
         End If
-        allFirmwareInfo = JsonConvert.DeserializeObject(Of firmwareInfo)(returnedData.Substring(responseStartIndex))
-        Return allFirmwareInfo
+        Return JsonConvert.DeserializeObject(Of firmwareInfo)(returnedData.Substring(responseStartIndex))
     End Function
 
     ''' <summary>

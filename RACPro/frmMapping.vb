@@ -138,9 +138,7 @@ Public Class frmMapping
                 If pushpinArrayIcons(i) <> "" And System.IO.File.Exists(pushpinArrayIcons(i)) Then
                     symbolToUse = objMap.Symbols.Add(pushpinArrayIcons(i))
                 ElseIf pushpinArrayIcons(i) = "**EMBEDDED_RESOURCE**" Then
-                    Dim stringForSwitch As String
-                    stringForSwitch = pushpinArrayEventCode(i)
-                    Select Case stringForSwitch
+                    Select Case pushpinArrayEventCode(i)
                         ' The string event code is converted to a number for these comparisons.
                         Case Is = 1, 2, 3, 5, 6, 7, 8, 10, 15, 25, 30, 35, 40, 45, 50, 55, 60
                             symbolToUse = objMap.Symbols.Add(EVROREX_TEMP_PATH & "\" & pushpinArrayEventCode(i) & ".ico")
@@ -209,10 +207,10 @@ Public Class frmMapping
 
     Private Sub btnPrintMap_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles btnPrintMap.Click
         Me.Cursor = Cursors.WaitCursor
-        Dim dgrtn As String = PrintDialog1.ShowDialog
+        Dim dgrtn As DialogResult = PrintDialog1.ShowDialog
         Me.Cursor = Cursors.Default
-        ' 1 is DialogResult.OK. Any other result skips printing.
-        If dgrtn = 1 Then
+        ' Any result but OK skips printing.
+        If dgrtn = DialogResult.OK Then
             Me.Cursor = Cursors.WaitCursor
             ' Lets the wait cursor appear before the print call blocks the form.
             System.Windows.Forms.Application.DoEvents()
@@ -277,7 +275,6 @@ Public Class frmMapping
         Dim pushpin1 As Pushpin = e.pOldSelection
         Dim loc1 As Location = pushpin1.Location
         Dim pushpin2 As Pushpin = e.pNewSelection
-        Dim loc2 As Location = pushpin2.Location
         ' DistanceTo's result is treated as miles and scaled by 5280 to feet, e.g. 0.25 gives
         ' 1320FT. The figure runs from the previously selected pin to the newly selected one.
         Dim DistanceInFeet As Double = loc1.DistanceTo(pushpin2.Location) * 5280

@@ -754,9 +754,7 @@ validationErrorCheck:
                         ' returned as Cancel.
                         answer = SaveFileDialog.ShowDialog()
                         If answer <> vbCancel Then
-                            Dim studyFilePath As String = SaveFileDialog.FileName
-
-                            saveNewRacFormat(studyFilePath, False, -1)
+                            saveNewRacFormat(SaveFileDialog.FileName, False, -1)
                         End If
                     Else
                         saveNewRacFormat(fileOpenedFrom, False, -1)

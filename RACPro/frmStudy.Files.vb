@@ -249,8 +249,7 @@ Partial Public Class frmStudy
 
         SaveFileDialog.Filter = "RACPro Files (*.rac)|*.rac|All files (*.*)|*.*"
         SaveFileDialog.FileName = Path.GetFileNameWithoutExtension(fileOpenedFrom)
-        Dim DidSaveOccur = SaveFileDialog.ShowDialog()
-        If DidSaveOccur = Windows.Forms.DialogResult.OK Then
+        If SaveFileDialog.ShowDialog() = Windows.Forms.DialogResult.OK Then
 
             newFileName = SaveFileDialog.FileName
             returnBool = True
