@@ -106,17 +106,19 @@ Public Class clsComPortStuff
                         If Not IsNothing(deepKey.GetValue("PortName")) Then
                             USBPorts.Add(deepKey.GetValue("PortName"))
                         End If
+                        deepKey.Close()
                     End If
                 Next
             End If
 
-            For Each subKeyName As String In Registry.LocalMachine.OpenSubKey("SYSTEM\CurrentControlSet\Enum\USB").GetSubKeyNames
+            For Each subKeyName As String In getSubKeyNamesAndClose("SYSTEM\CurrentControlSet\Enum\USB")
                 Dim deepKey As Microsoft.Win32.RegistryKey
                 deepKey = Registry.LocalMachine.OpenSubKey("SYSTEM\CurrentControlSet\Enum\USB\" & subKeyName & "\0001\Device Parameters")
                 If Not IsNothing(deepKey) Then
                     If Not IsNothing(deepKey.GetValue("PortName")) Then
                         USBPorts.Add(deepKey.GetValue("PortName"))
                     End If
+                    deepKey.Close()
                 End If
             Next
 
@@ -131,7 +133,7 @@ Public Class clsComPortStuff
 
             'also look for 1915
             USBPorts.Clear()
-            For Each subKeyName As String In Registry.LocalMachine.OpenSubKey("SYSTEM\CurrentControlSet\Enum\USB").GetSubKeyNames
+            For Each subKeyName As String In getSubKeyNamesAndClose("SYSTEM\CurrentControlSet\Enum\USB")
                 Dim thisDeviceRegKey As Microsoft.Win32.RegistryKey
                 thisDeviceRegKey = Registry.LocalMachine.OpenSubKey("SYSTEM\CurrentControlSet\Enum\USB\" & subKeyName)
                 For Each subSubKeyName As String In thisDeviceRegKey.GetSubKeyNames
@@ -151,7 +153,9 @@ Public Class clsComPortStuff
                             End If
                         End If
                     End If
+                    If Not IsNothing(deepKey) Then deepKey.Close()
                 Next
+                thisDeviceRegKey.Close()
             Next
             ' Entries labelled USB above no longer equal a bare port name, so GEOIV is applied
             ' only to ports the first pass left unlabelled.
@@ -165,6 +169,8 @@ Public Class clsComPortStuff
 
         Catch e As Exception
 
+        Finally
+            If Not IsNothing(regKey) Then regKey.Close()
         End Try
     End Sub
 
@@ -184,7 +190,7 @@ Public Class clsComPortStuff
         If IsNothing(bluetoothPortsKey) = False Then
             Try
                 For Each subKeyName As String In bluetoothPortsKey.GetSubKeyNames
-                    For Each subSubKeyName As String In Registry.LocalMachine.OpenSubKey(checkBlueToothPortsPath & "\" & subKeyName).GetSubKeyNames()
+                    For Each subSubKeyName As String In getSubKeyNamesAndClose(checkBlueToothPortsPath & "\" & subKeyName)
                         Dim mainRegKey As Microsoft.Win32.RegistryKey
                         mainRegKey = Registry.LocalMachine.OpenSubKey(checkBlueToothPortsPath & "\" & subKeyName & "\" & subSubKeyName)
                         deepKey = Registry.LocalMachine.OpenSubKey(checkBlueToothPortsPath & "\" & subKeyName & "\" & subSubKeyName & "\Device Parameters")
@@ -198,6 +204,7 @@ Public Class clsComPortStuff
                             Dim supposedDevice As Microsoft.Win32.RegistryKey = Registry.LocalMachine.OpenSubKey(deviceInfoPath)
                             supposedDeviceName = deviceAddress
                             If supposedDevice.GetSubKeyNames.ToList.Find(Function(j) UCase(j) = supposedDeviceName) <> "" Then
+                                supposedDevice.Close()
                                 Dim supposedKeyDevice As Microsoft.Win32.RegistryKey = Registry.LocalMachine.OpenSubKey(deviceInfoPath & "\" & supposedDeviceName)
                                 Dim returnInfo() As Byte
                                 ' Sized from the Name value before the value count is checked. A
@@ -228,20 +235,33 @@ Public Class clsComPortStuff
                                         If portNamed Then Exit For
                                     Next
                                 End If
+                                supposedKeyDevice.Close()
                             Else
+                                supposedDevice.Close()
                                 ' A port whose address has no paired-device entry is removed, but
                                 ' only while its entry is still unlabelled.
                                 If allPorts.FindIndex(Function(port) port = portName) <> "-1" Then
                                     allPorts.RemoveAt(allPorts.FindIndex(Function(port) port = portName))
                                 End If
                             End If
+                            deepKey.Close()
                         End If
+                        If Not IsNothing(mainRegKey) Then mainRegKey.Close()
                     Next
                 Next
             Catch ex As Exception
 
+            Finally
+                If Not IsNothing(deepKey) Then deepKey.Close()
+                bluetoothPortsKey.Close()
             End Try
         End If
     End Sub
+
+    Private Function getSubKeyNamesAndClose(ByVal path As String) As String()
+        Using key As RegistryKey = Registry.LocalMachine.OpenSubKey(path)
+            Return key.GetSubKeyNames()
+        End Using
+    End Function
 
 End Class
