@@ -12,11 +12,12 @@ Class clsFirmwareUpdate
     Friend Property updateError As Boolean
     Private receivedData As String
     Friend mcumgrLog As String
+    Private ReadOnly outputLock As New Object()
     Private Const MCUMGR_PATH As String = "mcumgr-client.exe"
     Private Const MCUMGR_TIMEOUT As Int16 = 2
 
     ''' <summary>
-    ''' Blocks until the tool exits. Any exception is swallowed, so a tool that fails to start
+    ''' Blocks until the tool exits. Any exception sets updateError, and a tool that fails to start
     ''' leaves receivedData empty.
     ''' </summary>
     Private Sub runCommand(ByVal programToRun As String, ByVal argumentsToPass As String)
@@ -47,6 +48,7 @@ Class clsFirmwareUpdate
 
             myProcess.Close()
         Catch ex As Exception
+            Me.updateError = True
         End Try
     End Sub
 
@@ -56,17 +58,19 @@ Class clsFirmwareUpdate
     ''' </summary>
     Private Sub Process_OutputDataReceived(ByVal sender As Object, ByVal e As DataReceivedEventArgs)
         If Not String.IsNullOrEmpty(e.Data) Then
-            receivedData &= e.Data
-            mcumgrLog &= e.Data
-            If e.Data.Contains("bytes to transfer") Then
-                Me.updateInProgress = True
-            End If
-            If e.Data.Contains("upload took") Then
-                Me.updateCompleted = True
-            End If
-            If e.Data.Contains("Error:") Then
-                Me.updateError = True
-            End If
+            SyncLock outputLock
+                receivedData &= e.Data
+                mcumgrLog &= e.Data
+                If e.Data.Contains("bytes to transfer") Then
+                    Me.updateInProgress = True
+                End If
+                If e.Data.Contains("upload took") Then
+                    Me.updateCompleted = True
+                End If
+                If e.Data.Contains("Error:") Then
+                    Me.updateError = True
+                End If
+            End SyncLock
 
         End If
     End Sub
@@ -140,7 +144,7 @@ Class clsFirmwareUpdate
             Return ""
         End If
 
-        Using fs As New IO.FileStream(firmwareFile, IO.FileMode.Open)
+        Using fs As New IO.FileStream(firmwareFile, IO.FileMode.Open, IO.FileAccess.Read)
             Using rawDataReader As New System.IO.BinaryReader(fs)
                 Dim rawData(0 To 22) As Byte
                 ' Reads 23 bytes, offsets 0 through 22.
@@ -157,7 +161,7 @@ Class clsFirmwareUpdate
     ''' first, so the read fills the buffer.
     ''' </summary>
     Private Function verifyGoodFirmwareFile(firmwareFile As String)
-        Using fs As New IO.FileStream(firmwareFile, IO.FileMode.Open)
+        Using fs As New IO.FileStream(firmwareFile, IO.FileMode.Open, IO.FileAccess.Read)
             Using rawDataReader As New System.IO.BinaryReader(fs)
                 Dim goodFileSignature(0 To 3) As Byte
                 goodFileSignature(0) = &H3D
