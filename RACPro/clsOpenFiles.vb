@@ -12,9 +12,9 @@ Public Class clsOpenFiles
 
         Select Case LCase(IO.Path.GetExtension(filePath))
             Case ".tmp"
-                ' File.Open with only a mode opens read/write with no sharing, so this reader must
-                ' be closed before the forms get the path.
-                Dim rawDataReader As New System.IO.BinaryReader(System.IO.File.Open(filePath, IO.FileMode.Open))
+                ' File.Open without a share mode opens with no sharing, so this reader must be closed
+                ' before the forms get the path.
+                Dim rawDataReader As New System.IO.BinaryReader(System.IO.File.Open(filePath, IO.FileMode.Open, IO.FileAccess.Read))
                 Dim recordStartLocation(0 To 255) As Integer
                 Dim recordStopLocation(0 To 255) As Integer
                 Dim currentFile As Short
@@ -32,7 +32,7 @@ Public Class clsOpenFiles
                 Dim chunkInfo As Byte() = rawDataReader.ReadBytes(3)
                 ' CInt makes the sum an Integer. Byte plus Byte stays Byte and would overflow past
                 ' 255.
-                Select Case (CInt(chunkInfo(0)) + chunkInfo(1) + chunkInfo(2))
+                Select Case If(chunkInfo.Length < 3, 0, CInt(chunkInfo(0)) + chunkInfo(1) + chunkInfo(2))
                     Case 341
                         ' Rewinds so a record header at offset 0 is found.
                         rawDataReader.BaseStream.Position = 0
@@ -50,6 +50,7 @@ Public Class clsOpenFiles
                     ' A header is 170, 170 and then the next record number, starting at 1. A
                     ' header numbered out of sequence is read as data. At most 256 records fit the
                     ' arrays.
+                    Dim scanStart As Long = rawDataReader.BaseStream.Position
                     If rawDataReader.BaseStream.ReadByte = 170 AndAlso rawDataReader.BaseStream.ReadByte = 170 AndAlso rawDataReader.BaseStream.ReadByte = (currentFile + 1) Then
                         'if find a chunk start...enter into loop and search for file end
                         recordStartLocation(currentFile) = rawDataReader.BaseStream.Position - 3
@@ -57,6 +58,8 @@ Public Class clsOpenFiles
                         ' 1000 ends the last record at 998.
                         If currentFile > 0 Then recordStopLocation(currentFile - 1) = recordStartLocation(currentFile) - 2
                         currentFile = currentFile + 1
+                    Else
+                        rawDataReader.BaseStream.Position = scanStart + 1
                     End If
 
                 Loop Until rawDataReader.BaseStream.Position = rawDataReader.BaseStream.Length
