@@ -167,6 +167,12 @@ Public Class frmDownload
             failed = True
             MsgBox(INVALID_COM_PORT)
 
+        Catch PortEx As Exception When TypeOf PortEx Is UnauthorizedAccessException OrElse TypeOf PortEx Is IOException
+
+            failed = True
+            Timer1.Stop()
+            MsgBox("Serial port could not be used: " & PortEx.Message)
+
         End Try
 
         Serial1.Close()
