@@ -141,27 +141,31 @@ Public Class frmExport
                         objConnection.Open()
 
                         Dim command As New System.Data.OleDb.OleDbCommand(sqlQuery, objConnection)
+                        Try
 
-                        command.CommandType = CommandType.Text
+                            command.CommandType = CommandType.Text
 
-                        For column = 0 To studyForm(studyIndex).dgvStudy.ColumnCount - 1
-                            If studyForm(studyIndex).dgvStudy.Columns(column).Visible Then
+                            For column = 0 To studyForm(studyIndex).dgvStudy.ColumnCount - 1
+                                If studyForm(studyIndex).dgvStudy.Columns(column).Visible Then
 
-                                ' OLE DB binds "?" by position, so these names carry no meaning
-                                ' and the gaps left by hidden columns do no harm.
-                                command.Parameters.Add("@p" & column + 1, _
-                                                       OleDb.OleDbType.VarChar).Value = Trim(studyForm(studyIndex).dgvStudy.Item(column, row).Value)
+                                    ' OLE DB binds "?" by position, so these names carry no meaning
+                                    ' and the gaps left by hidden columns do no harm.
+                                    command.Parameters.Add("@p" & column + 1, _
+                                                           OleDb.OleDbType.VarChar).Value = Trim(studyForm(studyIndex).dgvStudy.Item(column, row).Value)
 
-                                progressBar.Value += 1
-                                ' The percentage is rounded down, so 250 of 505 shows 49%.
-                                lblPercentProgress.Text = Int(100 * (progressBar.Value / progressBar.Maximum)) & "%"
-                                System.Windows.Forms.Application.DoEvents()
-                            End If
-                        Next column
-                        command.ExecuteNonQuery()
+                                    progressBar.Value += 1
+                                    ' The percentage is rounded down, so 250 of 505 shows 49%.
+                                    lblPercentProgress.Text = Int(100 * (progressBar.Value / progressBar.Maximum)) & "%"
+                                    System.Windows.Forms.Application.DoEvents()
+                                End If
+                            Next column
+                            command.ExecuteNonQuery()
 
 
-                        objConnection.Close()
+                        Finally
+                            command.Dispose()
+                            objConnection.Close()
+                        End Try
                         objConnection = Nothing
                     Next row
                     ' filename now holds the latest file written, which is what btnOpen uses.
@@ -180,16 +184,16 @@ Public Class frmExport
                         If response = 2 Then Me.Close() : Exit Sub
                         filename = SaveFileDialog.FileName
                     Else
-                        ' Without a prompt, the file goes next to the source with an .xls
+                        ' Without a prompt, the file goes next to the source with an .xlsx
                         ' extension.
-                        filename = IO.Path.GetDirectoryName(studyForm(i).fileOpenedFrom) & "\" & IO.Path.GetFileNameWithoutExtension(studyForm(i).fileOpenedFrom) & ".xls"
+                        filename = IO.Path.GetDirectoryName(studyForm(i).fileOpenedFrom) & "\" & IO.Path.GetFileNameWithoutExtension(studyForm(i).fileOpenedFrom) & ".xlsx"
                         Dim tmpFilename As String = filename
                         ' Adds " - 1", " - 2" and so on until the name is unused, e.g. "data -
-                        ' 1.xls". The suffix is always built from the base name, so it never
+                        ' 1.xlsx". The suffix is always built from the base name, so it never
                         ' stacks.
                         While File.Exists(tmpFilename) = True
                             j += 1
-                            tmpFilename = IO.Path.GetDirectoryName(studyForm(i).fileOpenedFrom) & "\" & IO.Path.GetFileNameWithoutExtension(filename) & " - " & j & ".xls"
+                            tmpFilename = IO.Path.GetDirectoryName(studyForm(i).fileOpenedFrom) & "\" & IO.Path.GetFileNameWithoutExtension(filename) & " - " & j & ".xlsx"
                         End While
                         filename = tmpFilename
                     End If

@@ -96,7 +96,7 @@ Namespace FarPoint.Win.Spread
                     If sheet.Protect Then ws.Protect()
                 Next
                 ' Saved through a stream: ClosedXML refuses a file name not ending in .xlsx, and the
-                ' program names the file .xls when it does not ask.
+                ' export's file dialog also offers All Files.
                 Using fs As New FileStream(fileName, FileMode.Create)
                     wb.SaveAs(fs)
                 End Using

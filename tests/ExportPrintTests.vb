@@ -120,8 +120,8 @@ Public Class ExportPrintTests
                     progPrefs.promptFilenameDuringExport = True
                 End Try
 
-                Assert.Equal({"survey - 1.xls", "survey.xls"}, Directory.GetFiles(folder, "*.xls").Select(Function(f) Path.GetFileName(f)).OrderBy(Function(f) f))
-                Using book As New XLWorkbook(File.OpenRead(Path.Combine(folder, "survey - 1.xls")))
+                Assert.Equal({"survey - 1.xlsx", "survey.xlsx"}, Directory.GetFiles(folder, "*.xlsx").Select(Function(f) Path.GetFileName(f)).OrderBy(Function(f) f))
+                Using book As New XLWorkbook(File.OpenRead(Path.Combine(folder, "survey - 1.xlsx")))
                     Assert.Equal("Event 4", book.Worksheet("RACPro").Cell(3, 3).GetString())
                 End Using
                 study.Close()
