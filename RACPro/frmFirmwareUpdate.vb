@@ -191,7 +191,7 @@ Public Class frmFirmwareUpdate
                              ' state makes the marquee reset run once, not on every poll.
                              If Not state Then
                                  'beginning of update operation
-                                 lblUpdateInProgress.ForeColor = Color.Green
+                                 Me.Invoke(Sub() lblUpdateInProgress.ForeColor = Color.Green)
                                  ' Worker-thread code reaches the progress bar and dialogs through
                                  ' Me.Invoke.
                                  Me.Invoke(Sub() ' Invoked on UI thread.
@@ -203,7 +203,7 @@ Public Class frmFirmwareUpdate
                              End If
                              'update control tasks
                              If firmwareUpdate.updateCompleted Then
-                                 lblUpdateCompleted.ForeColor = Color.Green
+                                 Me.Invoke(Sub() lblUpdateCompleted.ForeColor = Color.Green)
                                  Me.Invoke(Sub() ' Invoked on UI thread.
                                                ProgressBar1.Style = ProgressBarStyle.Blocks
                                                ProgressBar1.Value = 1
@@ -245,7 +245,8 @@ Public Class frmFirmwareUpdate
             cts.CancelAfter(500)
             ' Success is not reported here; the monitor task reports it. This block only reports
             ' failures from running updateFirmware.
-            Await Task.Run(Sub() firmwareUpdate.updateFirmware(txtFirmwarePath.Text), cts.Token)
+            Dim fwPath As String = txtFirmwarePath.Text
+            Await Task.Run(Sub() firmwareUpdate.updateFirmware(fwPath), cts.Token)
         Catch ex As OperationCanceledException
             unitInfo = Nothing
             MsgBox("Communication timed out")
