@@ -20,8 +20,10 @@ Public Class frmMapping
 
     Private Sub frmMapping_FormClosing(ByVal sender As Object, ByVal e As System.Windows.Forms.FormClosingEventArgs) Handles Me.FormClosing
         ' Marking the map as saved lets CloseMap discard it without asking to save.
-        objMap.Saved = True
-        AxMappointControl1.CloseMap()
+        If objMap IsNot Nothing Then
+            objMap.Saved = True
+            AxMappointControl1.CloseMap()
+        End If
     End Sub
 
     Private Sub frmMapping_Load(ByVal sender As Object, ByVal e As System.EventArgs) Handles MyBase.Load
@@ -54,7 +56,7 @@ Public Class frmMapping
         cmbMapStyle.Items.Add("Political")
         cmbMapStyle.Items.Add("Road(Night")
         ' set initial values
-        cmbMapStyle.SelectedText = "Road and Data"
+        cmbMapStyle.SelectedItem = "Road and Data"
 
     End Sub
 
@@ -272,6 +274,9 @@ Public Class frmMapping
 
     Private Sub AxMappointControl1_SelectionChange(ByVal sender As Object, ByVal e As AxMapPoint._IMappointCtrlEvents_SelectionChangeEvent) Handles AxMappointControl1.SelectionChange
 
+        If Not (TypeOf e.pOldSelection Is Pushpin AndAlso TypeOf e.pNewSelection Is Pushpin) Then
+            Exit Sub
+        End If
         Dim pushpin1 As Pushpin = e.pOldSelection
         Dim loc1 As Location = pushpin1.Location
         Dim pushpin2 As Pushpin = e.pNewSelection
