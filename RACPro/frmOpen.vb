@@ -226,12 +226,14 @@ Public Class frmOpen
 
         dirSize = screenGraphic.MeasureString(dirTruncated, Me.Font)
         ' Each pass drops everything up to and including the first backslash, for example
-        ' "C:\Data\Surveys" becomes "Data\Surveys", until the measured text fits lblDir.
-        Do While dirSize.ToSize.Width > lblDir.Width
+        ' "C:\Data\Surveys" becomes "Data\Surveys", until the measured text fits lblDir or no
+        ' backslash is left.
+        Do While dirSize.ToSize.Width > lblDir.Width AndAlso InStr(dirTruncated, "\") > 0
             slashPos = InStr(dirTruncated, "\")
             dirTruncated = Microsoft.VisualBasic.Right(dirTruncated, Len(dirTruncated) - slashPos)
             dirSize = screenGraphic.MeasureString(dirTruncated, Me.Font)
         Loop
+        screenGraphic.Dispose()
         ' slashPos stays 0 when the loop never ran, so only a shortened path gets the "...\"
         ' prefix.
         If slashPos Then
@@ -289,24 +291,25 @@ Public Class frmOpen
                                 dgvFiles.Rows(dgvFiles.RowCount - 1).DefaultCellStyle.BackColor = badRacFile
 
                             Else
-                                Dim reader As New BinaryReader(File.Open(filename, FileMode.Open))
+                                Using reader As New BinaryReader(File.Open(filename, FileMode.Open, FileAccess.Read, FileShare.ReadWrite))
 
-                                ' Save the file path in the Datagrid view.
-                                dgvFiles("FilePath", dgvFiles.Rows.Count - 1).Value = filename
+                                    ' Save the file path in the Datagrid view.
+                                    dgvFiles("FilePath", dgvFiles.Rows.Count - 1).Value = filename
 
-                                ' Just read the appInfo
-                                appInfo = getWinRacAppInfo(reader)
+                                    ' Just read the appInfo
+                                    appInfo = getWinRacAppInfo(reader)
 
-                                ' Skip over the prefs
-                                prefs = getWinRacPrefs(reader)
+                                    ' Skip over the prefs
+                                    prefs = getWinRacPrefs(reader)
 
-                                ' Read in the header information
-                                surveyHeader = getWinRacSurveyDataHeader(reader)
+                                    ' Read in the header information
+                                    surveyHeader = getWinRacSurveyDataHeader(reader)
 
 
-                                bwSurveyData = surveyHeader
+                                    bwSurveyData = surveyHeader
 
-                                reader.Close()
+                                    reader.Close()
+                                End Using
 
                                 dgvFiles("Filename", dgvFiles.Rows.Count - 1).Value = Path.GetFileName(filename)
 
@@ -317,7 +320,7 @@ Public Class frmOpen
 
                                 ' 12/30/1899 is the OLE Automation zero date, so it is shown as
                                 ' blank rather than as a date.
-                                If bwSurveyData.DateModified.ToShortDateString() = "12/30/1899" Then
+                                If bwSurveyData.DateModified.Date = #12/30/1899# Then
                                     dgvFiles("DateModified", dgvFiles.Rows.Count - 1).Value = ""
                                 Else
                                     dgvFiles("DateModified", dgvFiles.Rows.Count - 1).Value = Format(bwSurveyData.DateModified, "MM/dd/yyyy")
@@ -345,40 +348,41 @@ Public Class frmOpen
                             ' Add a new row to the dgvFiles datagridview for each RACPro file
                             dgvFiles.Rows.Add()
 
-                            Dim reader As New BinaryReader(File.Open(filename, FileMode.Open))
+                            Using reader As New BinaryReader(File.Open(filename, FileMode.Open, FileAccess.Read, FileShare.ReadWrite))
 
-                            ' Save the Filename in the Datagrid view.
-                            dgvFiles("FilePath", dgvFiles.Rows.Count - 1).Value = filename
+                                ' Save the Filename in the Datagrid view.
+                                dgvFiles("FilePath", dgvFiles.Rows.Count - 1).Value = filename
 
-                            ' Reset for each file. A nonzero count after the header reads marks
-                            ' the row in the outdated colour.
-                            openErrors = 0
+                                ' Reset for each file. A nonzero count after the header reads marks
+                                ' the row in the outdated colour.
+                                openErrors = 0
 
-                            ' Read in the application information
-                            Dim appHistory As RACPro.modNewRacDeclares.appInfo = getNewRacFormatAppInfo(reader)
+                                ' Read in the application information
+                                Dim appHistory As RACPro.modNewRacDeclares.appInfo = getNewRacFormatAppInfo(reader)
 
-                            ' Skip over the prefs
-                            Dim filePrefs As RACPro.modNewRacDeclares.FilePreferences = getNewRacFormatLocalPrefs(reader)
+                                ' Skip over the prefs
+                                Dim filePrefs As RACPro.modNewRacDeclares.FilePreferences = getNewRacFormatLocalPrefs(reader)
 
-                            ' Read in the header information
-                            Dim header As RACPro.modNewRacDeclares.SurveyDataHeader = getNewRacformatSurveyDataHeader(reader)
+                                ' Read in the header information
+                                Dim header As RACPro.modNewRacDeclares.SurveyDataHeader = getNewRacformatSurveyDataHeader(reader)
 
-                            ' Skip to the survey data headers
-                            getSurveyDataStart(reader)
+                                ' Skip to the survey data headers
+                                getSurveyDataStart(reader)
 
-                            reader.Close()
+                                reader.Close()
 
-                            If openErrors > 0 Then
-                                dgvFiles.Rows(dgvFiles.RowCount - 1).DefaultCellStyle.BackColor = newRacFileOutdated
-                            End If
+                                If openErrors > 0 Then
+                                    dgvFiles.Rows(dgvFiles.RowCount - 1).DefaultCellStyle.BackColor = newRacFileOutdated
+                                End If
 
-                            dgvFiles("Filename", dgvFiles.Rows.Count - 1).Value = Path.GetFileName(filename)
-                            dgvFiles("SurveyName", dgvFiles.Rows.Count - 1).Value = header.SurveyName
-                            dgvFiles("SurveyDate", dgvFiles.Rows.Count - 1).Value = Format(header.StartDate, "MM/dd/yyyy")
-                            dgvFiles("DateModified", dgvFiles.Rows.Count - 1).Value = Format(header.DateModified, "MM/dd/yyyy")
-                            dgvFiles("Heading1", dgvFiles.Rows.Count - 1).Value = ""
-                            dgvFiles("StartLocation", dgvFiles.Rows.Count - 1).Value = header.startLocation
-                            dgvFiles("EndLocation", dgvFiles.Rows.Count - 1).Value = header.endLocation
+                                dgvFiles("Filename", dgvFiles.Rows.Count - 1).Value = Path.GetFileName(filename)
+                                dgvFiles("SurveyName", dgvFiles.Rows.Count - 1).Value = header.SurveyName
+                                dgvFiles("SurveyDate", dgvFiles.Rows.Count - 1).Value = Format(header.StartDate, "MM/dd/yyyy")
+                                dgvFiles("DateModified", dgvFiles.Rows.Count - 1).Value = Format(header.DateModified, "MM/dd/yyyy")
+                                dgvFiles("Heading1", dgvFiles.Rows.Count - 1).Value = ""
+                                dgvFiles("StartLocation", dgvFiles.Rows.Count - 1).Value = header.startLocation
+                                dgvFiles("EndLocation", dgvFiles.Rows.Count - 1).Value = header.endLocation
+                            End Using
 
                         Catch ex As Exception
                             dgvFiles.Rows(dgvFiles.Rows.Count - 1).Visible = False
@@ -561,6 +565,8 @@ Public Class frmOpen
 
 
         Next
+
+        If totalSelectedFiles Is Nothing Then Exit Sub
 
         For fileCount = 0 To totalSelectedFiles.Length - 1
             ' Without tracking the GPS events box is left as each study opened it; it is not
@@ -791,7 +797,12 @@ Public Class frmOpen
         If isFormLoaded Then
 
             ' Get all the files for the selected directory and change when the file format changes
-            refreshFiles(ShellTreeView1.SelectedPath)
+            Try
+                refreshFiles(ShellTreeView1.SelectedPath)
+            Catch ex As Exception
+                'Ignore the error if the user was hovering around in no man's land
+                lblDir.Text = ""
+            End Try
         End If
 
     End Sub

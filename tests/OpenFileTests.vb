@@ -137,7 +137,9 @@ Public Class OpenFileTests
     Public Sub OpenDialogListsTheFolderAndOpensTheChosenFile()
         OnUi(
             Sub()
-                Dim folder As String = TempFolder()
+                ' A folder whose name alone is wider than the path label above the list.
+                Dim folder As String = Path.Combine(TempFolder(), "Surveys of County Road 17 from the north bridge to the south county line")
+                Directory.CreateDirectory(folder)
                 WriteRac(Path.Combine(folder, "a.rac"), {Ev(1, 10, "10:00:00")})
                 WriteRac(Path.Combine(folder, "b.rac"), {Ev(2, 20, "10:00:00"), Ev(3, 30, "10:00:09")})
                 File.WriteAllBytes(Path.Combine(folder, "c.tmp"), TmpDump({New List(Of Byte()) From {TmpRecord(4, 0, 5, 9, 0, 0, 0, "N"c, 0, "W"c)}}))
@@ -147,6 +149,7 @@ Public Class OpenFileTests
                 Dim openForm As New frmOpen()
                 openForm.Show(main)
 
+                Assert.Equal(folder, openForm.lblDir.Text)
                 Assert.Equal({"a.rac", "b.rac"}, openForm.dgvFiles.Rows.Cast(Of DataGridViewRow).Select(Function(r) CStr(r.Cells("Filename").Value)).OrderBy(Function(n) n))
                 openForm.cboSelectFileType.SelectedIndex = openForm.cboSelectFileType.Items.Count - 1
                 Assert.Equal(3, openForm.dgvFiles.Rows.Count)
