@@ -87,24 +87,33 @@ Public Class OpenFileTests
     Public Sub WrpOpensWithItsValues()
         OnUi(
             Sub()
+                Dim writeWrp = Sub(wrpPath As String, events As Integer)
+                                   Using w As New BinaryWriter(File.Open(wrpPath, FileMode.Create))
+                                       w.Write(New Byte(15) {})
+                                       w.Write(New Byte(631) {})
+                                       w.Write(events) : w.Write(New Date(2025, 3, 4).ToOADate()) : w.Write(New Date(1899, 12, 30, 10, 0, 0).ToOADate())
+                                       w.Write(New Byte(383 - 4 - 16) {})
+                                       For i As Integer = 1 To events
+                                           w.Write(i * 5) : w.Write(i) : w.Write(New String("x"c, 5).PadRight(120).ToCharArray())
+                                           w.Write(CSng(i * 100)) : w.Write(CSng(i * 100))
+                                           w.Write(New Date(1899, 12, 30, 10, i, 0).ToOADate()) : w.Write(New Date(1899, 12, 30, 0, 0, i * 10).ToOADate())
+                                           w.Write(CShort(22)) : w.Write(0.0R) : w.Write(0.0R) : w.Write(0.0R) : w.Write(0.0F)
+                                           w.Write(New Char() {ChrW(0), ChrW(0)}) : w.Write(CShort(0)) : w.Write(New Byte(69) {})
+                                       Next
+                                   End Using
+                               End Sub
                 Dim filePath As String = Path.Combine(TempFolder(), "old.wrp")
-                Using w As New BinaryWriter(File.Open(filePath, FileMode.Create))
-                    w.Write(New Byte(15) {})
-                    w.Write(New Byte(631) {})
-                    w.Write(2) : w.Write(New Date(2025, 3, 4).ToOADate()) : w.Write(New Date(1899, 12, 30, 10, 0, 0).ToOADate())
-                    w.Write(New Byte(383 - 4 - 16) {})
-                    For i As Integer = 1 To 2
-                        w.Write(i * 5) : w.Write(i) : w.Write(New String("x"c, 5).PadRight(120).ToCharArray())
-                        w.Write(CSng(i * 100)) : w.Write(CSng(i * 100))
-                        w.Write(New Date(1899, 12, 30, 10, i, 0).ToOADate()) : w.Write(New Date(1899, 12, 30, 0, 0, i * 10).ToOADate())
-                        w.Write(CShort(22)) : w.Write(0.0R) : w.Write(0.0R) : w.Write(0.0R) : w.Write(0.0F)
-                        w.Write(New Char() {ChrW(0), ChrW(0)}) : w.Write(CShort(0)) : w.Write(New Byte(69) {})
-                    Next
-                End Using
+                writeWrp(filePath, 2)
 
                 Dim study As frmStudy = Assert.Single(clsIoRoutines.openFiles(filePath))
 
                 Assert.Equal({"5|xxxxx|100|00:00:10", "10|xxxxx|200|00:00:20"}, VisibleRows(study, "EventCode", "Comment", "TotalDist", "ElapsedTime"))
+                study.Close()
+
+                ' A legacy survey without events opens as an empty study.
+                writeWrp(filePath, 0)
+                study = Assert.Single(clsIoRoutines.openFiles(filePath))
+                Assert.Empty(VisibleRows(study, "EventCode"))
                 study.Close()
             End Sub)
     End Sub
