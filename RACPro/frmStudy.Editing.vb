@@ -24,7 +24,7 @@ Partial Public Class frmStudy
         Dim numberEvents(arraysize) As Short
         isMerged = True
 
-        Dim loop1Start As Byte
+        Dim loop1Start As Short
         Dim loop1End As Byte
         Dim loop1Step As Short
         Dim maxEventCounter As Short
@@ -33,63 +33,66 @@ Partial Public Class frmStudy
         'read in the files
         For i = 0 To fileloopmax
             Dim newRacbinaryreader As New BinaryReader(File.Open(filepath(i), FileMode.Open, FileAccess.Read))
-            ' Cleared per file so the warning below refers only to this file's reads.
-            openErrors = 0 'clear this counter
+            Try
+                ' Cleared per file so the warning below refers only to this file's reads.
+                openErrors = 0 'clear this counter
 
-            newFormatAppInfo = getNewRacFormatAppInfo(newRacbinaryreader)
-            newformatLocalPrefs = getNewRacFormatLocalPrefs(newRacbinaryreader)
-            newFormatHeader = getNewRacformatSurveyDataHeader(newRacbinaryreader)
+                newFormatAppInfo = getNewRacFormatAppInfo(newRacbinaryreader)
+                newformatLocalPrefs = getNewRacFormatLocalPrefs(newRacbinaryreader)
+                newFormatHeader = getNewRacformatSurveyDataHeader(newRacbinaryreader)
 
-            getSurveyDataStart(newRacbinaryreader)
+                getSurveyDataStart(newRacbinaryreader)
 
-            If openErrors > 0 Then
-                MsgBox("This file appears to have been created with a newer version of RACPro." & vbCr & vbCr &
-"Visit www.vendor-updates.example to make sure your software is up to date.")
-            End If
+                If openErrors > 0 Then
+                    MsgBox("This file appears to have been created with a newer version of RACPro." & vbCr & vbCr &
+    "Visit www.vendor-updates.example to make sure your software is up to date.")
+                End If
 
 
-            numberEvents(i) = newFormatHeader.NumEvents 'put the number of events in an array
-            'redimension data array and save surveyData
-            ReDim tempSurveyData(i).EventCode(numberEvents(i))
-            ReDim tempSurveyData(i).EventNum(numberEvents(i))
-            ReDim tempSurveyData(i).Comment(numberEvents(i))
-            ReDim tempSurveyData(i).IntervalDist(numberEvents(i))
-            ReDim tempSurveyData(i).TotalDist(numberEvents(i))
-            ReDim tempSurveyData(i).RealTime(numberEvents(i))
-            ReDim tempSurveyData(i).ElapsedTime(numberEvents(i))
-            ReDim tempSurveyData(i).Speed(numberEvents(i))
-            ReDim tempSurveyData(i).Latitude(numberEvents(i))
-            ReDim tempSurveyData(i).LatDir(numberEvents(i))
-            ReDim tempSurveyData(i).Longitude(numberEvents(i))
-            ReDim tempSurveyData(i).LongDir(numberEvents(i))
-            ReDim tempSurveyData(i).HDOP(numberEvents(i))
-            ReDim tempSurveyData(i).FixChar(numberEvents(i))
-            ReDim tempSurveyData(i).NumSats(numberEvents(i))
+                numberEvents(i) = newFormatHeader.NumEvents 'put the number of events in an array
+                'redimension data array and save surveyData
+                ReDim tempSurveyData(i).EventCode(numberEvents(i))
+                ReDim tempSurveyData(i).EventNum(numberEvents(i))
+                ReDim tempSurveyData(i).Comment(numberEvents(i))
+                ReDim tempSurveyData(i).IntervalDist(numberEvents(i))
+                ReDim tempSurveyData(i).TotalDist(numberEvents(i))
+                ReDim tempSurveyData(i).RealTime(numberEvents(i))
+                ReDim tempSurveyData(i).ElapsedTime(numberEvents(i))
+                ReDim tempSurveyData(i).Speed(numberEvents(i))
+                ReDim tempSurveyData(i).Latitude(numberEvents(i))
+                ReDim tempSurveyData(i).LatDir(numberEvents(i))
+                ReDim tempSurveyData(i).Longitude(numberEvents(i))
+                ReDim tempSurveyData(i).LongDir(numberEvents(i))
+                ReDim tempSurveyData(i).HDOP(numberEvents(i))
+                ReDim tempSurveyData(i).FixChar(numberEvents(i))
+                ReDim tempSurveyData(i).NumSats(numberEvents(i))
 
-            ' Fields must be read in exactly the order and types the survey file was written in,
-            ' or every following value shifts.
-            For j = 0 To newFormatHeader.NumEvents - 1
+                ' Fields must be read in exactly the order and types the survey file was written in,
+                ' or every following value shifts.
+                For j = 0 To newFormatHeader.NumEvents - 1
 
-                'read in the data
-                tempSurveyData(i).EventCode(j) = newRacbinaryreader.ReadInt32
-                tempSurveyData(i).Comment(j) = Trim(newRacbinaryreader.ReadString)
-                tempSurveyData(i).IntervalDist(j) = newRacbinaryreader.ReadSingle
-                tempSurveyData(i).TotalDist(j) = newRacbinaryreader.ReadSingle
-                ' CDate parses with the current culture and throws on a string it cannot read,
-                ' which stops the merge.
-                tempSurveyData(i).RealTime(j) = CDate(newRacbinaryreader.ReadString)
-                tempSurveyData(i).ElapsedTime(j) = newRacbinaryreader.ReadInt32
-                tempSurveyData(i).Speed(j) = newRacbinaryreader.ReadInt16
-                tempSurveyData(i).Latitude(j) = newRacbinaryreader.ReadDouble
-                tempSurveyData(i).LatDir(j) = newRacbinaryreader.ReadChar
-                tempSurveyData(i).Longitude(j) = newRacbinaryreader.ReadDouble
-                tempSurveyData(i).LongDir(j) = newRacbinaryreader.ReadChar
-                tempSurveyData(i).HDOP(j) = newRacbinaryreader.ReadSingle
-                tempSurveyData(i).FixChar(j) = newRacbinaryreader.ReadString
-                tempSurveyData(i).NumSats(j) = newRacbinaryreader.ReadInt16
-            Next
+                    'read in the data
+                    tempSurveyData(i).EventCode(j) = newRacbinaryreader.ReadInt32
+                    tempSurveyData(i).Comment(j) = Trim(newRacbinaryreader.ReadString)
+                    tempSurveyData(i).IntervalDist(j) = newRacbinaryreader.ReadSingle
+                    tempSurveyData(i).TotalDist(j) = newRacbinaryreader.ReadSingle
+                    ' CDate parses with the current culture and throws on a string it cannot read,
+                    ' which stops the merge.
+                    tempSurveyData(i).RealTime(j) = CDate(newRacbinaryreader.ReadString)
+                    tempSurveyData(i).ElapsedTime(j) = newRacbinaryreader.ReadInt32
+                    tempSurveyData(i).Speed(j) = newRacbinaryreader.ReadInt16
+                    tempSurveyData(i).Latitude(j) = newRacbinaryreader.ReadDouble
+                    tempSurveyData(i).LatDir(j) = newRacbinaryreader.ReadChar
+                    tempSurveyData(i).Longitude(j) = newRacbinaryreader.ReadDouble
+                    tempSurveyData(i).LongDir(j) = newRacbinaryreader.ReadChar
+                    tempSurveyData(i).HDOP(j) = newRacbinaryreader.ReadSingle
+                    tempSurveyData(i).FixChar(j) = newRacbinaryreader.ReadString
+                    tempSurveyData(i).NumSats(j) = newRacbinaryreader.ReadInt16
+                Next
 
-            newRacbinaryreader.Close()
+            Finally
+                newRacbinaryreader.Close()
+            End Try
 
         Next i
 
@@ -836,23 +839,26 @@ validationErrorCheck:
                 Case Is = ".scm2"
 
                     Dim binaryReader As New BinaryReader(File.Open(schActive, FileMode.Open, FileAccess.Read)) 'read scheme file.  
+                    Try
 
-                    scmHeader.appVersion = binaryReader.ReadString
-                    scmHeader.SchemeName = binaryReader.ReadString
-                    scmHeader.schemeDescription = binaryReader.ReadString
-                    scmHeader.NumberOfEvents = binaryReader.ReadInt16
+                        scmHeader.appVersion = binaryReader.ReadString
+                        scmHeader.SchemeName = binaryReader.ReadString
+                        scmHeader.schemeDescription = binaryReader.ReadString
+                        scmHeader.NumberOfEvents = binaryReader.ReadInt16
 
-                    ReDim scmEvents.eventNumber(scmHeader.NumberOfEvents)
-                    ReDim scmEvents.eventDesc(scmHeader.NumberOfEvents)
-                    ReDim scmEvents.eventIcon(scmHeader.NumberOfEvents)
+                        ReDim scmEvents.eventNumber(scmHeader.NumberOfEvents)
+                        ReDim scmEvents.eventDesc(scmHeader.NumberOfEvents)
+                        ReDim scmEvents.eventIcon(scmHeader.NumberOfEvents)
 
-                    For i = 0 To scmHeader.NumberOfEvents
-                        scmEvents.eventNumber(i) = binaryReader.ReadInt16
-                        scmEvents.eventDesc(i) = binaryReader.ReadString
-                        scmEvents.eventIcon(i) = binaryReader.ReadString
-                    Next
+                        For i = 0 To scmHeader.NumberOfEvents
+                            scmEvents.eventNumber(i) = binaryReader.ReadInt16
+                            scmEvents.eventDesc(i) = binaryReader.ReadString
+                            scmEvents.eventIcon(i) = binaryReader.ReadString
+                        Next
 
-                    binaryReader.Close()
+                    Finally
+                        binaryReader.Close()
+                    End Try
 
                 Case Else
                     MsgBox("Invalid file type.")
