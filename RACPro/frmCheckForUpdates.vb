@@ -42,7 +42,7 @@ Public Class frmCheckForUpdates
 
         'create directory if it doesn't exist
         If Directory.Exists(UPDATES_FOLDER_PATH) Then
-            If File.Exists(exeSavePath) Then 'don't re-download if it has already been downloaded
+            If File.Exists(exeSavePath) AndAlso COPY_FILE_TO_INFO.Length = CLng(xmlFileSize) Then 'don't re-download if it has already been downloaded whole
                 Invoke(downloadDelegate, False)
                 Exit Sub
             End If
@@ -134,7 +134,9 @@ Public Class frmCheckForUpdates
         Catch ex As Exception
             MsgBox("There was an error contacting the update server.  Please try again later.")
             Me.Enabled = True
-            Exit Function
+            ' Not known to be up to date: the form closes here, and True keeps Load from saying so.
+            Me.Close()
+            Return True
         End Try
 
         Dim reader As New XmlTextReader(xmlSavePath)
@@ -171,7 +173,7 @@ Public Class frmCheckForUpdates
 
         checkForUpdates = newAvalible
 
-        If File.Exists(exeSavePath) Then
+        If File.Exists(exeSavePath) AndAlso New FileInfo(exeSavePath).Length = CLng(xmlFileSize) Then
             lblDownloadPercent.Text = "Update previously downloaded and ready to install."
         End If
 

@@ -3,6 +3,8 @@ Public Class frmMapPointVersions
     Public pathUSA() As String
     Public versionsEUR() As String
     Public pathEUR() As String
+    ''' <summary>The path of the version checked when Ok was pressed, for the caller to read.</summary>
+    Public selectedPath As String
     ''' <summary>
     ''' The radio buttons go straight on the form, not inside the group boxes, so both lists share
     ''' one container and only one version can be checked across North America and Europe.
@@ -18,6 +20,7 @@ Public Class frmMapPointVersions
             rdoMapPointUSA = New RadioButton()
             rdoMapPointUSA.Location = New Point(leftPos, grpNorthAmerica.Location.Y + topStep)
             rdoMapPointUSA.Text = getMapPointName(version)
+            rdoMapPointUSA.Tag = pathUSA(Array.IndexOf(versionsUSA, version))
             Me.Controls.Add(rdoMapPointUSA)
             ' Without this the group box would draw over the radio button.
             rdoMapPointUSA.BringToFront()
@@ -36,6 +39,7 @@ Public Class frmMapPointVersions
             rdoMapPointEUR = New RadioButton()
             rdoMapPointEUR.Location = New Point(leftPos, grpEurope.Location.Y + topStep)
             rdoMapPointEUR.Text = getMapPointName(version)
+            rdoMapPointEUR.Tag = pathEUR(Array.IndexOf(versionsEUR, version))
             Me.Controls.Add(rdoMapPointEUR)
             rdoMapPointEUR.BringToFront()
             topStep += 23
@@ -71,6 +75,9 @@ Public Class frmMapPointVersions
     End Function
 
     Private Sub btnOk_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles btnOk.Click
+        For Each choice As RadioButton In Me.Controls.OfType(Of RadioButton)()
+            If choice.Checked Then selectedPath = CStr(choice.Tag)
+        Next
         Me.Close()
     End Sub
 End Class

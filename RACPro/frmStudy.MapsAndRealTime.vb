@@ -98,10 +98,11 @@ Partial Public Class frmStudy
             latString = formatLat(dgvStudy.Item("LatRAW", counter).Value, "Decimal Degrees", dgvStudy.Item("LatDirRAW", counter).Value)
             ' Only shown rows have an icon entry above, so hidden rows get no marker.
             If latString <> "0" AndAlso dgvStudy.Rows(counter).Visible Then
-                latString = Strings.Left(latString, Len(latString) - 1)
+                ' The page's script takes a point as the decimal mark, whatever the shown one.
+                latString = Strings.Left(latString, Len(latString) - 1).Replace(Globalization.CultureInfo.CurrentCulture.NumberFormat.NumberDecimalSeparator, ".")
                 longString = formatLong(dgvStudy.Item("LongRAW", counter).Value, "Decimal Degrees", dgvStudy.Item("LongDirRAW", counter).Value)
                 If longString <> "0" Then
-                    longString = Strings.Left(longString, Len(longString) - 1)
+                    longString = Strings.Left(longString, Len(longString) - 1).Replace(Globalization.CultureInfo.CurrentCulture.NumberFormat.NumberDecimalSeparator, ".")
                     outputStream.WriteLine("                {")
                     outputStream.WriteLine("                    position: new google.maps.LatLng(" & latString & ", " & longString & "),")
                     outputStream.WriteLine("                    type: '" & dgvStudy.Item("EventCode", counter).Value & "'")
@@ -161,6 +162,9 @@ Partial Public Class frmStudy
                 latString = formatLat(dgvStudy.Item("LatRAW", counter).Value, "Decimal Degrees", dgvStudy.Item("LatDirRAW", counter).Value)
                 longString = formatLong(dgvStudy.Item("LongRAW", counter).Value, "Decimal Degrees", dgvStudy.Item("LongDirRAW", counter).Value)
                 If latString <> "0" AndAlso longString <> "0" AndAlso dgvStudy.Rows(counter).Visible Then
+                    ' KML takes a point as the decimal mark, whatever the shown one.
+                    latString = latString.Replace(Globalization.CultureInfo.CurrentCulture.NumberFormat.NumberDecimalSeparator, ".")
+                    longString = longString.Replace(Globalization.CultureInfo.CurrentCulture.NumberFormat.NumberDecimalSeparator, ".")
                     Dim iconPath As String = getEventIconPath(dgvStudy.Item("EventCode", counter).Value)
                     If iconPath = "" Then iconPath = BLUE_SPHERE
                     outputStream.WriteLine("    <Placemark>")
@@ -690,7 +694,7 @@ Partial Public Class frmStudy
                                                        fromCounter(19).ToString("X2") +
                                                        fromCounter(20).ToString("X2") + "." +
                                                        fromCounter(21).ToString("X2") +
-                                                       fromCounter(22).ToString("X2"), tempDouble) Then
+                                                       fromCounter(22).ToString("X2"), Globalization.NumberStyles.Float, Globalization.CultureInfo.InvariantCulture, tempDouble) Then
                                         s("LatRAW") = tempDouble
                                     Else
                                         s("LatRAW") = "0"
@@ -715,7 +719,7 @@ Partial Public Class frmStudy
                                                        fromCounter(25).ToString("X2") +
                                                        fromCounter(26).ToString("X2") + "." +
                                                        fromCounter(27).ToString("X2") +
-                                                       fromCounter(28).ToString("X2"), tempDouble) Then
+                                                       fromCounter(28).ToString("X2"), Globalization.NumberStyles.Float, Globalization.CultureInfo.InvariantCulture, tempDouble) Then
                                         s("LongRAW") = tempDouble
                                     Else
                                         s("LongRAW") = "0"
@@ -731,7 +735,7 @@ Partial Public Class frmStudy
                                     ' put before the last digit, e.g. 1 and 5 give "15" and then
                                     ' "1.5". CInt then rounds that to a whole number.
                                     Dim HDOPString As String = fromCounter(32).ToString() + fromCounter(33).ToString
-                                    HDOPString = CInt(HDOPString.Insert(HDOPString.Length - 1, "."))
+                                    HDOPString = CInt(Val(HDOPString.Insert(HDOPString.Length - 1, ".")))
                                     s("HDOP") = HDOPString
 
                                     s("Fix") = fromCounter(30)

@@ -452,7 +452,7 @@ Partial Public Class frmStudy
         Return True
     End Function
 
-    Private Shared Sub resizeEvents(ByRef events As modNewRacDeclares.SurveyEventData, ByVal count As Integer)
+    Friend Shared Sub resizeEvents(ByRef events As modNewRacDeclares.SurveyEventData, ByVal count As Integer)
         With events
             ReDim .EventCode(count - 1)
             ReDim .EventNum(count - 1)

@@ -80,7 +80,7 @@ Module modModule1
     '===================================================================
     Public Sub openTMP1(ByVal filePath As String)
         Dim tbyteBuffer(36) As Byte                 ' storage      temporary byte buffer for file read
-        Dim tshortSeconds As Short                  ' storage      seconds elapsed
+        Dim tshortSeconds As Integer                ' storage      clock of the previous record in seconds
         Dim tstrBuildString As String               ' storage      build string for time conversion
         Dim tdHolder As Double                      ' storage      holder variable for conversion of double to double
         Dim tdGpsCoordinate As Double               ' storage      holder for GPS coordinates
@@ -116,10 +116,10 @@ Module modModule1
                 ' 0x30, 0x15 read as "9:30:15". Single-digit values keep no leading zero.
                 .time = Hex(tbyteBuffer(6)) & ":" & Hex(tbyteBuffer(7)) & ":" & Hex(tbyteBuffer(8))
                 ' The Hex digit strings are converted to numbers for the arithmetic, so 0x01,
-                ' 0x02, 0x03 count as 3600 + 120 + 3 = 3723 seconds. The value tshortSeconds held
-                ' from the previous record is then subtracted.
-                tshortSeconds = 60 * (60 * Hex(tbyteBuffer(6))) + 60 * Hex(tbyteBuffer(7)) + Hex(tbyteBuffer(8)) - tshortSeconds
-                .elapsedTime = tshortSeconds
+                ' 0x02, 0x03 count as 3600 + 120 + 3 = 3723 seconds. The previous record's clock,
+                ' kept in tshortSeconds, is then subtracted.
+                .elapsedTime = 60 * (60 * Hex(tbyteBuffer(6))) + 60 * Hex(tbyteBuffer(7)) + Hex(tbyteBuffer(8)) - tshortSeconds
+                tshortSeconds += CInt(.elapsedTime)
             End With
             ' The GPS UTC time in bytes 15 to 17 uses the same two-digits-per-byte encoding; Val
             ' turns each digit string into a plain number.
@@ -129,13 +129,13 @@ Module modModule1
             tmpGPS.UTC = tstrBuildString & "." & tbyteBuffer(18) & tbyteBuffer(19)
 
             ' convert the latitude, longitude and altitude to a var type double
-            tdHolder = CDbl(Hex(tbyteBuffer(20)).PadLeft(1, "0"c) & Hex(tbyteBuffer(21)).PadLeft(2, "0"c) & Hex(tbyteBuffer(22)).PadLeft(2, "0"c) & "." & Hex(tbyteBuffer(23)).PadLeft(2, "0"c) & Hex(tbyteBuffer(24)).PadLeft(2, "0"c))
+            tdHolder = Val(Hex(tbyteBuffer(20)).PadLeft(1, "0"c) & Hex(tbyteBuffer(21)).PadLeft(2, "0"c) & Hex(tbyteBuffer(22)).PadLeft(2, "0"c) & "." & Hex(tbyteBuffer(23)).PadLeft(2, "0"c) & Hex(tbyteBuffer(24)).PadLeft(2, "0"c))
 
             ' Byte 25 is the hemisphere character, placed after the formatted value.
             tmpGPS.assembledLatitude = formatLat(tdHolder) & Chr(tbyteBuffer(25)) & ControlChars.Cr
 
 
-            tdGpsCoordinate = CDbl(Hex(tbyteBuffer(26)).PadLeft(1, "0"c) & Hex(tbyteBuffer(27)).PadLeft(2, "0"c) & Hex(tbyteBuffer(28)).PadLeft(2, "0"c) & "." & Hex(tbyteBuffer(29)).PadLeft(2, "0"c) & Hex(tbyteBuffer(30)).PadLeft(2, "0"c))
+            tdGpsCoordinate = Val(Hex(tbyteBuffer(26)).PadLeft(1, "0"c) & Hex(tbyteBuffer(27)).PadLeft(2, "0"c) & Hex(tbyteBuffer(28)).PadLeft(2, "0"c) & "." & Hex(tbyteBuffer(29)).PadLeft(2, "0"c) & Hex(tbyteBuffer(30)).PadLeft(2, "0"c))
 
             ' Same layout as latitude: the value is in bytes 26 to 30 and the hemisphere character
             ' is in byte 31.
@@ -189,7 +189,7 @@ Module modModule1
                     ' Five integer digits hold up to three degree digits and two minute digits:
                     ' 4123.4567 formats as "04123.4567", and decpos is 6.
                     retStr = Format(lat, "00000.0000")
-                    decpos = InStr(retStr, ".")
+                    decpos = InStr(retStr, CultureInfo.CurrentCulture.NumberFormat.NumberDecimalSeparator)
 
                     ' extract the degrees portion of the number and add ° sign
                     degrees = String.Format(Mid(retStr, decpos - 5, decpos - 3), "##0")
@@ -210,7 +210,7 @@ Module modModule1
                 Else
 
                     retStr = Format(lat, "00000.0000")
-                    decpos = InStr(retStr, ".")
+                    decpos = InStr(retStr, CultureInfo.CurrentCulture.NumberFormat.NumberDecimalSeparator)
                     ' extract the degrees portion
                     degrees = String.Format(Mid(retStr, decpos - 5, decpos - 3), "##0")
                     degrees = degrees.TrimStart("0"c)
@@ -228,7 +228,7 @@ Module modModule1
                     Return formatLat
                 Else
                     retStr = Format(lat, "00000.0000")
-                    decpos = InStr(retStr, ".")
+                    decpos = InStr(retStr, CultureInfo.CurrentCulture.NumberFormat.NumberDecimalSeparator)
                     ' extract the degrees portion
                     degrees = String.Format(Mid(retStr, decpos - 5, decpos - 3), "##0")
                     degrees = degrees.TrimStart("0"c)
@@ -295,7 +295,7 @@ Module modModule1
                     Return formatLong
                 Else
                     retStr = Format(longitude, "00000.0000")
-                    decpos = InStr(retStr, ".")
+                    decpos = InStr(retStr, CultureInfo.CurrentCulture.NumberFormat.NumberDecimalSeparator)
                     ' extract the degrees portion of the number and add ° sign
                     degrees = String.Format(Mid(retStr, decpos - 5, decpos - 3), "##0")
                     degrees = degrees.TrimStart("0"c)
@@ -313,7 +313,7 @@ Module modModule1
                     Return formatLong
                 Else
                     retStr = Format(longitude, "00000.0000")
-                    decpos = InStr(retStr, ".")
+                    decpos = InStr(retStr, CultureInfo.CurrentCulture.NumberFormat.NumberDecimalSeparator)
                     ' extract the degrees portion
                     degrees = String.Format(Mid(retStr, decpos - 5, decpos - 3), "###0")
                     degrees = degrees.TrimStart("0"c)
@@ -329,7 +329,7 @@ Module modModule1
                     Return formatLong
                 Else
                     retStr = Format(longitude, "00000.0000")
-                    decpos = InStr(retStr, ".")
+                    decpos = InStr(retStr, CultureInfo.CurrentCulture.NumberFormat.NumberDecimalSeparator)
                     ' extract the degrees portion
                     degrees = String.Format(Mid(retStr, decpos - 5, decpos - 3), "##0")
                     degrees = degrees.TrimStart("0"c)
@@ -953,14 +953,17 @@ Module modModule1
             svyEvents(0) = svyEvents(1)
             svyEvents(1) = svyEvents(2)
         End If
+        ' Slot 2 gets arrays of its own, sized for both surveys, to receive the merge.
+        frmStudy.resizeEvents(svyEvents(2), evtCount(0) + evtCount(1) + 2)
 
         i = 0
-        For l = 0 To evtCount(1)
-            Do Until i = evtCount(0) - 1
+        ' One pass past the longer survey's end takes the shorter one's remaining events.
+        For l = 0 To evtCount(1) + 1
+            Do Until l > evtCount(1) AndAlso i > evtCount(0)
                 ' Events are interleaved by TotalDist in ascending order, which requires each
                 ' survey to be sorted that way already. On equal distance the event from slot 1
                 ' goes first because of <=.
-                If svyEvents(1).TotalDist(l) <= svyEvents(0).TotalDist(i) Then
+                If i > evtCount(0) OrElse (l <= evtCount(1) AndAlso svyEvents(1).TotalDist(l) <= svyEvents(0).TotalDist(i)) Then
                     With svyEvents(2)
                         .EventCode(k) = svyEvents(1).EventCode(l)
                         .EventNum(k) = svyEvents(1).EventNum(l)

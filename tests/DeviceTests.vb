@@ -123,6 +123,8 @@ Public Class DeviceTests
                                    WaitFor(Function() study.dgvStudy.Rows.Count = rows AndAlso study.btnRtMarkEvent.Enabled)
                                End Sub
 
+                    ' The packets are read where the decimal mark is a comma; the grid shows it.
+                    Globalization.CultureInfo.DefaultThreadCurrentCulture = New Globalization.CultureInfo("de-DE")
                     study.btnStartPause.PerformClick()
                     WaitFor(Function() study.btnRtMarkEvent.Enabled)
                     mark("5", "sign", 2)
@@ -134,11 +136,11 @@ Public Class DeviceTests
                     mark("9", "pole", 5)
                     study.btnStop.PerformClick()
 
-                    Dim expected() As String = {"5|sign|50|90|10:00:05|17|41° 23.4600' N|87° 12.3400' W",
-                                                "7|curb|110|110|10:00:12|20|41° 23.4800' N|87° 12.3200' W",
-                                                "9|pole|150|400|10:02:00|24|41° 23.5500' N|87° 12.2500' W"}
+                    Dim expected() As String = {"5|sign|50|90|10:00:05|17|41° 23,4600' N|87° 12,3400' W",
+                                                "7|curb|110|110|10:00:12|20|41° 23,4800' N|87° 12,3200' W",
+                                                "9|pole|150|400|10:02:00|24|41° 23,5500' N|87° 12,2500' W"}
                     Assert.Equal(expected, VisibleRows(study, "EventCode", "Comment", "IntDist", "TotalDist", "DMIClock", "Speed", "Latitude", "Longitude"))
-                    Assert.Equal({"400", "24", "10:02:00", "41° 23.5500' N", "87° 12.2500' W", "1", "3"},
+                    Assert.Equal({"400", "24", "10:02:00", "41° 23,5500' N", "87° 12,2500' W", "1", "3"},
                                  {study.txtCurrentDistance.Text, study.txtSpeed.Text, study.txtTime.Text, study.txtLatitude.Text, study.txtLongitude.Text, study.txtHDOP.Text, study.txtFix.Text})
                     Assert.Equal("", study.txtEventCode.Text & study.txtEventComments.Text)
                     Dim filePath As String = Path.Combine(TempFolder(), "realtime.rac")
@@ -150,6 +152,7 @@ Public Class DeviceTests
                     reopened.Close()
                 Finally
                     progPrefs.allowRealTime = False
+                    Globalization.CultureInfo.DefaultThreadCurrentCulture = Nothing
                     StopDevice(device)
                 End Try
             End Sub)

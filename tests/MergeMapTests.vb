@@ -94,6 +94,12 @@ Public Class MergeMapTests
                 Assert.Equal("MERGED", reopened.txtSurveyName.Text)
                 reopened.Close()
                 study.Close()
+
+                ' The older blend, with the shorter survey first so that nothing is swapped.
+                Dim folder As String = TempFolder()
+                WriteRac(Path.Combine(folder, "short.rac"), {Ev(4, 0), Ev(5, 50)})
+                WriteRac(Path.Combine(folder, "long.rac"), {Ev(1, 0), Ev(2, 100), Ev(3, 200)})
+                Assert.Equal({"Done."}, Answering(Sub() openForMerge({Path.Combine(folder, "short.rac"), Path.Combine(folder, "long.rac")})))
             End Sub)
     End Sub
 
@@ -109,6 +115,22 @@ Public Class MergeMapTests
         RACPro.My.MyProject.Forms.frmMainMDI.Show()
         Return clsIoRoutines.openFiles(filePath)(0)
     End Function
+
+    ''' <summary>
+    ''' Runs check on a GpsStudy opened where the decimal mark is a comma, then closes it.
+    ''' </summary>
+    Private Shared Sub WithCommaCulture(check As Action(Of frmStudy))
+        Dim culture As Globalization.CultureInfo = Threading.Thread.CurrentThread.CurrentCulture
+        Dim study As frmStudy = Nothing
+        Threading.Thread.CurrentThread.CurrentCulture = New Globalization.CultureInfo("de-DE")
+        Try
+            study = GpsStudy()
+            check(study)
+        Finally
+            study?.Close()
+            Threading.Thread.CurrentThread.CurrentCulture = culture
+        End Try
+    End Sub
 
     ''' <summary>
     ''' Runs a map click and returns the one file with that extension it wrote in the temp folder.
@@ -136,6 +158,8 @@ Public Class MergeMapTests
                 Assert.Equal({"5|" & New Uri(EVROREX_TEMP_PATH & "\5.ico").AbsoluteUri, "7|" & New Uri(EVROREX_TEMP_PATH & "\7.ico").AbsoluteUri, "99|" & New Uri(BLUE_SPHERE).AbsoluteUri},
                              Found(page, "'(\w+)': \{\s*icon: '([^']*)'"))
                 study.Close()
+                ' Where the decimal mark is a comma, the page still gets points.
+                WithCommaCulture(Sub(gps) Assert.Equal({"41.390945, -87.205760|5", "-33.500000, 151.200000|99"}, Found(WrittenBy(AddressOf gps.btnMapIt.PerformClick, ".htm"), "LatLng\(([^)]*)\),\s*type: '([^']*)'")))
             End Sub)
     End Sub
 
@@ -153,6 +177,8 @@ Public Class MergeMapTests
                 Dim sphere As String = New Uri(BLUE_SPHERE).AbsoluteUri
                 Assert.Equal({New Uri(EVROREX_TEMP_PATH & "\5.ico").AbsoluteUri, sphere, sphere}, placemarks.Select(Function(p) p("Style").InnerText))
                 study.Close()
+                ' Where the decimal mark is a comma, the file still gets points.
+                WithCommaCulture(Sub(gps) Assert.Contains("<coordinates>-87.205760,41.390945,0</coordinates>", WrittenBy(AddressOf gps.drpDwnGoogleEarth.PerformClick, ".kml")))
             End Sub)
     End Sub
 

@@ -45,6 +45,11 @@ Public Class OpenFileTests
                 Assert.Equal(2, studies.Length)
                 Assert.Equal({"12|0|09:30:00|00:00:00", "3|120|09:31:05|00:01:05"}, VisibleRows(studies(0), "EventCode", "TotalDist", "DMIClock", "ElapsedTime"))
                 Assert.Equal({"1|300|14:00:00|00:00:00"}, VisibleRows(studies(1), "EventCode", "TotalDist", "DMIClock", "ElapsedTime"))
+                ' The version 1.05 reader takes the same records; a clock past 9:06 is more seconds than a Short holds.
+                Dim main As frmMainMDI = RACPro.My.MyProject.Forms.frmMainMDI
+                Dim before() As Form = main.MdiChildren
+                openTMP1(filePath)
+                Answering(AddressOf Assert.Single(main.MdiChildren.Except(before)).Close)
                 For Each study As frmStudy In studies
                     study.Close()
                 Next

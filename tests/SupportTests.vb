@@ -195,6 +195,13 @@ Public Class SupportTests
                         Assert.Equal({"RACPro is up to date."}, messages)
                         Assert.False(shown)
                     End Sub)
+                ' A server without the version file is not taken to mean up to date.
+                WithUpdateServer(New Dictionary(Of String, Byte()),
+                    Sub()
+                        Dim shown As Boolean
+                        Assert.Equal({"There was an error contacting the update server.  Please try again later."}, FromMenu(Of frmCheckForUpdates)(Main().CheckForUpdatesToolStripMenuItem, Sub(form) shown = True))
+                        Assert.False(shown)
+                    End Sub)
             End Sub)
     End Sub
 
@@ -210,16 +217,19 @@ Public Class SupportTests
                 Dim study As frmStudy = clsIoRoutines.openFiles(surveyPath).Single()
                 WithUpdateServer(New Dictionary(Of String, Byte()) From {{"RACPro.xml", VersionXml("2.0.0.1", installerBytes.Length, installer)}, {installer, installerBytes}},
                     Sub()
+                        ' What an earlier download cut short left behind is fetched again, not run.
+                        Directory.CreateDirectory(UPDATES_FOLDER_PATH)
+                        File.WriteAllBytes(Path.Combine(UPDATES_FOLDER_PATH, installer), installerBytes.Take(4096).ToArray())
                         Dim shownInfo As String = "", again As String = ""
                         Dim messages As List(Of String) = FromMenu(Of frmCheckForUpdates)(Main().CheckForUpdatesToolStripMenuItem,
                             Sub(form)
-                                shownInfo = String.Join("|", form.lblDateValue.Text, form.lblFileSizeValue.Text, form.txtDescription.Text, form.lblVersionValue.Text)
+                                shownInfo = String.Join("|", form.lblDateValue.Text, form.lblFileSizeValue.Text, form.txtDescription.Text, form.lblVersionValue.Text, form.lblDownloadPercent.Text)
                                 form.btnDownload.PerformClick()
                                 WaitFor(Function() form.btnDownload.Text = "Update")
                             End Sub)
                         FromMenu(Of frmCheckForUpdates)(Main().CheckForUpdatesToolStripMenuItem, Sub(form) again = form.lblDownloadPercent.Text)
 
-                        Assert.Equal("3/4/2025|1.25 MB|Faster downloads.|2.0.0 Build 1", shownInfo)
+                        Assert.Equal("3/4/2025|1.25 MB|Faster downloads.|2.0.0 Build 1|0%", shownInfo)
                         Assert.Equal({"Please close any open studies before updating."}, messages)
                         Assert.Equal(installerBytes, File.ReadAllBytes(Path.Combine(UPDATES_FOLDER_PATH, installer)))
                         Assert.Equal("Update previously downloaded and ready to install.", again)
